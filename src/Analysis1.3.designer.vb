@@ -1,0 +1,52 @@
+Partial Class Analysis1
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Combo2 As System.Windows.Forms.ComboBox
+    Public WithEvents Combo4 As System.Windows.Forms.ComboBox
+    Public WithEvents requiredmatches As System.Windows.Forms.TextBox
+    Public WithEvents Label30 As System.Windows.Forms.Label
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Label45 As System.Windows.Forms.Label
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents Label42 As System.Windows.Forms.Label
+    Public WithEvents Label41 As System.Windows.Forms.Label
+    Public WithEvents Label40 As System.Windows.Forms.Label
+    Public WithEvents Label39 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents text3 As System.Windows.Forms.Label
+    Public WithEvents text5 As System.Windows.Forms.Label
+    Public WithEvents text7 As System.Windows.Forms.Label
+    Public WithEvents text12 As System.Windows.Forms.Label
+    Public WithEvents text15 As System.Windows.Forms.Label
+    Public WithEvents xyz As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnBack As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCopyInquiry As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnPasteInquiry As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mline1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnprintit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnClearLisa As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ExitFlag As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnSearchList As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents text18 As System.Windows.Forms.Label
+    Public WithEvents mhfkeys As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents hfirstime As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnExplain As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents hdocs As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents instructions As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnNotReject As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnopsignoreextrare As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents text19 As System.Windows.Forms.Label
+    Public WithEvents text16 As System.Windows.Forms.Label
+    Public WithEvents Text13 As System.Windows.Forms.Label
+    Public WithEvents text8 As System.Windows.Forms.Label
+    Public WithEvents text4 As System.Windows.Forms.Label
+    Public WithEvents text20 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class BrainAnalysis
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mncompmig As ToolStripMenuItem
+    Public WithEvents mnHelp As ToolStripMenuItem
+    Public WithEvents mnOverview As ToolStripMenuItem
+    Public WithEvents mnHelpInf As ToolStripMenuItem
+    Public WithEvents helpircconcepts As ToolStripMenuItem
+    Public WithEvents mnHelpCom As ToolStripMenuItem
+    Public WithEvents mnAcor As ToolStripMenuItem
+    Public WithEvents CommonDialog1Open As OpenFileDialog
+    Public WithEvents CommonDialog1Save As SaveFileDialog
+    Public WithEvents CommonDialog1Font As FontDialog
+    Public WithEvents CommonDialog1Color As ColorDialog
+    Public WithEvents mnsamprectias As ToolStripMenuItem
+    Friend WithEvents inquiry As TextBox
+    Public WithEvents mnsampaneu1 As ToolStripMenuItem
+    Public WithEvents MainMenu1 As MenuStrip
+    Public WithEvents mnReports As ToolStripMenuItem
+    Public WithEvents mnextract As ToolStripMenuItem
+    Public WithEvents mnRepAne As ToolStripMenuItem
+    Public WithEvents mnRepBrain As ToolStripMenuItem
+    Public WithEvents mnRepDisease As ToolStripMenuItem
+    Public WithEvents mnSamples2 As ToolStripMenuItem
+    Public WithEvents mnSamp201 As ToolStripMenuItem
+    Public WithEvents mnSamp202 As ToolStripMenuItem
+    Public WithEvents mnSamp203 As ToolStripMenuItem
+    Public WithEvents mnSamp2004 As ToolStripMenuItem
+    Public WithEvents mnSamp205 As ToolStripMenuItem
+    Public WithEvents mnSamp0206 As ToolStripMenuItem
+    Public WithEvents mnSamp207 As ToolStripMenuItem
+    Public WithEvents mnsamplossofarm As ToolStripMenuItem
+    Public WithEvents Frame4 As GroupBox
+    Friend WithEvents analyze As PictureBox
+    Public WithEvents Label6b As PictureBox
+    Public WithEvents Label17b As PictureBox
+    Public WithEvents Label16b As PictureBox
+    Public WithEvents label2b As PictureBox
+    Public WithEvents label15b As PictureBox
+    Public WithEvents label14b As PictureBox
+    Public WithEvents label13b As PictureBox
+    Public WithEvents Label6c As PictureBox
+    Public WithEvents Label6 As PictureBox
+    Public WithEvents Label17 As PictureBox
+    Public WithEvents Label16 As PictureBox
+    Public WithEvents label15 As PictureBox
+    Public WithEvents label14 As PictureBox
+    Public WithEvents label13 As PictureBox
+    Public WithEvents label2 As PictureBox
+    Public WithEvents List13 As ListBox
+    Public WithEvents List4 As ListBox
+    Public WithEvents List8 As ListBox
+    Public WithEvents List5 As ListBox
+    Public WithEvents Command6 As Button
+    Public WithEvents Command5 As Button
+End Class

@@ -1,0 +1,54 @@
+Partial Friend Class Databank
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Public WithEvents Text4 As System.Windows.Forms.TextBox
+    Public WithEvents Command1 As System.Windows.Forms.Button
+    Public WithEvents imagepaths As System.Windows.Forms.TextBox
+    Public WithEvents Text3 As System.Windows.Forms.TextBox
+    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+    Public WithEvents Text1 As System.Windows.Forms.TextBox
+    Public WithEvents Text2 As System.Windows.Forms.TextBox
+    Public WithEvents labelimages As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents header1 As System.Windows.Forms.Label
+    Public WithEvents header2 As System.Windows.Forms.Label
+    Public WithEvents header3 As System.Windows.Forms.Label
+    Public WithEvents header4 As System.Windows.Forms.Label
+    Public WithEvents header5 As System.Windows.Forms.Label
+    Public WithEvents header6 As System.Windows.Forms.Label
+    Public WithEvents header7 As System.Windows.Forms.Label
+    Public WithEvents header8 As System.Windows.Forms.Label
+    Public WithEvents header9 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents mncopy As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCut As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnundo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnEdit As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnPaste As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnNewEntry As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnAddUpdate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnRemove As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnRenameSave As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents mnProject As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnback As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mncopywork As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnPasteWork As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnSearchText As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnsearchor As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnSearchKeys As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnfindmark As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnfindnext As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnend As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnexitnosave As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnInsert As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnDate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnTime As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoad As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoadData As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoadDictionary As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoadProcedures As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoadDrugs As System.Windows.Forms.ToolStripMenuItem
+End Class

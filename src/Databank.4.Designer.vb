@@ -1,0 +1,50 @@
+Partial Class Databank
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnLoadSel As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnLoadDocs As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnRules As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnList As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCrossRef As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnAcidWater As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnBoneClot As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnBloodDis As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnBones As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCancer As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCarbo As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnDrugTesting As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnEarNose As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnEndocrine As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnEso As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnEye As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnheart As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnimmune As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mninfect As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnkidney As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnnerve As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnnut As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnrep As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnrepmale As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnrespsys As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnthyroid As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnCrossRef2 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnPregCat As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mndrugelder As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnDAd As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnmultitest As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnendoc As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnmet As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnderma As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnhemo As ToolStripMenuItem
+    Public WithEvents mncardio As ToolStripMenuItem
+    Public WithEvents mnresp As ToolStripMenuItem
+    Public WithEvents mngastro As ToolStripMenuItem
+    Public WithEvents mnoral As ToolStripMenuItem
+    Public WithEvents mnrenal As ToolStripMenuItem
+    Public WithEvents mnneuro As ToolStripMenuItem
+    Public WithEvents mnpsych As ToolStripMenuItem
+    Public WithEvents mnmusco As ToolStripMenuItem
+    Public WithEvents mnocular As ToolStripMenuItem
+    Public WithEvents mndear As ToolStripMenuItem
+    Public WithEvents mnservete As ToolStripMenuItem
+End Class
