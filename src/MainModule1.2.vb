@@ -13,6 +13,22 @@ Partial Module MainModule1
     Private ae As String
     Private af As String
     Private ag As String
+    Private ah As Integer
+    Private db As Integer
+    Private dc, dd, de, dg, di, dj, dm, dn As String
+    Private df, dk, dl, dp As Integer
+    Private dq, dr, dt, dx, dz, ec, ed, ej, em, eo, ep, eq, es, et, eu, ev, ew, ez, fa, fb, fc, ff As String
+    Private ds, du, dv, dw, dy, ea, eb, ef, eg, eh, ei, el, en, er, ey, fd, fe As Integer
+    Private ee, ek As Boolean
+    Private fs, ft, fu As Integer
+    Private fv, fw As String
+    Private gtableindictionary, gtableindictionary2, gtableindictionary3 As Boolean
+    Public posit1, posit2 As Integer
+    Public keyword2, keyword3 As String
+    Public assess, answer As MsgBoxResult
+    Public Const WHITE As Integer = &HFFFFFF
+    Public gpatterncomma As Integer
+    Public gproduct As String = "EVVINIA Doctor"
 
     Public critical(76) As String
     Public synonyms(101) As String

@@ -1,15 +1,5 @@
-Module MainModule1
+Partial Module MainModule1
     Public gusaversion As Integer
-    Public word() As String
-    Public saveword() As String
-    Public gbrainmindarray() As String
-    Public gbrainsymptom() As String
-    Public gbrainsymptom2() As String
-    Public gbrainsymptom3() As Short
-    Public gbrainarea() As String
-    Public gbrainareasymptoms() As String
-    Public guniversebrainarea() As String
-    Public guniversebrainareahits() As Short
     ''' <summary>
     ''' Lists brain areas that carry no category label and whose symptom text contains at least two
     ''' of the saved query words. Hits go into guniversebrainarea and guniversebrainareahits, packed

@@ -1,11 +1,7 @@
-Module MainModule1
+Partial Module MainModule1
     Public ggoriginalcode As String
     Public nl As String
     Private r As String
-    Public gsympassassociation() As String
-    Public gsympasscount() As String
-    Public symptomsarray() As String
-    Public word() As String
 
     Public Sub GetUniqueCode()
 

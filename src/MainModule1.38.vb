@@ -1,4 +1,4 @@
-Module MainModule1
+Partial Module MainModule1
     ''' <summary>
     ''' Looks for greferenceterm in gtexttoscanforreference and reports the outcome only through the
     ''' global greferenceexists; the function's own return value is never assigned. Both globals are

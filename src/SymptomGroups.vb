@@ -66,7 +66,7 @@ Public Class SymptomGroups
                 Do While sympgroup1(z) <> "" And FOUND = False
                     If e3(y) = sympgroup1(z) Then
                         FOUND = True
-                        If Left(sympgroup2(z), 1) = "," Then
+                        If Strings.Left(sympgroup2(z), 1) = "," Then
                             sympgroup2(z) = Mid(sympgroup2(z), 2, 3200)
                         End If
                         ParseUsingComma(sympgroup2(z))
@@ -169,7 +169,7 @@ Public Class SymptomGroups
                         FOUND = True
                         ' The leading comma is stripped in sympgroup2 itself, so the change lasts
                         ' beyond this click. Mid keeps at most 3200 characters.
-                        If Left(sympgroup2(z), 1) = "," Then
+                        If Strings.Left(sympgroup2(z), 1) = "," Then
                             sympgroup2(z) = Mid(sympgroup2(z), 2, 3200)
                         End If
                         ParseUsingComma(sympgroup2(z))
