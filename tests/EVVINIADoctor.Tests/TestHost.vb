@@ -1,0 +1,75 @@
+Imports System.Collections.ObjectModel
+Imports System.Reflection
+Imports _EVVINIA_Doctor_Net_Version_1._0.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Lays a working folder in which the program's c:\ paths resolve under MONO_IOMAP=all, with the
+''' shipped data/ as the data folder, leaves the SetupFile that Installation writes, and runs the
+''' program's own start sequence once.
+''' </summary>
+Friend Module TestHost
+    Friend WorkFolder As String
+    Friend DataFolder As String
+    Private started As Boolean
+
+    Friend ReadOnly Property Repo As String
+        Get
+            Dim d As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+            Do Until File.Exists(Path.Combine(d.FullName, "data", "MeddbaHosp"))
+                d = d.Parent
+            Loop
+            Return d.FullName
+        End Get
+    End Property
+
+    ''' <summary>A fresh working folder holding a copy of data/ in c:/EVVINIADirPro1.</summary>
+    Friend Sub LayWorkFolder()
+        WorkFolder = Path.Combine(Path.GetTempPath(), "evvinia-tests-" & Process.GetCurrentProcess().Id)
+        If Directory.Exists(WorkFolder) Then Directory.Delete(WorkFolder, True)
+        DataFolder = Path.Combine(WorkFolder, "c:", "EVVINIADirPro1")
+        Directory.CreateDirectory(DataFolder)
+        For Each f As String In Directory.GetFiles(Path.Combine(Repo, "data"))
+            File.Copy(f, Path.Combine(DataFolder, Path.GetFileName(f)))
+        Next
+        Environment.CurrentDirectory = WorkFolder
+        gdrivetouse = "c:"
+        gusenetdirectory = "\EVVINIADirPro1"
+    End Sub
+
+    ''' <summary>What Installation's OK leaves once its checks pass: the trial licence (flag 1).</summary>
+    Friend Sub WriteSetupAsInstallationDoes()
+        gusaversion = 0
+        gemailaddress = "clinic@example.org"
+        gclientname = "Test Clinic"
+        gcountry = "Australia"
+        ghelpenabled = False
+        guseuserrules = True
+        gallowquestions = True
+        gallowmessages = True
+        gactiveversionflag = 1
+        gmonthlastactivationcodeinput = Now.ToString("MM")
+        gyearlastactivationcodeinput = Now.Year - 13
+        gconfigchangeflag = 1
+        versionnumber = ChrW(2)
+        GetUniqueCode()
+        SaveSetupFile()
+    End Sub
+
+    ''' <summary>Raises the application's Startup event as the application framework does.</summary>
+    Friend Function RunStartSequence() As Boolean
+        Dim app As New MyApplication()
+        Dim onStartup As MethodInfo = GetType(ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return CBool(onStartup.Invoke(app, {New ApplicationServices.StartupEventArgs(New ReadOnlyCollection(Of String)(New List(Of String)))}))
+    End Function
+
+    ''' <summary>Installs and starts the program once for the whole test run.</summary>
+    Friend Sub Start()
+        If started Then Exit Sub
+        started = True
+        LayWorkFolder()
+        WriteSetupAsInstallationDoes()
+        If Not RunStartSequence() Then Throw New InvalidOperationException("start sequence cancelled")
+    End Sub
+End Module

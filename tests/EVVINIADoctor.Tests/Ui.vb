@@ -1,0 +1,53 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives forms as a user does: raises a control's event through its protected On* method, so the
+''' handlers the program joins run; answers the modal dialogs (MsgBox and the program's dialog
+''' forms) that open meanwhile and records what they said.
+''' </summary>
+Friend Module Ui
+    Friend ReadOnly Said As New List(Of String)
+    Private reply As Action(Of Form)
+    Private WithEvents ticker As New Timer() With {.Interval = 150}
+
+    ''' <summary>Runs the action; each modal dialog is recorded, then answered by reply or closed.</summary>
+    Friend Sub Run(action As Action, Optional answer As Action(Of Form) = Nothing)
+        Said.Clear()
+        reply = answer
+        ticker.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            ticker.Stop()
+        End Try
+    End Sub
+
+    Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.Visible Then
+                Said.Add(f.Text & "|" & TextOf(f))
+                If reply IsNot Nothing Then reply(f) Else f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>All the texts a control and its children show.</summary>
+    Friend Function TextOf(c As Control) As String
+        Dim s As String = c.Text
+        For Each child As Control In c.Controls
+            s &= "|" & TextOf(child)
+        Next
+        Return s
+    End Function
+
+    ''' <summary>Raises an event the way Windows Forms does, e.g. Raise(form, "OnActivated").</summary>
+    Friend Sub Raise(target As Object, onMethod As String, Optional args As EventArgs = Nothing)
+        Dim m As MethodInfo = target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        m.Invoke(target, {If(args, EventArgs.Empty)})
+    End Sub
+
+    Friend Sub PressKey(f As Form, key As Keys)
+        Raise(f, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+End Module
