@@ -222,7 +222,7 @@ DisplayImageError:
 		gcombinedfield = gcombinedfield & Chr(2)
 		gcombinedfield = EncodeText(gcombinedfield)
 	End Sub
-	Private Sub OpenFile()
+	Friend Sub OpenFile()
 		' Loads only while slot 1 is empty, so re-activation never reloads over edits held in
 		' memory.
 		If gbrainmindarray(1) <> "" Then Return

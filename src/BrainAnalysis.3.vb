@@ -64,6 +64,28 @@ Partial Friend Class BrainAnalysis
 
 	End Sub
 
+	''' <summary>
+	''' Empties the inquiry and the results of the last analysis: the short list, the two lists
+	''' beside it and the entry text. The ticks are left to Command6.
+	''' </summary>
+	Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
+		inquiry.Text = ""
+		text2.Text = ""
+		ListBox1.Items.Clear()
+		List3.Items.Clear()
+		List6.Items.Clear()
+	End Sub
+
+	''' <summary>
+	''' Loads BrainMindData into gbrainmindarray through Brain's loader, which reads the file only
+	''' while slot 1 is empty, then builds the brain symptom and area tables from it when they are
+	''' still empty.
+	''' </summary>
+	Private Sub OpenFile()
+		Brain.OpenFile()
+		If gbrainsymptom(1) = "" Or gbrainarea(1) = "" Then SymptomFrequencyInCats()
+	End Sub
+
 	Private Sub female_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles female.CheckStateChanged
 		' CheckState 1 is Checked. An indeterminate state counts as not a woman.
 		If female.CheckState = 1 Then

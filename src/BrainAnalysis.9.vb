@@ -623,6 +623,14 @@ nextbm:     be = be + 1
         Me.Cursor = Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' Scores a word that is not a literal part of the key symptoms through the same high-level
+    ''' measure the brain IRCs use.
+    ''' </summary>
+    Private Function HighLevelMeasure(ByVal symptomis As String, ByVal patternis As String) As Short
+        HighLevelMeasure = HighLevelMeasureBrain(symptomis, patternis)
+    End Function
+
     Private Sub Combo1_RightToLeftChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.RightToLeftChanged
     End Sub
 

@@ -344,6 +344,54 @@ L1:
     End Sub
 
     ''' <summary>
+    ''' Adds each entry type (field 14) found in the open database to Combo1, leaving out the types
+    ''' the list already holds. Titles are read up to the first empty one, skipping "0".
+    ''' </summary>
+    Private Sub PopulateEntryTypesCombo()
+        Dim entrytype As String
+        Dim ga As Short
+
+        ga = 1
+        Do While gbigonetitle(ga) <> ""
+            If gbigonetitle(ga) <> "0" Then
+                entrytype = TranslateDescription(GetFieldValue(ga, "14"))
+                If entrytype <> "" And Not Combo1.Items.Contains(entrytype) Then Combo1.Items.Add(entrytype)
+            End If
+            ga = ga + 1
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Builds the record from the screen, the reverse of ShowRecords: each field is Chr(1), a
+    ''' two-digit id and the value. The title comes first; empty sections are left out. Line
+    ''' breaks become tabs again through EncodeText, as the files hold them.
+    ''' </summary>
+    Private Function CombineFields() As String
+        Dim tempst As String
+
+        tempst = Chr(1) & "15" & Text3.Text
+        If gpatsfield1 <> "" Then tempst = tempst & Chr(1) & "03" & gpatsfield1
+        If gpatsfield2 <> "" Then tempst = tempst & Chr(1) & "04" & gpatsfield2
+        If gpatsfield3 <> "" Then tempst = tempst & Chr(1) & "05" & gpatsfield3
+        If gpatsfield4 <> "" Then tempst = tempst & Chr(1) & "06" & gpatsfield4
+        If gpatsfield5 <> "" Then tempst = tempst & Chr(1) & "07" & gpatsfield5
+        If gpatsfield6 <> "" Then tempst = tempst & Chr(1) & "08" & gpatsfield6
+        If gpatsfield7 <> "" Then tempst = tempst & Chr(1) & "09" & gpatsfield7
+        If gpatsfield8 <> "" Then tempst = tempst & Chr(1) & "10" & gpatsfield8
+        If gpatsfield9 <> "" Then tempst = tempst & Chr(1) & "11" & gpatsfield9
+        If Text2.Text <> "" Then tempst = tempst & Chr(1) & "12" & Text2.Text
+        ' The short date holds no comma, which would split the record when the file is read back
+        ' with Input.
+        tempst = tempst & Chr(1) & "13" & FormatDateTime(Now, DateFormat.ShortDate)
+        If Combo1.Text <> "" Then tempst = tempst & Chr(1) & "14" & Combo1.Text
+        If imagepaths.Text <> "" Then tempst = tempst & Chr(1) & "16" & imagepaths.Text
+        ' The closing Chr(1) ends the last field.
+        tempst = tempst & Chr(1)
+
+        CombineFields = EncodeText(tempst)
+    End Function
+
+    ''' <summary>
     ''' Appends one picked file to the comma-separated list in imagepaths.
     ''' </summary>
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click

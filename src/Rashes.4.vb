@@ -89,6 +89,148 @@ Partial Friend Class Rashes
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
+    ''' <summary>
+    ''' Clears the form for a new inquiry: every box is unticked, the result list is emptied and the
+    ''' shown entry, its picture and details are put away. patternpointer goes back to 0, so the
+    ''' detail sections wait for a new pick.
+    ''' </summary>
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+        weals.CheckState = System.Windows.Forms.CheckState.Unchecked
+        papulovesicular.CheckState = System.Windows.Forms.CheckState.Unchecked
+        peeling.CheckState = System.Windows.Forms.CheckState.Unchecked
+        scales.CheckState = System.Windows.Forms.CheckState.Unchecked
+        papulopustular.CheckState = System.Windows.Forms.CheckState.Unchecked
+        maculopapular.CheckState = System.Windows.Forms.CheckState.Unchecked
+        lumps.CheckState = System.Windows.Forms.CheckState.Unchecked
+        skinchanges.CheckState = System.Windows.Forms.CheckState.Unchecked
+        plaques.CheckState = System.Windows.Forms.CheckState.Unchecked
+        elevated.CheckState = System.Windows.Forms.CheckState.Unchecked
+        linear.CheckState = System.Windows.Forms.CheckState.Unchecked
+        blackdark.CheckState = System.Windows.Forms.CheckState.Unchecked
+        pinkspots.CheckState = System.Windows.Forms.CheckState.Unchecked
+        rashclearing.CheckState = System.Windows.Forms.CheckState.Unchecked
+        redpurple.CheckState = System.Windows.Forms.CheckState.Unchecked
+        ulcer.CheckState = System.Windows.Forms.CheckState.Unchecked
+        wart.CheckState = System.Windows.Forms.CheckState.Unchecked
+        whitepatch.CheckState = System.Windows.Forms.CheckState.Unchecked
+        bullae.CheckState = System.Windows.Forms.CheckState.Unchecked
+        mouth.CheckState = System.Windows.Forms.CheckState.Unchecked
+        tongue.CheckState = System.Windows.Forms.CheckState.Unchecked
+        buttocks.CheckState = System.Windows.Forms.CheckState.Unchecked
+        blanches.CheckState = System.Windows.Forms.CheckState.Unchecked
+        nodes.CheckState = System.Windows.Forms.CheckState.Unchecked
+        bullseye.CheckState = System.Windows.Forms.CheckState.Unchecked
+        enlarging.CheckState = System.Windows.Forms.CheckState.Unchecked
+        petechiae.CheckState = System.Windows.Forms.CheckState.Unchecked
+        yellownose.CheckState = System.Windows.Forms.CheckState.Unchecked
+        joints.CheckState = System.Windows.Forms.CheckState.Unchecked
+        toes.CheckState = System.Windows.Forms.CheckState.Unchecked
+        fingers.CheckState = System.Windows.Forms.CheckState.Unchecked
+        knuckles.CheckState = System.Windows.Forms.CheckState.Unchecked
+        breast.CheckState = System.Windows.Forms.CheckState.Unchecked
+        abdomen.CheckState = System.Windows.Forms.CheckState.Unchecked
+        ears.CheckState = System.Windows.Forms.CheckState.Unchecked
+        scalp.CheckState = System.Windows.Forms.CheckState.Unchecked
+        neck.CheckState = System.Windows.Forms.CheckState.Unchecked
+        elbow.CheckState = System.Windows.Forms.CheckState.Unchecked
+        adolescent.CheckState = System.Windows.Forms.CheckState.Unchecked
+        pregnant.CheckState = System.Windows.Forms.CheckState.Unchecked
+        acne.CheckState = System.Windows.Forms.CheckState.Unchecked
+        knee.CheckState = System.Windows.Forms.CheckState.Unchecked
+        spots.CheckState = System.Windows.Forms.CheckState.Unchecked
+        macules.CheckState = System.Windows.Forms.CheckState.Unchecked
+        dryskin.CheckState = System.Windows.Forms.CheckState.Unchecked
+        skinflaking.CheckState = System.Windows.Forms.CheckState.Unchecked
+        crackedskin.CheckState = System.Windows.Forms.CheckState.Unchecked
+        soles.CheckState = System.Windows.Forms.CheckState.Unchecked
+        palms.CheckState = System.Windows.Forms.CheckState.Unchecked
+        hands.CheckState = System.Windows.Forms.CheckState.Unchecked
+        foot.CheckState = System.Windows.Forms.CheckState.Unchecked
+        legs.CheckState = System.Windows.Forms.CheckState.Unchecked
+        thighs.CheckState = System.Windows.Forms.CheckState.Unchecked
+        papules.CheckState = System.Windows.Forms.CheckState.Unchecked
+        vesicles.CheckState = System.Windows.Forms.CheckState.Unchecked
+        spreadingheadtotrunk.CheckState = System.Windows.Forms.CheckState.Unchecked
+        spreadtrunktohead.CheckState = System.Windows.Forms.CheckState.Unchecked
+        elderly.CheckState = System.Windows.Forms.CheckState.Unchecked
+        child.CheckState = System.Windows.Forms.CheckState.Unchecked
+        blisters.CheckState = System.Windows.Forms.CheckState.Unchecked
+        pustules.CheckState = System.Windows.Forms.CheckState.Unchecked
+        malaise.CheckState = System.Windows.Forms.CheckState.Unchecked
+        itching.CheckState = System.Windows.Forms.CheckState.Unchecked
+        jointpain.CheckState = System.Windows.Forms.CheckState.Unchecked
+        headaches.CheckState = System.Windows.Forms.CheckState.Unchecked
+        fever.CheckState = System.Windows.Forms.CheckState.Unchecked
+        genitals.CheckState = System.Windows.Forms.CheckState.Unchecked
+        chest.CheckState = System.Windows.Forms.CheckState.Unchecked
+        arms.CheckState = System.Windows.Forms.CheckState.Unchecked
+        shoulders.CheckState = System.Windows.Forms.CheckState.Unchecked
+        face.CheckState = System.Windows.Forms.CheckState.Unchecked
+        widespread.CheckState = System.Windows.Forms.CheckState.Unchecked
+
+        List1.Items.Clear()
+        Picturemain.Visible = False
+        entryname.Text = ""
+        labages.Text = ""
+        Text22.Text = ""
+        patternpointer = 0
+        SetLabelColours()
+    End Sub
+
+    ''' <summary>
+    ''' Shows picture newScrollValue + 1 of the entry's list in gpicturearray, since slot 0 is not
+    ''' used. A position past the last picture, or a picture that cannot be found, leaves the one
+    ''' on show.
+    ''' </summary>
+    Private Sub HScroll1_Change(ByVal newScrollValue As Integer)
+        Dim pictureAddress As String
+
+        If gpicturearray(newScrollValue + 1) = "" Then Exit Sub
+        On Error Resume Next
+        gshowpicture = gpicturearray(newScrollValue + 1)
+        pictureAddress = LoadAPicture(gshowpicture)
+        If pictureAddress <> "" Then
+            Picturemain.Image = Image.FromFile(pictureAddress)
+            Picturemain.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the description of the entry at patternpointer in Text22, with its name and typical
+    ''' age of presentation above it. Nothing happens until an entry is picked.
+    ''' </summary>
+    Private Sub labdetails_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles labdetails.Click
+        If patternpointer <> 0 Then
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            Dim caption As String
+            Dim tempage As String
+            Dim tempdesc As String
+            Text22.Text = ""
+            nl = Chr(13) + Chr(10)
+            SetLabelColours()
+            SetActiveLabelColours()
+            caption = illness(patternpointer)
+            caption = TranslateDescription(caption)
+
+            entryname.Text = caption
+            labages.Text = ""
+            tempage = GetTypicalAgeAtPresentation(patternpointer)
+            If tempage <> "" Then
+                labages.Text = "Typical presentation age " + tempage
+            End If
+            tempdesc = TranslateDescription(illdesc(patternpointer))
+            Text22.Text = FormatForDisplayInTextField(tempdesc)
+
+            Text22.Text = FormatViewSingleSpace(Text22.Text, Chr(9))
+
+            labdetails2.Visible = True
+            labdetails.Visible = False
+            Command3.Focus()
+
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        End If
+    End Sub
+
     Private Sub Picture1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Picture1.Click
         ShowEntry("Chickenpox")
     End Sub
