@@ -224,7 +224,7 @@ Partial Public Class Analysis1
     End Sub
 
 
-    Private Sub SymptomSignAssociationsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SymptomSignAssociationsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SymptomSignAssociationsToolStripMenuItem.Click
         nl = vbNewLine
         Dim msg As String
         If Text1.Text = "" Then
@@ -260,7 +260,7 @@ Partial Public Class Analysis1
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub SignificanceOfProbability100ToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SignificanceOfProbability100ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SignificanceOfProbability100ToolStripMenuItem.Click
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         gwantdoctitle = "Analysis 1 - Significance of Probability 100"

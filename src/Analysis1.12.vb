@@ -360,12 +360,12 @@ Partial Public Class Analysis1
     Private Sub Combo2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Combo2.SelectedIndexChanged
 
     End Sub
-    Private Sub Textabovelist_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Textabovelist_TextChanged(sender As Object, e As EventArgs) Handles Textabovelist.TextChanged
         ' This stores the typed text in the shared value that GetProbEspeciallyApplies searches.
         ganalysis1especially = Textabovelist.Text
 
     End Sub
-    Private Sub PictureBox1_Click_1(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_Click_1(sender As Object, e As EventArgs) Handles PictureBox1.Click
         If ListBox2.Visible = True Then
             ListBox2.Visible = False
         Else

@@ -205,7 +205,7 @@ Partial Public Class Analysis1
 
     End Sub
 
-    Private Sub ListBox2_SelectedIndexChanged_2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBox2_SelectedIndexChanged_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
         ' The first pick replaces the empty text and later picks are appended with commas. The
         ' list is then hidden and focus returns to analyze.
         If Textabovelist.Text = "" Then

@@ -381,7 +381,7 @@ On_Error_1:
 		Loop
 
 	End Sub
-	Private Sub IncludePoisonsDrugReactionsEnvironmentalExposureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub IncludePoisonsDrugReactionsEnvironmentalExposureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncludePoisonsDrugReactionsEnvironmentalExposureToolStripMenuItem.Click
 		' Keeps the menu check mark and gincludetoxicity in step, each click flipping both.
 		If (IncludePoisonsDrugReactionsEnvironmentalExposureToolStripMenuItem.Checked) Then
 			IncludePoisonsDrugReactionsEnvironmentalExposureToolStripMenuItem.Checked = False

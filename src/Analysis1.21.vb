@@ -77,7 +77,7 @@ Partial Public Class Analysis1
 
     End Sub
 
-    Private Sub IgnoreSingleMatchesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IgnoreSingleMatchesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IgnoreSingleMatchesToolStripMenuItem.Click
         If IgnoreSingleMatchesToolStripMenuItem.Checked Then
             IgnoreSingleMatchesToolStripMenuItem.Checked = False
             gignoresimglematches = False
@@ -170,7 +170,7 @@ Partial Public Class Analysis1
         Loop
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         ' Setting Check2 and Check1 below can raise their events, and the flag makes re-entry here
         ' return at once. Unchecking only clears the flag and leaves the other boxes as they are.
         If checkbox = 1 Then Exit Sub
@@ -186,7 +186,7 @@ Partial Public Class Analysis1
         checkbox = 0
     End Sub
 
-    Private Sub TraceOnToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TraceOnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TraceOnToolStripMenuItem.Click
         gtraceillnessname = InputBox("Enter entry (disease) to trace", ggeneraltitle, gtraceillnessname)
         ' The name is trimmed and the running totals are reset, so a new trace starts from zero.
         If gtraceillnessname <> "" Then 'T
@@ -196,11 +196,11 @@ Partial Public Class Analysis1
         End If  'T
     End Sub
 
-    Private Sub TraceOffToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub TraceOffToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TraceOffToolStripMenuItem.Click
         gtraceillnessname = ""
     End Sub
 
-    Private Sub ShowTraceResultsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ShowTraceResultsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowTraceResultsToolStripMenuItem.Click
         Dim loop1 As Integer
         Dim t As String
         Dim value As Boolean = True
@@ -228,7 +228,7 @@ Partial Public Class Analysis1
         Loop
     End Sub
 
-    Private Sub patrealage_TextChanged(sender As Object, e As EventArgs)
+    Private Sub patrealage_TextChanged(sender As Object, e As EventArgs) Handles patrealage.TextChanged
         ' The raw text is stored as typed, with no check that it is a number.
         gpatientage = patrealage.Text
     End Sub
@@ -522,7 +522,7 @@ Jumpoutpat:
         Loop
     End Sub
 
-    Private Sub AllowInquiryClarificationQuestionsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AllowInquiryClarificationQuestionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AllowInquiryClarificationQuestionsToolStripMenuItem.Click
         ' Exactly one branch runs, and each resets checkbox before leaving.
         If checkbox = 1 Then Exit Sub
         checkbox = 1

@@ -279,7 +279,7 @@ Partial Public Class Analysis1
 
     End Sub
 
-    Private Sub PreviewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PreviewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewToolStripMenuItem.Click
         ' Any error jumps to the end, so the preview is not shown and nothing is reported.
         On Error GoTo L0
         Dim timenow As String = CStr(TimeOfDay)
@@ -327,7 +327,7 @@ Partial Public Class Analysis1
 L0:
     End Sub
 
-    Private Sub PrintPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PrintPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         ' Errors are ignored, so the preview is hidden and the form brought to the front even if
         ' printing fails.
         On Error Resume Next
@@ -336,11 +336,11 @@ L0:
         Me.BringToFront()
     End Sub
 
-    Private Sub DismissPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DismissPreviewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DismissPreviewToolStripMenuItem.Click
         RichTextBox1.Visible = False
     End Sub
 
-    Private Sub Analysis1PrintingToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub Analysis1PrintingToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Analysis1PrintingToolStripMenuItem.Click
         gwantdoctitle = "Analysis 1 - Printing"
         gdatabankdatabasename = "helpfile"
         My.Forms.Databank.Show()
@@ -348,7 +348,7 @@ L0:
 
 #End Region
 
-    Private Sub RecentlyReturnedFromToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RecentlyReturnedFromToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecentlyReturnedFromToolStripMenuItem.Click
         If historytextbox.Text = "" Then
             historytextbox.Text = "Recently returned from "
         Else
@@ -367,7 +367,7 @@ L0:
         End If
     End Sub
 
-    Private Sub Analysis1OptionsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub Analysis1OptionsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Analysis1OptionsToolStripMenuItem.Click
         gwantdoctitle = "Analysis 1 - Options"
         Me.Cursor = Cursors.WaitCursor
         gdatabankdatabasename = "helpfile"

@@ -1,7 +1,7 @@
 Partial Public Class Analysis1
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
         Dim i As Integer
         Dim myname As String
         Dim name As String
@@ -62,13 +62,13 @@ Partial Public Class Analysis1
         SavePatientData()
     End Sub
 
-    Private Sub ReloadToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ReloadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReloadToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         LoadPatientData()
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
         Dim i As Integer
         Dim sg As String
         Dim name As String
@@ -99,7 +99,7 @@ Partial Public Class Analysis1
 
     End Sub
 
-    Private Sub HowToSelectSymptomssignsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HowToSelectSymptomssignsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HowToSelectSymptomssignsToolStripMenuItem.Click
         Cursor = Cursors.WaitCursor
         globalsavetemp3 = ""
         globalsavetemp1 = "How to choose symptoms or signs"

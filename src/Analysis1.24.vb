@@ -550,7 +550,7 @@ problem:
         Loop
     End Function
 
-    Private Sub HypertensionhighBloodPressureToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HypertensionhighBloodPressureToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HypertensionhighBloodPressureToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -572,7 +572,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub HyperlipidemiaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HyperlipidemiaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HyperlipidemiaToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -592,7 +592,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub DiabetesbloodGlucoseToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DiabetesbloodGlucoseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiabetesbloodGlucoseToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -612,7 +612,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub GastroesophagealRefluxDiseaseWithoutEsophagitisToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GastroesophagealRefluxDiseaseWithoutEsophagitisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GastroesophagealRefluxDiseaseWithoutEsophagitisToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -637,7 +637,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub BackPainToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BackPainToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackPainToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -657,7 +657,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub AnxietyToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AnxietyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnxietyToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -677,7 +677,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub HypothyroidismToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HypothyroidismToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HypothyroidismToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1
@@ -697,7 +697,7 @@ problem:
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub AnginaOrAtheroscleroticHeartDiseaseToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AnginaOrAtheroscleroticHeartDiseaseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnginaOrAtheroscleroticHeartDiseaseToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
         Dim y As Integer = 0
         Dim x As Integer = 1

@@ -81,7 +81,7 @@ Partial Friend Class BrainAnalysis
 	End Sub
 
 
-	Private Sub BrainAnalysis_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub BrainAnalysis_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
 
 		' Activated fires each time the form gains focus. The setup below runs only while
 		' BrainAnalysisLoaded is False.
@@ -336,7 +336,7 @@ Partial Friend Class BrainAnalysis
 	End Sub
 
 
-	Private Sub BrainAnalysis_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+	Private Sub BrainAnalysis_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 		' The shortcut keys call the menu handlers directly, so F3, F11 and F12 act exactly as
 		' Back, Copy Inquiry and Paste Inquiry.
 		Dim KeyCode As Short = eventArgs.KeyCode
@@ -355,7 +355,7 @@ Partial Friend Class BrainAnalysis
 
 	End Sub
 
-	Private Sub BrainAnalysis_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub BrainAnalysis_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Cursor = Cursors.WaitCursor
 
 		Me.Show()
@@ -363,7 +363,7 @@ Partial Friend Class BrainAnalysis
 
 	End Sub
 
-	Private Sub BrainAnalysis_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub BrainAnalysis_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
 		'change top sizes...otherwise it gets stretched
 
 		ChangeWindowSize()

@@ -550,7 +550,7 @@ Skip1:
         Text1.SelectionStart = Text1.TextLength
         Text1.ScrollToCaret()
     End Sub
-    Sub mntop10_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mntop10_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mntop10.Click
 
         nl = Chr(13) & Chr(10)
         ' The heading and Text1 are both replaced with fixed article text, so anything typed in

@@ -48,7 +48,7 @@ Partial Class Databank
         Picture2.Visible = True
     End Sub
 
-    Private Sub searchtext_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub searchtext_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles searchtext.TextChanged
 
 
         Dim ghit As Integer
@@ -407,7 +407,7 @@ Partial Class Databank
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Cursor = Cursors.WaitCursor
         BuildList1()
         Me.Cursor = Cursors.Default
@@ -421,7 +421,7 @@ Partial Class Databank
 
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -557,7 +557,7 @@ Partial Class Databank
         Loop
     End Sub
 
-    Private Sub SearchEntriesForMentionOfDiseaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SearchEntriesForMentionOfDiseaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchEntriesForMentionOfDiseaseToolStripMenuItem.Click
         List1.Items.Clear()
         Dim i As Integer
         Dim stext As String
@@ -587,7 +587,7 @@ Partial Class Databank
         End If
     End Sub
 
-    Private Sub ClearFieldsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ClearFieldsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearFieldsToolStripMenuItem.Click
         gcurrentrecord = 0
         ClearFields()
         Picture2.Visible = False

@@ -1,7 +1,7 @@
 Partial Class Databank
     Inherits System.Windows.Forms.Form
 
-    Private Sub AddTheEntryToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AddTheEntryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddTheEntryToolStripMenuItem.Click
         If Text3.Text = "" Then
             MsgBox("Missing entry name")
             Exit Sub
@@ -154,7 +154,7 @@ Partial Class Databank
 
     End Function
 
-    Private Sub FullDisplayViewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FullDisplayViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FullDisplayViewToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
         gdatabankhalfview = False
@@ -164,7 +164,7 @@ Partial Class Databank
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub HalfDisplayViewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub HalfDisplayViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HalfDisplayViewToolStripMenuItem.Click
         RichTextBox1.Visible = False
         gdatabankhalfview = True
         WindowSizeHalf()
@@ -173,7 +173,7 @@ Partial Class Databank
     ''' <summary>
     ''' Lists titles whose field 14 is RADIOLOGY or X-RAY, in any case.
     ''' </summary>
-    Private Sub RadiologyAndXRayImagesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RadiologyAndXRayImagesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RadiologyAndXRayImagesToolStripMenuItem.Click
         Dim j As Short
         Dim haveone As Boolean = False
         Dim typ, t As String
@@ -195,7 +195,7 @@ Partial Class Databank
 
     End Sub
 
-    Private Sub PhotographsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PhotographsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PhotographsToolStripMenuItem.Click
         Dim j As Short
         Dim haveone As Boolean = False
         Dim typ, t As String
@@ -218,7 +218,7 @@ Partial Class Databank
     End Sub
 
 
-    Private Sub FlowChartsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FlowChartsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FlowChartsToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim j As Integer
@@ -247,7 +247,7 @@ Partial Class Databank
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Frame2.Visible = False
         List1.Visible = False
         Button1.Visible = False
@@ -384,7 +384,7 @@ Label989:
 i20:
     End Sub
 
-    Private Sub ImagesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ImagesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImagesToolStripMenuItem.Click
         Dim j As Short
         Dim x As Short
         Dim haveone As Boolean = False
@@ -469,7 +469,7 @@ i20:
     ''' <summary>
     ''' Steps back one picture. The rules are the same as for the forward step, mirrored.
     ''' </summary>
-    Private Sub PictureArrowLeft_Click(sender As Object, e As EventArgs)
+    Private Sub PictureArrowLeft_Click(sender As Object, e As EventArgs) Handles PictureArrowLeft.Click
         If gcurrentpictureptr = 0 Then GoTo i20
 
         If Trim(gimagetable(gcurrentpictureptr - 1)) = "" Then GoTo i20
@@ -525,7 +525,7 @@ i20:
     ''' <summary>
     ''' Same forward step as PictureBox2_Click.
     ''' </summary>
-    Private Sub PictureArrowRight_Click(sender As Object, e As EventArgs)
+    Private Sub PictureArrowRight_Click(sender As Object, e As EventArgs) Handles PictureArrowRight.Click
         If gcurrentpictureptr = 0 Then GoTo i20
 
         If Trim(gimagetable(gcurrentpictureptr + 1)) = "" Then GoTo i20
@@ -581,7 +581,7 @@ i20:
     ''' <summary>
     ''' Returns to half view, hiding the full-page text, before rebuilding the list.
     ''' </summary>
-    Private Sub ListAllToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ListAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListAllToolStripMenuItem.Click
         RichTextBox1.Visible = False
         gdatabankhalfview = True
         WindowSizeHalf()

@@ -113,7 +113,7 @@ L20:
     ''' Finds the record for the chosen list name and shows it. If the name is not found, the fields
     ''' are cleared.
     ''' </summary>
-    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
         Cursor = System.Windows.Forms.Cursors.WaitCursor
         ' The cursor is restored before the early exit so it does not stay as the wait cursor when
         ' nothing is selected.

@@ -428,10 +428,7 @@ Partial Friend Class Databank
         List1.Items.Add("X-ray")
     End Sub
 
-	''' <summary>
-	''' Has no Handles clause, so it runs only when attached to an event by AddHandler.
-	''' </summary>
-	Public Sub mnExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Public Sub mnExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnExit.Click
 		MsgBox("Double click mouse to close the full screen display")
 	End Sub
 	
@@ -448,10 +445,7 @@ Partial Friend Class Databank
         End
     End Sub
 
-    ''' <summary>
-    ''' Has no Handles clause, so it runs only when attached to an event by AddHandler.
-    ''' </summary>
-    Public Sub mnexplain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Public Sub mnexplain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnexplain.Click
 
         Me.Cursor = Cursors.WaitCursor
 

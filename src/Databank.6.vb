@@ -290,19 +290,19 @@ Partial Friend Class Databank
 		List1.Items.Add("Vanillylmandelic acid")
 	End Sub
 
-	Sub mnhelpdrug_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Sub mnhelpdrug_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnhelpdrug.Click
 		DisplayHelpInfor("Drug and Drug Therapies Help")
 	End Sub
 
-	Sub mnhelpmedprocs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Sub mnhelpmedprocs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnhelpmedprocs.Click
 		DisplayHelpInfor("Medical Procedures and Laboratory Tests Help")
 	End Sub
 
-	Sub mnhelprules_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Sub mnhelprules_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnhelprules.Click
 		DisplayHelpInfor("Rules")
 	End Sub
 
-	Sub mnhelpsellist_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Sub mnhelpsellist_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnhelpsellist.Click
 		DisplayHelpInfor("Selection List")
 	End Sub
 End Class

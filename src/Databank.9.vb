@@ -292,10 +292,8 @@ Partial Friend Class Databank
 	End Sub
 	
 	
-	Public Sub mnOverview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Public Sub mnOverview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnOverview.Click
 		
-		' This handler has no Handles clause, so it runs only if it is attached with AddHandler or
-		' called directly.
 		DisplayHelpInfor("Databank")
 		
 	End Sub

@@ -364,7 +364,7 @@ Partial Public Class DiseaseEntry
     ''' <summary>
     ''' Finds the selected name among the translated illness names and loads that record.
     ''' </summary>
-    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
         Dim k As Short
         Dim matchfound As Boolean
 

@@ -95,7 +95,7 @@ Partial Public Class DiseaseEntry
         Text4.Height = Frame9.Height - 40
 
     End Sub
-    Private Sub labarticles_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labarticles_Click(eventSender As Object, eventArgs As EventArgs) Handles labarticles.Click
         ' Nothing is selected only when there is no current slot, no new entry and no pattern
         ' pointer; any one of them lets the field be shown.
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
@@ -119,7 +119,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labcauses_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labcauses_Click(eventSender As Object, eventArgs As EventArgs) Handles labcauses.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -143,7 +143,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labdescription_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labdescription_Click(eventSender As Object, eventArgs As EventArgs) Handles labdescription.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -166,7 +166,7 @@ Partial Public Class DiseaseEntry
         End If
 
     End Sub
-    Private Sub labdiagnosis_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labdiagnosis_Click(eventSender As Object, eventArgs As EventArgs) Handles labdiagnosis.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -186,7 +186,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labdifferential_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labdifferential_Click(eventSender As Object, eventArgs As EventArgs) Handles labdifferential.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -207,7 +207,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labdrugs_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labdrugs_Click(eventSender As Object, eventArgs As EventArgs) Handles labdrugs.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -227,7 +227,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labincidence_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labincidence_Click(eventSender As Object, eventArgs As EventArgs) Handles labincidence.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -247,7 +247,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub lablegal_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub lablegal_Click(eventSender As Object, eventArgs As EventArgs) Handles lablegal.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -267,7 +267,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labpattern_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labpattern_Click(eventSender As Object, eventArgs As EventArgs) Handles labpattern.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -291,7 +291,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labsynonyms_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labsynonyms_Click(eventSender As Object, eventArgs As EventArgs) Handles labsynonyms.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -312,7 +312,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labtreatment_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labtreatment_Click(eventSender As Object, eventArgs As EventArgs) Handles labtreatment.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -333,7 +333,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
 
     End Sub
-    Private Sub labtypical_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub labtypical_Click(eventSender As Object, eventArgs As EventArgs) Handles labtypical.Click
         If gmaintmaincurptr = 0 And gmaintnewentry = False And patternpointer = 0 Then
             gmessageboxshown = True
             MsgBox("No entry has been selected", 0)
@@ -368,7 +368,7 @@ Partial Public Class DiseaseEntry
         checkbox = 0
 
     End Sub
-    Private Sub likelymale_CheckStateChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub likelymale_CheckStateChanged(eventSender As Object, eventArgs As EventArgs) Handles likelymale.CheckStateChanged
         If checkbox = 1 Then Exit Sub
         checkbox = 1
         If likelymale.CheckState = 1 Then
@@ -397,7 +397,7 @@ Partial Public Class DiseaseEntry
     End Sub
     Private Sub insiduousonset_CheckedChanged(sender As Object, e As EventArgs)
     End Sub
-    Private Sub List3_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub List3_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs) Handles List3.SelectedIndexChanged
         Dim x As Short
         Dim flag As Boolean
         Me.Cursor = Cursors.WaitCursor

@@ -8,7 +8,7 @@ Partial Public Class DiseaseEntry
     ''' only when their text is non-empty, in this order: presentations, description, diagnosis,
     ''' treatment, causes, risk factors, articles.
     ''' </summary>
-    Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
         ' A pointer of 0 means no entry is loaded.
         If gmaintmaincurptr = 0 Then 'ensure entry corresponding to record is present for searching
             gmessageboxshown = True
@@ -385,7 +385,7 @@ Partial Public Class DiseaseEntry
     ''' Copies Text1 into the global that matches gmaintmainfieldname and records an undo step.
     ''' Nothing happens while checkbox is 1.
     ''' </summary>
-    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.TextChanged
 
         If checkbox = 1 Then Exit Sub
         Dim undonumber, netlen As Integer
@@ -449,7 +449,7 @@ Partial Public Class DiseaseEntry
             gundo(undonumber) = Text1.Text
         End If
     End Sub
-    Private Sub Text1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Text1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text1.DoubleClick
 
         If (Text1.Text = "") And (entryname.Text <> "") Then
             Text1.Text = UCase(entryname.Text)
@@ -465,7 +465,7 @@ Partial Public Class DiseaseEntry
     Private Sub Picture1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command8.Click
         Dim error1 As Short
         Dim templine2, msg As String
         ' Any load error sets error1 and execution resumes at the next line, so a failed FromFile
@@ -530,7 +530,7 @@ L0:
         End If
         Text1.ScrollToCaret()
     End Sub
-    Private Sub List2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub List2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List2.SelectedIndexChanged
         'UPGRADE_WARNING: Couldn't resolve default property of object List2.SelectedItem. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         gselectedsymptom = CStr(List2.SelectedItem)
     End Sub
@@ -541,7 +541,7 @@ L0:
     ''' Adds the chosen symptom to Text1 as a comma-separated item. It reads from List2 when visible
     ''' and otherwise from List4.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim temp As String
         gaddtodisplayname = "display" 'reposition to top

@@ -10,7 +10,7 @@ Partial Public Class DiseaseEntry
     ''' List4. An empty selection adds nothing, and items are comma-joined, e.g. "fever" then
     ''' "cough" gives "fever,cough".
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         gaddtodisplayname = "acute"
         Dim temp As String = ""
         If List2.Visible = True Then
@@ -43,7 +43,7 @@ Partial Public Class DiseaseEntry
     End Sub
 
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         gaddtodisplayname = "advanced"
         Dim temp As String = ""
         If List2.Visible = True Then
@@ -81,7 +81,7 @@ Partial Public Class DiseaseEntry
     ''' <summary>
     ''' Searching starts at three characters, so shorter input keeps the previous results.
     ''' </summary>
-    Private Sub searchtext_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub searchtext_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles searchtext.TextChanged
         If Len(searchtext.Text) >= 3 Then
             Call Button5_Click(Button5, New System.EventArgs())
         End If
@@ -184,7 +184,7 @@ Partial Public Class DiseaseEntry
     ''' match. "chest pain" becomes "chest" and "pain". Only the visible list decides which array is
     ''' searched.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim listptr, tmpincr As Short
         Dim finalfind, fielddesc, tempsearch, tempsearch2 As String
         Me.Cursor = Cursors.WaitCursor
@@ -386,7 +386,7 @@ Partial Public Class DiseaseEntry
     ''' With empty text only the prefix is set and the caret is not moved. Otherwise the prefix is
     ''' inserted at the caret and the caret goes to the end of the text.
     ''' </summary>
-    Private Sub AdvisoryMessageF7ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AdvisoryMessageF7ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdvisoryMessageF7ToolStripMenuItem.Click
         Dim temp2 As String
         Dim i As Int32
 
@@ -482,7 +482,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Command5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command5.Click
         Me.Cursor = Cursors.WaitCursor
 
         Dim OpenFileDialog As New System.Windows.Forms.OpenFileDialog()
@@ -508,11 +508,11 @@ Partial Public Class DiseaseEntry
     ''' <summary>
     ''' Keeps the global in step with every edit.
     ''' </summary>
-    Private Sub conclusivesymps_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub conclusivesymps_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conclusivesymps.TextChanged
         gconclusivesymps = conclusivesymps.Text
     End Sub
 
-    Private Sub conclusivesymps2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub conclusivesymps2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conclusivesymps2.TextChanged
         gconclusivesymps2 = conclusivesymps2.Text
     End Sub
 
@@ -541,7 +541,7 @@ Partial Public Class DiseaseEntry
 
     Private Sub Text4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.Cursor = Cursors.WaitCursor
         Button8.Visible = True
         Button6.Visible = False
@@ -554,7 +554,7 @@ Partial Public Class DiseaseEntry
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Me.Cursor = Cursors.WaitCursor
         Button8.Visible = False
         Button6.Visible = True
@@ -586,7 +586,7 @@ Partial Public Class DiseaseEntry
     ''' Rebuilds the category dropdown on every click, even when the click hides it. The dropdown
     ''' sits under the field, right-aligned to it.
     ''' </summary>
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim ddd As Integer
         gcurrentfocusedkeyword = "category"
         ListBox1.Top = category.Bottom + 5
@@ -601,7 +601,7 @@ Partial Public Class DiseaseEntry
         Command7.Focus()
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         Dim ddd As Integer
         ' With no typical symptoms the dropdown is neither filled nor toggled.
         If gmainttypical = "" Then Exit Sub
@@ -622,7 +622,7 @@ Partial Public Class DiseaseEntry
     Private Sub requiredor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         ' A second click only hides the list.
         If ListBox2.Visible = True Then ListBox2.Visible = False : Exit Sub
         gcurrentfocusedkeyword = "especially"
@@ -638,7 +638,7 @@ Partial Public Class DiseaseEntry
     Private Sub especiallyrelevant_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
         ' Selections append, comma-separated, only while the list was opened for "especially".
         If gcurrentfocusedkeyword = "especially" Then
             If especiallyrelevant.Text = "" Then
@@ -657,7 +657,7 @@ Partial Public Class DiseaseEntry
     Private Sub hiv_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hiv.CheckedChanged
     End Sub
 
-    Private Sub GotoURLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GotoURLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GotoURLToolStripMenuItem.Click
         If Text4.Text = "" Then
             MsgBox("The URL must be in the comments/referral field. You need to have an active Internet connection.")
         End If

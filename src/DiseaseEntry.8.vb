@@ -1,7 +1,7 @@
 Partial Public Class DiseaseEntry
     Inherits System.Windows.Forms.Form
 
-    Private Sub ListBox1_SelectedIndexChanged_2(sender As Object, e As EventArgs)
+    Private Sub ListBox1_SelectedIndexChanged_2(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
         If gcurrentfocusedkeyword = "category" Then
             If category.Text = "" Then
                 category.Text = ListBox1.SelectedItem

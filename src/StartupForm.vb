@@ -304,7 +304,7 @@ L0:     compname.Text = Environment.MachineName
     Private Sub WebBrowser1_HandleDestroyed(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub WebBrowser1_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs)
+    Private Sub WebBrowser1_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowser1.Navigating
         Dim percentagechecks As Integer
         If My.Computer.Network.IsAvailable = False Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -321,12 +321,12 @@ L0:     compname.Text = Environment.MachineName
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow
         e.Cancel = True
         WebBrowser1.Navigate(gnewurl)
     End Sub
 
-    Private Sub WebBrowser1_ProgressChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs)
+    Private Sub WebBrowser1_ProgressChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs) Handles WebBrowser1.ProgressChanged
         If WebBrowser1.ReadyState < WebBrowserReadyState.Complete And gbrowserstopbutton = True Then WebBrowser1.Stop()
         Try
             ProgressBar1.Maximum = e.MaximumProgress
