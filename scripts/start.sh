@@ -11,6 +11,8 @@ root=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$root/src/EVVINIADoctorNetVersion10.vbproj" -nologo -v q -o "$root/run/bin"
 cd "$root/run"
 mkdir -p "c:/EVVINIADirPro1"
+# The pictures the data names are looked for in the data folder; Installation copies only the data files.
+cp "$root"/data/*.png "$root"/data/*.bmp "c:/EVVINIADirPro1/"
 for src in "c:/Program Files/EVVINIADirNet" "c:/Program Files (x86)/EVVINIADirNet"; do
   mkdir -p "$src" && cp -r "$root/data/." "$src/"
 done

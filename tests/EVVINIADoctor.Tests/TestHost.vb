@@ -1,6 +1,7 @@
 Imports System.Collections.ObjectModel
 Imports System.Reflection
-Imports _EVVINIA_Doctor_Net_Version_1._0.My
+Imports App = _EVVINIA_Doctor_Net_Version_1._0.My
+
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -24,6 +25,13 @@ Friend Module TestHost
         End Get
     End Property
 
+    ''' <summary>The program's default form instances (My.Forms).</summary>
+    Friend ReadOnly Property Forms As App.MyProject.MyForms
+        Get
+            Return App.MyProject.Forms
+        End Get
+    End Property
+
     ''' <summary>A fresh working folder holding a copy of data/ in c:/EVVINIADirPro1.</summary>
     Friend Sub LayWorkFolder()
         WorkFolder = Path.Combine(Path.GetTempPath(), "evvinia-tests-" & Process.GetCurrentProcess().Id)
@@ -38,7 +46,15 @@ Friend Module TestHost
         gusenetdirectory = "\EVVINIADirPro1"
     End Sub
 
-    ''' <summary>What Installation's OK leaves once its checks pass: the trial licence (flag 1).</summary>
+    ''' <summary>Puts back the shipped copy of a data file that a test rewrote.</summary>
+    Friend Sub RestoreDataFile(name As String)
+        File.Copy(Path.Combine(Repo, "data", name), Path.Combine(DataFolder, name), True)
+    End Sub
+
+    ''' <summary>
+    ''' What Installation's OK leaves once its checks pass: the trial licence (flag 1), with the
+    ''' start help messages off.
+    ''' </summary>
     Friend Sub WriteSetupAsInstallationDoes()
         gusaversion = 0
         gemailaddress = "clinic@example.org"
@@ -59,7 +75,7 @@ Friend Module TestHost
 
     ''' <summary>Raises the application's Startup event as the application framework does.</summary>
     Friend Function RunStartSequence() As Boolean
-        Dim app As New MyApplication()
+        Dim app As New App.MyApplication()
         Dim onStartup As MethodInfo = GetType(ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return CBool(onStartup.Invoke(app, {New ApplicationServices.StartupEventArgs(New ReadOnlyCollection(Of String)(New List(Of String)))}))
     End Function

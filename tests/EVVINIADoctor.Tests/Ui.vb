@@ -32,9 +32,14 @@ Friend Module Ui
         Next
     End Sub
 
-    ''' <summary>All the texts a control and its children show.</summary>
+    ''' <summary>All the texts a control and its children show (a MsgBox keeps its own in fields).</summary>
     Friend Function TextOf(c As Control) As String
         Dim s As String = c.Text
+        If c.GetType().Name = "MessageBoxForm" Then
+            For Each fi As FieldInfo In c.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+                If fi.FieldType Is GetType(String) Then s &= "|" & CStr(fi.GetValue(c))
+            Next
+        End If
         For Each child As Control In c.Controls
             s &= "|" & TextOf(child)
         Next
