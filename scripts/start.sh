@@ -24,5 +24,6 @@ export MONO_IOMAP=all
 if [ -n "${DISPLAY:-}" ]; then
   mono bin/EVVINIADoctorNetVersion10.exe
 else
-  xvfb-run -a mono bin/EVVINIADoctorNetVersion10.exe
+  # A window manager activates the windows, as the forms' Activated handlers expect.
+  xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & mono bin/EVVINIADoctorNetVersion10.exe'
 fi

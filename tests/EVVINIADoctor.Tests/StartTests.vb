@@ -48,4 +48,13 @@ Public Class StartTests
         Assert.Equal("http://localhost:8080/index.html", main.TextBox1.Text)
         main.Hide()
     End Sub
+    <Fact>
+    Public Sub EveryFormFindsTheResourcesItsDesignerAsksFor()
+        ' The main window ends the program when it is disposed; the test above makes it.
+        For Each t As Type In GetType(StartupForm).Assembly.GetTypes().Where(Function(x) GetType(Form).IsAssignableFrom(x) AndAlso x IsNot GetType(StartupForm))
+            Using f As Form = CType(Activator.CreateInstance(t), Form)
+                Assert.NotNull(f.Icon)
+            End Using
+        Next
+    End Sub
 End Class
