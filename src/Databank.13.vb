@@ -482,7 +482,7 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
-        Picture2.Image = Image.FromFile(apicturefile)
+        Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
@@ -538,7 +538,7 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
-        Picture2.Image = Image.FromFile(apicturefile)
+        Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True

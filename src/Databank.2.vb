@@ -141,7 +141,7 @@ Partial Friend Class Databank
             ' If this first load succeeds, the handler stays armed for the rest of the procedure,
             ' so any later runtime error in it also jumps to L0 and not to the caller.
             On Error GoTo L0
-            Picture2.Image = Image.FromFile(picturepath)
+            Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(picturepath)))
             PictureBox1.Visible = True
             Picture2.Visible = True
             GoTo L1
@@ -380,8 +380,6 @@ L1:
         If gpatsfield8 <> "" Then tempst = tempst & Chr(1) & "10" & gpatsfield8
         If gpatsfield9 <> "" Then tempst = tempst & Chr(1) & "11" & gpatsfield9
         If Text2.Text <> "" Then tempst = tempst & Chr(1) & "12" & Text2.Text
-        ' The short date holds no comma, which would split the record when the file is read back
-        ' with Input.
         tempst = tempst & Chr(1) & "13" & FormatDateTime(Now, DateFormat.ShortDate)
         If Combo1.Text <> "" Then tempst = tempst & Chr(1) & "14" & Combo1.Text
         If imagepaths.Text <> "" Then tempst = tempst & Chr(1) & "16" & imagepaths.Text
@@ -471,9 +469,10 @@ L1:
         Combo1.Items.Add("help")
         Combo1.Items.Add("symptom/sign")
 
-        ' With no requested document title the chosen database is opened for browsing. Its caption
-        ' is kept in gsavedatankcaption so ShowRecords can append the update date to it.
-        If gwantdoctitle = "" Then
+        ' The chosen database is opened for browsing, the help file only when no document title is
+        ' requested. Its caption is kept in gsavedatankcaption so ShowRecords can append the update
+        ' date to it.
+        If gwantdoctitle = "" Or gdatabankdatabasename <> "helpfile" Then
             gdatabankhalfview = True
             If gdatabankdatabasename = "procedures" Then
                 mnLoadProcedures_Click(mnLoadProcedures, New System.EventArgs())

@@ -189,6 +189,14 @@ Partial Friend Class Databank
 		
 	End Sub
 	
+	Sub mnPaste_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnPaste.Click
+		' As with cut and copy, errors are passed over; the clipboard text replaces the selection.
+		On Error Resume Next
+		
+		Text1.SelectedText = Clipboard.GetText()
+		
+	End Sub
+	
 	Sub mnDate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnDate.Click
 		On Error Resume Next
 		Dim starttext As String

@@ -416,7 +416,7 @@ saveerror:
             x = 1
             Do While Not EOF(58)
                 'read one full record from disk into gbigonedata array (all fields)
-                Input(58, gBigONEdata(x))
+                gBigONEdata(x) = LineInput(58)
 
 
                 ' This branch has no "0" handling: the title is taken straight from field 15. A
@@ -522,6 +522,7 @@ saveerror:
             Dim x As Short
             Dim mystring As String
 
+            If symptomsfileopened = 0 Then ReadSymptomsFile()
             x = 1
             Do While symptomsarray(x) <> ""
                 gBigONEdata(x) = symptomsarray(x)
@@ -545,6 +546,7 @@ saveerror:
             Dim x As Short
             Dim mystring As String
 
+            If ghelprecords(1) = "" Then OpenHelpFile()
             x = 1
             Do While ghelprecords(x) <> ""
                 gBigONEdata(x) = ghelprecords(x)
