@@ -80,6 +80,13 @@ Public Class DatabankTests
         Assert.Equal("abdominal pain or tenderness, nausea, bleeding. Stomach ulcer.", db.Text1.Text)
         Ui.Run(Sub() Ui.Raise(db.header7, "OnClick"))
         Assert.Equal("Warfarin, ibuprofen.", db.Text1.Text)
+        Ui.Run(Sub() db.FullDisplayViewToolStripMenuItem.PerformClick())
+        Assert.True(db.RichTextBox1.Visible)
+        Assert.Contains("Side Effects" & vbLf & vbLf & "abdominal pain", db.RichTextBox1.Text.Replace(vbCr, ""))
+        Ui.Run(Sub() db.mnExit.PerformClick())
+        Assert.Contains("Double click mouse to close the full screen display", Ui.Said.Single())
+        Ui.Run(Sub() db.HalfDisplayViewToolStripMenuItem.PerformClick())
+        Assert.False(db.RichTextBox1.Visible)
         Ui.Run(Sub() db.mnback.PerformClick())
     End Sub
 
