@@ -125,6 +125,8 @@ Public Class ListofDiseases
             End If
 
 999:   Next y
+        ' Text1 is already empty on opening, so setting it above raised no change: list the names now.
+        TextBox1_TextChanged(Text1, New EventArgs())
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles Text1.TextChanged
