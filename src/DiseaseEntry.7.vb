@@ -145,6 +145,8 @@ Partial Public Class DiseaseEntry
                         List3.Items.Clear()
                         result2 = True
                         gsearchedonlist = "diseases"
+                        ' The found diseases are shown in List3, in place of the list on show.
+                        List3.Visible = True : List1.Visible = False : List2.Visible = False : List4.Visible = False
                     End If
                     List3.Items.Add((TranslateDescription(illness(testptr))))
                 End If
@@ -284,6 +286,8 @@ Partial Public Class DiseaseEntry
                         List3.Items.Clear()
                         result2 = True
                         gsearchedonlist = "diseases"
+                        ' The found diseases are shown in List3, in place of the list on show.
+                        List3.Visible = True : List1.Visible = False : List2.Visible = False : List4.Visible = False
                     End If
                     List3.Items.Add((TranslateDescription(illness(testptr))))
                 End If
@@ -328,8 +332,8 @@ Partial Public Class DiseaseEntry
         List1.Items.Add((temp))
         Dim tempptr As Integer
         ' Walks backward from the newest slot. With 25 entries, gd = 26 and the loop lists slots
-        ' 25 down to 16.
-        For tempptr = gd - 1 To gd - 10 Step -1
+        ' 25 down to 16; with fewer than 10 entries it stops at slot 1.
+        For tempptr = gd - 1 To Math.Max(gd - 10, 1) Step -1
             temp = TranslateDescription(illness(tempptr))
             List1.Items.Add((temp))
         Next
