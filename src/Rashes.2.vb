@@ -256,10 +256,13 @@ Partial Friend Class Rashes
 		' restored ones.
 		Command4_Click(Command4, New System.EventArgs())
 		' Each field is looked up by the same two-character key that the save half writes. A box
-		' is ticked only when the returned value is the exact letter written for it: "P", "E" and
+		' is ticked only when the returned value is the exact letter written for it: "C", "P", "E" and
 		' "A" for the patient groups and "Y" for everything else. Any other returned value leaves
 		' the box as it is. Each key here must match its save-side key exactly, or that box will
 		' not come back ticked.
+		If GetFieldFromUserData(guserdata(gcurrentrecord), "09") = "C" Then
+			child.CheckState = System.Windows.Forms.CheckState.Checked
+		End If 
 		If GetFieldFromUserData(guserdata(gcurrentrecord), "11") = "P" Then
 			pregnant.CheckState = System.Windows.Forms.CheckState.Checked
 		End If 

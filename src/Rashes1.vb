@@ -262,13 +262,13 @@ Partial Friend Class Rashes
             gk = gk + 1
         End If
 
-        If hands.CheckState = System.Windows.Forms.CheckState.Checked Then
+        If knee.CheckState = System.Windows.Forms.CheckState.Checked Then
             temparrayinquiry(gk) = "knee"
             gk = gk + 1
         End If
 
 
-        If knee.CheckState = System.Windows.Forms.CheckState.Checked Then
+        If hands.CheckState = System.Windows.Forms.CheckState.Checked Then
             temparrayinquiry(gk) = "hand"
             gk = gk + 1
         End If
