@@ -250,4 +250,154 @@ Partial Friend Class Rashes
     Private Sub rashclearing_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rashclearing.CheckedChanged
 
     End Sub
+    Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
+        ' The slide show starts on the picture on show; there is one only after ShowEntry found it.
+        If Picturemain.Visible Then
+            PictureShow.ShowDialog()
+        End If
+    End Sub
+
+    Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
+        If patternpointer <> 0 Then
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            DiseaseEntry.Show()
+        End If
+    End Sub
+
+    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
+        Dim target As String
+        Dim found As Short
+        ' A line reads "score name", so the name is the text after the first space.
+        target = Trim(CStr(List1.SelectedItem))
+        found = InStr(target, " ")
+        ShowEntry(Mid(target, found + 1, 3200))
+    End Sub
+
+    Private Sub Rashes_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+        ' Full Details and Overview open another form and leave the wait cursor on.
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+    End Sub
+
+    Private Sub Rashes_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If eventArgs.KeyCode = System.Windows.Forms.Keys.F3 Then
+            mnback_Click(mnback, New System.EventArgs())
+        End If
+    End Sub
+
+    Private Sub Rashes_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
+        ChangeWindowSize()
+    End Sub
+
+    Private Sub elderly_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles elderly.CheckStateChanged
+        ' Checking elderly clears the other patient groups. Unchecking it changes nothing.
+        If elderly.CheckState = System.Windows.Forms.CheckState.Checked Then
+            child.CheckState = System.Windows.Forms.CheckState.Unchecked
+            adolescent.CheckState = System.Windows.Forms.CheckState.Unchecked
+            pregnant.CheckState = System.Windows.Forms.CheckState.Unchecked
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Shows the entry's causes in Text22: field 28 and the common causes, joined under a "Causes"
+    ''' heading when both are there.
+    ''' </summary>
+    Private Sub labcauses_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles labcauses.Click
+        If patternpointer <> 0 Then
+            Dim caption3 As String
+            Dim totalcauses As String
+            Dim tempcauses As String
+
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            Text22.Text = ""
+            nl = Chr(13) + Chr(10)
+            SetLabelColours()
+            SetActiveLabelColours()
+            caption3 = TranslateDescription(commoncauses(patternpointer))
+            tempcauses = GetFieldFromMain(elements(patternpointer), "28")
+            totalcauses = ""
+            If tempcauses <> "" Then totalcauses = tempcauses
+            If caption3 <> "" Then
+                If tempcauses = "" Then
+                    totalcauses = caption3
+                Else
+                    totalcauses = totalcauses + Chr(9) + Chr(9) + "Causes" + Chr(9) + Chr(9) + caption3
+                End If
+            End If
+            If totalcauses <> "" Then
+                totalcauses = FormatViewSingleSpace(totalcauses, Chr(9))
+            End If
+            Text22.Text = totalcauses
+            labcauses.Visible = False
+            labcauses2.Visible = True
+            Command3.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        End If
+    End Sub
+
+    Private Sub labdiagnosis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles labdiagnosis.Click
+        If patternpointer <> 0 Then
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            Text22.Text = ""
+            nl = Chr(13) + Chr(10)
+            SetLabelColours()
+            SetActiveLabelColours()
+            gmaintdifferential = TranslateDescription(GetFieldFromMain(elements(patternpointer), "27"))
+            gmaintdifferential = FormatViewSingleSpace(gmaintdifferential, Chr(9))
+            Text22.Text = gmaintdifferential
+            labdiagnosis.Visible = False
+            labdiagnosis2.Visible = True
+            Command3.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        End If
+    End Sub
+
+    Private Sub labincidence_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles labincidence.Click
+        If patternpointer <> 0 Then
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            Text22.Text = ""
+            nl = Chr(13) + Chr(10)
+            SetLabelColours()
+            SetActiveLabelColours()
+            gmaintincdetails = GetFieldFromMain(elements(patternpointer), "34")
+            gmaintincdetails = TranslateDescription(gmaintincdetails)
+            gmaintincdetails = FormatViewSingleSpace(gmaintincdetails, Chr(9))
+            Text22.Text = gmaintincdetails
+            Command3.Focus()
+            labincidence.Visible = False
+            labincidence2.Visible = True
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        End If
+    End Sub
+
+    Private Sub labpattern_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles labpattern.Click
+        If patternpointer <> 0 Then
+            Dim caption2 As String
+
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            Text22.Text = ""
+            SetLabelColours()
+            SetActiveLabelColours()
+            labages.Text = ""
+            caption2 = GetTypicalAgeAtPresentation(patternpointer)
+            If caption2 <> "" Then
+                labages.Text = "Typical presentation age " + caption2
+            End If
+            entryname.Text = TranslateDescription(illness(patternpointer))
+            Text22.Text = PreparePatternDisplay(patternpointer)
+            labpattern2.Visible = True
+            labpattern.Visible = False
+            Command3.Focus()
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+        End If
+    End Sub
+
+    Public Sub mnback_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnback.Click
+        Me.Close()
+    End Sub
+
+    Public Sub mnExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnExit.Click
+        ' End stops the program at once, so the settings are saved first.
+        SaveSetupFile()
+        End
+    End Sub
 End Class
