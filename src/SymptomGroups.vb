@@ -292,13 +292,10 @@ Public Class SymptomGroups
     End Sub
 
     Private Sub List4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List4.SelectedIndexChanged
-        Dim zzz, pp, k As Integer
+        Dim pp, k As Integer
         Dim desc As String
+        ' List4 items are the names alone, with no count in front to cut off.
         desc = Trim(CStr(List4.SelectedItem))
-        zzz = InStr(desc, " ")
-        If zzz > 0 Then
-            desc = Mid(desc, zzz + 1, 3200)
-        End If
         k = 1
         pp = 0
         k = 1
