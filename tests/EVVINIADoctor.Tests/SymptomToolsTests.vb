@@ -11,7 +11,8 @@ Public Class SymptomToolsTests
     ''' <summary>
     ''' The symptom groups and the condition categories come from the Compilation Matrix, which the
     ''' user builds once in Analysis 1 (OK), as the start message asks. Afterwards the Compile file
-    ''' and the flags are put back, so the start still warns of no matrix for other tests.
+    ''' and the flags are put back, so the start still warns of no matrix for other tests. Analysis1
+    ''' is hidden, not closed: under Mono a closed Analysis1 breaks later message boxes.
     ''' </summary>
     Friend Shared Sub BuildCompilationMatrix()
         If condcategory(1) <> "" Then Exit Sub
@@ -20,7 +21,7 @@ Public Class SymptomToolsTests
                    TestHost.Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
                    Ui.Raise(a, "OnActivated")
                    a.Button2.PerformClick()
-                   a.Close()
+                   a.Hide()
                End Sub)
         File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
         gcompileread = False
