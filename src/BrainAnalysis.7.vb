@@ -641,4 +641,16 @@ Partial Friend Class BrainAnalysis
             child.CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
     End Sub
+
+    Private Sub child_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles child.CheckStateChanged
+        If child.CheckState = System.Windows.Forms.CheckState.Checked Then
+            gpatientisachild = True
+        Else
+            gpatientisachild = False
+        End If
+        If child.CheckState = System.Windows.Forms.CheckState.Checked Then
+            gpatientiselderly = False
+            over70.CheckState = System.Windows.Forms.CheckState.Unchecked
+        End If
+    End Sub
 End Class

@@ -118,10 +118,10 @@ Partial Class BrainAnalysis
             If Combo1.Text = "0-2" Then resources = resources + ",baby"
             ' pq stops a second "child" when the child checkbox has already added one.
             If pq = False Then
-                If Combo1.Text = "2-5" Then resources = resources + ",child"
-                If Combo1.Text = "5-10" Then resources = resources + ",child"
+                If Combo1.Text = "3-5" Then resources = resources + ",child"
+                If Combo1.Text = "6-9" Then resources = resources + ",child"
             End If
-            If Combo1.Text = "10-20" Then resources = resources + ",adolescent"
+            If Combo1.Text = "10-19" Then resources = resources + ",adolescent"
 
         End If
         resources = Trim(resources)

@@ -54,10 +54,10 @@ Public Class BrainAnalysisIRC
 
         cursor = Cursors.WaitCursor
         ' Discards the previous run's shortlist before it is rebuilt from index 1.
-        Erase saveitpat
-        Erase saveitprob
-        Erase saveitmatches
-        Erase saveitkeysymp
+        Array.Clear(saveitpat, 0, saveitpat.Length)
+        Array.Clear(saveitprob, 0, saveitprob.Length)
+        Array.Clear(saveitmatches, 0, saveitmatches.Length)
+        Array.Clear(saveitkeysymp, 0, saveitkeysymp.Length)
         nl = vbCrLf
         ' An empty inquiry ends the run before anything is parsed, and the wait cursor set above
         ' is put back first.
@@ -1255,7 +1255,7 @@ popo1:
         Do
             On Error GoTo popo10
             keywords = GetFieldValueBrain(gbrainmindarray(cnt1), "06")
-            If keywords > 0 Then
+            If keywords <> "" Then
                 ky = InStr(keywords, "misdiagnosed as")
                 If ky > 0 Then
                     ' 15 is the length of "misdiagnosed as". The kept text starts after the next

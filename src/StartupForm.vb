@@ -740,7 +740,7 @@ L0:     'Nothing needed
     End Sub
 
     ''' <summary>
-    ''' Both brain analysis menu items reset BrainAnalysisLoaded before showing the same form.
+    ''' Resets BrainAnalysisLoaded before showing the form, so its set-up runs again.
     ''' </summary>
     Private Sub mnBrainAnalysis_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnBrainAnalysis.Click
         Me.Cursor = Cursors.WaitCursor
@@ -922,8 +922,7 @@ L0:         MsgBox("Format of URL not determined or other error")
 
     Private Sub BrainAnalysisUsingOnlyIRCsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrainAnalysisUsingOnlyIRCsToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
-        BrainAnalysisLoaded = False
-        BrainAnalysis.Show()
+        BrainAnalysisIRC.Show()
     End Sub
 
     Private Sub LastActivationCodeDateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastActivationCodeDateToolStripMenuItem.Click

@@ -115,16 +115,14 @@ Partial Class BrainAnalysis
             Exit Sub
         End If
 
-        ' guseuserrules is set to the opposite of the new check state: unchecking sets it True,
-        ' checking sets it False.
         If UseRulesToolStripMenuItem.Checked = True Then
-            guseuserrules = True
+            guseuserrules = False
             UseRulesToolStripMenuItem.Checked = False
             Exit Sub
         End If
 
         UseRulesToolStripMenuItem.Checked = True
-        guseuserrules = False
+        guseuserrules = True
     End Sub
 
     Private Sub AskQuestionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AskQuestionsToolStripMenuItem.Click
