@@ -25,14 +25,22 @@ Public Class BrainTests
         Next
     End Function
 
-    ''' <summary>Analysis Choices > Analysis 1: builds the compilation matrix as the start message asks.</summary>
+    ''' <summary>
+    ''' Analysis Choices > Analysis 1: builds the compilation matrix as the start message asks (the
+    ''' matrix stays in memory; the Compile file and flag are put back as the start left them).
+    ''' </summary>
     Private Shared Function OpenAnalysis1() As Analysis1
         Dim a1 As Analysis1 = TestHost.Forms.Analysis1
+        Dim compiled As Boolean = gcompileread
         Ui.Run(Sub()
                    TestHost.Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
                    Ui.Raise(a1, "OnActivated")
-                   If Not gcompileread Then a1.Button2.PerformClick()
+                   If CombinedSymptoms(1) = "" Then a1.Button2.PerformClick()
                End Sub)
+        If Not compiled Then
+            gcompileread = False
+            File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
+        End If
         Return a1
     End Function
 
@@ -55,7 +63,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainAnalysisOpensWithItsSelectionListsFilled()
-        OpenAnalysis1().Hide()
+        OpenAnalysis1().Close()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
             Assert.Equal({"0-2", "3-5", "6-9", "10-19", "20-29", "30-39", "40-49", "50-59", "60-69", "70-79", "80-89", "90-120"}, ba.Combo1.Items.Cast(Of String)())
@@ -527,7 +535,7 @@ Public Class BrainTests
             Assert.True(view.IsDisposed)
         Finally
             If Not view.IsDisposed Then view.Close()
-            a1.Hide()
+            a1.Close()
         End Try
     End Sub
 End Class
