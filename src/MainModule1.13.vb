@@ -356,7 +356,7 @@ Partial Module MainModule1
                         If CStr(Val(globalsavetemp23)) < xy Then
                             tempposition = InStr(10, UCase(temporarytext), "&THEN ")
                             If tempposition > 0 Then
-                                temporarytext = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
+                                lookforalternative = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
                                 alpha2 = UCase(temporarytext)
                                 savesearchtextflag = 1
                             End If
@@ -386,7 +386,7 @@ Partial Module MainModule1
                         If CStr(Val(globalsavetemp23)) > xy Then
                             tempposition = InStr(10, UCase(temporarytext), "&THEN ")
                             If tempposition > 0 Then
-                                temporarytext = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
+                                lookforalternative = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
                                 alpha2 = UCase(temporarytext)
                                 savesearchtextflag = 1
                             End If
@@ -407,7 +407,7 @@ Partial Module MainModule1
                         tempposition = InStr(10, UCase(temporarytext), "&THEN ")
                     End If
                     If tempposition > 0 Then
-                        temporarytext = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
+                        lookforalternative = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
                         alpha2 = UCase(temporarytext)
                         savesearchtextflag = 1
                     End If
@@ -501,11 +501,11 @@ Partial Module MainModule1
                 End If
                 '
                 If displaytext = 1 AndAlso Left(alpha2, Len("&GOTO ")) = "&GOTO " Then
-                    ' "&GOTO " is 6 characters. The last two characters are dropped, which
-                    ' removes the ";;" added when this runs as an &THEN tail.
+                    ' "&GOTO " is 6 characters. The ";;" added when this runs as an &THEN tail is
+                    ' dropped.
                     initialwordstring = Mid(alpha2, 7, 1000)
                     initialwordstring = Trim(initialwordstring)
-                    initialwordstring = Mid(initialwordstring, 1, Len(initialwordstring) - 2)
+                    If Right(initialwordstring, 2) = ";;" Then initialwordstring = Mid(initialwordstring, 1, Len(initialwordstring) - 2)
 
                     lookfor = initialwordstring
                     displaytext = 0
@@ -519,7 +519,7 @@ Partial Module MainModule1
                         tempposition = InStr(10, UCase(temporarytext), "&THEN ")
                     End If
                     If tempposition > 0 Then
-                        temporarytext = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
+                        lookforalternative = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
                         alpha2 = UCase(temporarytext)
                         savesearchtextflag = 1
                     End If
@@ -534,8 +534,8 @@ Partial Module MainModule1
                         ' Searching from 13 skips the "&IFREPLYNOT[" prefix.
                         tempposition = InStr(13, UCase(temporarytext), "&THEN ")
                         If tempposition > 0 Then
-                            temporarytext = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
-                            alpha2 = UCase(temporarytext)
+                            lookforalternative = Trim(Mid(temporarytext, tempposition + 5, 10000)) + ";;"
+                            alpha2 = UCase(lookforalternative)
                             savesearchtextflag = 1
                             ' An &GOTO tail is resolved here, and the flag is cleared so the
                             ' tail is not run again. The label search starts with the next
@@ -576,7 +576,7 @@ Partial Module MainModule1
 
                 If displaytext = 1 AndAlso Left(alpha2, Len("&CLEARVARIABLES")) = "&CLEARVARIABLES" Then
                     System.Array.Clear(g5GLMemory1, 0, g5GLMemory1.Length)
-                    System.Array.Clear(g5GLMemory1, 0, g5GLMemory1.Length)
+                    System.Array.Clear(g5GLMemory2, 0, g5GLMemory2.Length)
                     displaytext = 0
                 End If
 
@@ -621,7 +621,7 @@ Partial Module MainModule1
                                     If tempposition > 0 Then
                                         textitemHold = Mid(alpha2, tempposition + 5, 32000)
                                         tempposition = InStr(textitemHold, ";;")
-                                        If tempposition > 0 Then textitemHold = Mid(textitemHold, 1, Len(textitemHold) - 1)
+                                        If tempposition > 0 Then textitemHold = Mid(textitemHold, 1, tempposition - 1)
                                         lookfor = textitemHold
                                     End If
                                 End If
