@@ -329,7 +329,12 @@ trap1:
             gmessageboxshown = False
         End If
         If patternpointer <> 0 Then
+            ' DiseaseEntry fills gbigone with condition names, so the conversations held there are
+            ' put back; disposing it lets the next &SHOWDISORDER fill it anew.
+            Dim keepgbigone() As String = gbigone.Clone()
             DiseaseEntry.ShowDialog()
+            DiseaseEntry.Dispose()
+            gbigone = keepgbigone
         End If
 
     End Function

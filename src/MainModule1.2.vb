@@ -150,8 +150,8 @@ Partial Module MainModule1
     Public TestNames(3001) As String
     Public TestNamesptr(3001) As Short
     Public gpicturearray(51) As String
-    Public g5GLMemory1(100) As String
-    Public g5GLMemory2(100) As String
+    Public g5GLMemory1(500) As String
+    Public g5GLMemory2(500) As String
     Public temparrayinquiry(100) As String
     Public temparrayflag(100) As Short
     Public temparraymatched(100) As Short
