@@ -134,7 +134,7 @@ Partial Module MainModule1
                     passnumber = Val(ginputboxvalue)
                 Loop
 
-                globalsavetemp23 = UCase(response)
+                globalsavetemp23 = UCase(ginputboxvalue)
             End If
             Exit Function
         End If
