@@ -280,12 +280,12 @@ terminate:
         patientdatafile = gdrivetouse & gusenetdirectory & "\PatientData"
         On Error GoTo terminate
         FileOpen(22, patientdatafile, OpenMode.Input)
+        ' Cleared once the file is open, so records a shorter file no longer holds are not kept.
+        Array.Clear(gpatientdata, 0, gpatientdata.Length)
         counter3 = 1
         Do While EOF(22) = False
             temp1 = LineInput(22)
             temp1 = TranslateDescription(temp1)
-            ' Entries are not cleared first, so slots beyond a shorter file keep their earlier
-            ' contents.
             gpatientdata(counter3) = temp1
             counter3 = counter3 + 1
         Loop

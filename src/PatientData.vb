@@ -241,6 +241,10 @@ Partial Friend Class PatientData
         bowelcancer.CheckState = CheckState.Unchecked
         penicilin.CheckState = CheckState.Unchecked
         allergies.CheckState = CheckState.Unchecked
+        work1.Text = ""
+        work2.Text = ""
+        work3.Text = ""
+        work4.Text = ""
         Text2.Text = ""
 
     End Sub
