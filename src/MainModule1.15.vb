@@ -379,7 +379,8 @@ Partial Module MainModule1
         ' Candidate folders are tried in a fixed order: c:\ plus gusenetdirectory, Program Files
         ' (x86), Program Files, then the path as given. The first file that loads wins, and an
         ' empty string means none loaded.
-        mynetloc = "c:\" + gusenetdirectory + "\" + picpath
+        ' Forward slashes, which Windows accepts too, let Mono's image loader find the file.
+        mynetloc = Replace("c:\" + gusenetdirectory + "\" + picpath, "\", "/")
         Image.FromFile(mynetloc)
         If lSuccess = 0 Then LoadAPicture = mynetloc : Exit Function
 
