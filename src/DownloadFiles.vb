@@ -31,8 +31,8 @@ Public Class DownloadFiles
 
         For Each item As Object In CheckedListBox1.CheckedItems
             If item = "Diseases and Conditions" Then
-                filename = strSiteName + "\Meddbahosp"
-                filenameonpc = gdrivetouse + gusenetdirectory + "\Meddbahosp"
+                filename = strSiteName + "/MeddbaHosp"
+                filenameonpc = gdrivetouse + gusenetdirectory + "\MeddbaHosp"
                 TryToDownload(filename, filenameonpc)
                 ListBox1.Items.Add("Diseases and Conditions download: " + greturnfromdownload)
             End If
@@ -43,25 +43,25 @@ Public Class DownloadFiles
                 ListBox1.Items.Add("Documentation and Help download: " + greturnfromdownload)
             End If
             If item = "Symptoms/Signs" Then
-                filename = strSiteName + "\Symptoms"
+                filename = strSiteName + "/Symptoms"
                 filenameonpc = gdrivetouse + gusenetdirectory + "\Symptoms"
                 TryToDownload(filename, filenameonpc)
                 ListBox1.Items.Add("Symptoms download: " + greturnfromdownload)
             End If
             If item = "Drugs" Then
-                filename = strSiteName + "\Drugs"
+                filename = strSiteName + "/Drugs"
                 filenameonpc = gdrivetouse + gusenetdirectory + "\Drugs"
                 TryToDownload(filename, filenameonpc)
                 ListBox1.Items.Add("Drugs download: " + greturnfromdownload)
             End If
             If item = "Procedures" Then
-                filename = strSiteName + "\Procedures"
+                filename = strSiteName + "/Procedures"
                 filenameonpc = gdrivetouse + gusenetdirectory + "\Procedures"
                 TryToDownload(filename, filenameonpc)
                 ListBox1.Items.Add("Procedures download: " + greturnfromdownload)
             End If
             If item = "Brain and Mind" Then
-                filename = strSiteName + "\BrainMindData"
+                filename = strSiteName + "/BrainMindData"
                 filenameonpc = gdrivetouse + gusenetdirectory + "\BrainMindData"
                 TryToDownload(filename, filenameonpc)
                 ListBox1.Items.Add("Brain and Mind download: " + greturnfromdownload)
@@ -117,7 +117,7 @@ Public Class DownloadFiles
         greturnfromdownload = "success"
 
         Try
-            My.Computer.Network.DownloadFile(filename, filenameonpc, "", "", True, 500, True)
+            My.Computer.Network.DownloadFile(filename, filenameonpc, "", "", False, 500, True)
         Catch ex As Exception
             greturnfromdownload = "Failed"
             TryToDownload = True
