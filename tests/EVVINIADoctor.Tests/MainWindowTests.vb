@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The main window (StartupForm): browser buttons, the Project and Help menus, Download
-''' Databases/Files against the stand-in site (scripts/serve.py), and printing to the stand-in PDF
+''' Databases/Files against the stand-in site (python3 -m http.server), and printing to the stand-in PDF
 ''' printer (scripts/printer.sh).
 ''' </summary>
 Public Class MainWindowTests
@@ -188,5 +188,38 @@ Public Class MainWindowTests
         Assert.Contains("Refer http://medsite.example", Ui.Said(0))
         Assert.Contains("Fabrikam Labs, Australia; Version May, 2023", Ui.Said(1))
         Assert.Contains("Last activation code entered on month/year: " & Str(CInt(Now.ToString("MM"))) & "/" & Str(Now.Year), Ui.Said(2))
+    End Sub
+
+    ''' <summary>The text of the PDFs that the stand-in printer (cups-pdf) writes after the given time, waiting up to 30 s for one holding the text.</summary>
+    Private Shared Function PrintedSince(since As Date, wanted As String) As String
+        Dim folders As String() = {Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf"}
+        For tries As Integer = 1 To 60
+            For Each pdf As String In folders.Where(AddressOf Directory.Exists).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf", SearchOption.AllDirectories))
+                If File.GetLastWriteTime(pdf) < since Then Continue For
+                Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text As String = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If text.Contains(wanted) Then Return text
+            Next
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub SendPreviewToPrinterPrintsTheAnalysisToThePdfPrinter()
+        Dim since As Date = Now.AddSeconds(-1)
+        Dim form As Analysis1 = TestHost.Forms.Analysis1
+        Ui.Run(Sub()
+                   main.Analysis1ToolStripMenuItem.PerformClick()
+                   Ui.Raise(form, "OnActivated")
+                   form.Text1.Text = "printed inquiry " & Process.GetCurrentProcess().Id
+                   form.PreviewToolStripMenuItem.PerformClick()
+                   form.PrintPreviewToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim printed As String = PrintedSince(since, "printed inquiry " & Process.GetCurrentProcess().Id)
+        Assert.Contains("EVVINIA-Doctor Analysis 1 " & Date.Today.ToString("dd-MMM-yyyy"), String.Join(" ", printed.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)))
+        Assert.False(form.RichTextBox1.Visible)
+        form.Hide()
     End Sub
 End Class
