@@ -20,8 +20,8 @@ Partial Public Class Analysis1
         If name = "" Then Exit Sub
         code = d1 & "  " & d
         ' A record is a chain of Chr(1)-separated fields, each starting with a two-digit tag: 15
-        ' name, 16 date and time, 05 sex, 21 relevant text, 22 history, 24 Text1, and 31, 33, 34
-        ' flags.
+        ' name, 16 date and time, 05 sex, 04 relevant text, 22 history, 24 Text1, 26 medications,
+        ' and 31, 33, 34 flags: the fields the patient load (List7) and the Patient Database read.
         sg = Chr(1) & "15" & name
         sg = sg & Chr(1) & "16" & code
         ' The name is the first field, so requiring position 1 ties the check to the name field.
@@ -43,10 +43,11 @@ Partial Public Class Analysis1
         ' If both boxes are checked, two 05 fields are written, F then M.
         If Check2.CheckState = CheckState.Checked Then sg = sg & Chr(1) & "05" & "F"
         If Check1.CheckState = CheckState.Checked Then sg = sg & Chr(1) & "05" & "M"
-        If Textabovelist.Text <> "" Then sg = sg & Chr(1) & "21" & "Especially Relevant:" & Textabovelist.Text & "."
+        If Textabovelist.Text <> "" Then sg = sg & Chr(1) & "04" & Textabovelist.Text & "."
         If historytextbox.Text <> "" Then sg = sg & Chr(1) & "22" & historytextbox.Text
         ' Tag 24 is always written, even when Text1 is empty.
         sg = sg & Chr(1) & "24" & Text1.Text
+        If medicationsbox.Text <> "" Then sg = sg & Chr(1) & "26" & medicationsbox.Text
         ' The diabetes and reduced-immunity flags come from a case-insensitive search of the
         ' relevant-text box, not from separate controls.
         If InStr(UCase(Textabovelist.Text), "DIABETES") > 0 Then sg = sg & Chr(1) & "31" & "Y"

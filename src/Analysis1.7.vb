@@ -109,7 +109,7 @@ Partial Public Class Analysis1
         If checkbox = 1 Then Exit Sub
 
         ' "child" ticks Check3 before the "baby" check runs, so text containing both words does
-        ' not set gpatientisbaby.
+        ' not set gpatientisababy.
         yes = InStr(1, Text1.Text, "child")
         If yes > 0 Then
             If Check3.CheckState = 0 Then
@@ -120,7 +120,7 @@ Partial Public Class Analysis1
         yes = InStr(1, Text1.Text, "baby")
         If yes > 0 Then
             If Check3.CheckState = 0 Then
-                gpatientisbaby = True
+                gpatientisababy = True
             End If
         End If
 

@@ -27,6 +27,7 @@ Partial Public Class Analysis1
         Button1_Click(Button1, New System.EventArgs())
 
         Dim count As Integer
+        Dim found As Integer
         count = 1
 
         ' Scans from index 1 and stops at the first empty entry.
@@ -53,6 +54,7 @@ Partial Public Class Analysis1
             ' The loop does not exit on a match, so each later matching record sets the fields
             ' again.
             If i = 1 Then
+                found = count
                 Button3_Click(Button3, New System.EventArgs())
                 patrealage.Text = ""
                 gpatagenum = ""
@@ -203,9 +205,9 @@ Partial Public Class Analysis1
         'smoking:
         Dim z As String
 
-        z = GetFieldValuePatientData(count, "35")
+        z = GetFieldValuePatientData(found, "35")
 
-        If z <> "Y" Then
+        If z = "Y" Then
             If historytextbox.Text = "" Then
                 historytextbox.Text = "smoking"
             Else
@@ -214,9 +216,9 @@ Partial Public Class Analysis1
         End If
 
         '31082019  dialysis:
-        z = GetFieldValuePatientData(count, "32")
+        z = GetFieldValuePatientData(found, "32")
 
-        If z <> "Y" Then
+        If z = "Y" Then
             If historytextbox.Text = "" Then
                 historytextbox.Text = "dialysis"
             Else
@@ -225,9 +227,9 @@ Partial Public Class Analysis1
 
         End If
 
-        z = GetFieldValuePatientData(count, "31")
+        z = GetFieldValuePatientData(found, "31")
 
-        If z <> "Y" Then
+        If z = "Y" Then
             If historytextbox.Text = "" Then
                 historytextbox.Text = "diabetes"
             Else
@@ -237,9 +239,9 @@ Partial Public Class Analysis1
         End If
 
         '100523  allerg:
-        z = GetFieldValuePatientData(count, "47")
+        z = GetFieldValuePatientData(found, "47")
 
-        If z <> "Y" Then
+        If z = "Y" Then
             If historytextbox.Text = "" Then
                 historytextbox.Text = "allerg"
             Else

@@ -116,7 +116,7 @@ allowsymptoms:
         Dim entrypos As Integer
         Dim gk As Short
         '---------------------------------------------------------
-        gpatientoutsidechildbearingage = False
+        gpatientoutsidechildbearingage = gfemaleoutsidechildbearingage
 
         ' With a blank age, age stays 0 and none of the age checks below run. gpatientiselderly
         ' also keeps whatever value it had from before.

@@ -81,7 +81,7 @@ Partial Module MainModule1
 
         ' nowdiabetes is True only when ganalysis1especially contains POSTMENOPAUSE and is False
         ' otherwise.
-        If gfemaleoutsidechildbearingage = True Or gpatientiselderly = True Or gpatientisachild = True Or nowdiabetes = True Then
+        If gpatientoutsidechildbearingage = True Or gpatientiselderly = True Or gpatientisachild = True Or nowdiabetes = True Then
             temp = GetFieldFromMain(elements(patptr), "61")
 
             If temp <> "" Then

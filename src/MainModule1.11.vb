@@ -1,5 +1,4 @@
 Partial Module MainModule1
-    Private gmedicationsis As String
     Private remedy As Boolean
 
     Public Sub IdentifyMostLikelyCategories()
@@ -326,7 +325,7 @@ Partial Module MainModule1
                                 If patientisreview = True Then
                                     b1 = InStr(temp1, "MEDICATION[")
                                     If b1 > 0 Then
-                                        patientisreview = RuleProcessorMedicationsCheck(DecisionLaws(rulecount), gmedicationsis)
+                                        patientisreview = RuleProcessorMedicationsCheck(DecisionLaws(rulecount), medicationsis)
                                     End If
                                     b1 = InStr(temp1, "THEN-INFORM")
                                     If b1 > 0 And patientisreview = True Then

@@ -83,8 +83,8 @@ Partial Module MainModule1
     Public gincludetoxicity As Boolean
 
     ''' <summary>
-    ''' This is a separate field from gfemaleoutsidechildbearingage. Code that sets one must set the
-    ''' other if both are read.
+    ''' Each analysis sets this from gfemaleoutsidechildbearingage (CheckBox1), the age and the
+    ''' patient flags; RejectPattern reads it.
     ''' </summary>
     Public gpatientoutsidechildbearingage As Boolean
 
@@ -360,11 +360,6 @@ Partial Module MainModule1
     Public glastdecisionlaw As Short
 
     Public guseuserrules As Boolean
-    ''' <summary>
-    ''' This is a separate field from gpatientisababy. Each is read only where it is named, so
-    ''' setting one leaves the other False.
-    ''' </summary>
-    Public gpatientisbaby As Boolean
 
     Public gtrialversion As String
 
