@@ -159,7 +159,7 @@ allowsymptoms:
             gpatagenum = patrealage.Text
 
             If gpatientisawoman = True And gpatientisachild = False And gpatientiselderly = False Then
-                gpatientoutsidechildbearingage = True
+                gpatientoutsidechildbearingage = False
             End If
 
             If gpatagenum <> "" And gpatientisawoman = True Then

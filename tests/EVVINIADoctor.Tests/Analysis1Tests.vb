@@ -15,6 +15,12 @@ Public Class Analysis1Tests
                    Ui.Raise(a, "OnActivated")
                    a.Button3.PerformClick()
                    a.Button5.PerformClick()
+                   For Each c As CheckBox In {a.Check1, a.Check2, a.Check3, a.Check4, a.Check5, a.CheckBox1}
+                       c.Checked = False
+                   Next
+                   a.patrealage.Text = ""
+                   a.medicationsbox.Text = ""
+                   a.requiredmatches.Text = "1"
                End Sub)
         Return a
     End Function
@@ -31,6 +37,13 @@ Public Class Analysis1Tests
     Private Shared Function Ranked(a As Analysis1) As String()
         Return Items(a.ListBox1).Select(Function(s) s.Substring(3, s.IndexOf("[") - 3).Trim()).ToArray()
     End Function
+
+    ''' <summary>Answers the program's own message form (MessageBoxOur) and Analysis5, which fill themselves on activation.</summary>
+    Private Shared ReadOnly Read As Action(Of Form) = Sub(f)
+                                                          Ui.Raise(f, "OnActivated")
+                                                          Ui.Said(Ui.Said.Count - 1) = f.Text & "|" & Ui.TextOf(f) & "|" & String.Join("|", f.Controls.OfType(Of ListBox)().SelectMany(Function(l) Items(l)))
+                                                          f.Close()
+                                                      End Sub
 
     Private Shared Sub Click(c As Control, Optional answer As Action(Of Form) = Nothing)
         Ui.Run(Sub() Ui.Raise(c, "OnClick"), answer)
@@ -141,5 +154,242 @@ Public Class Analysis1Tests
             File.Delete(compile)
             gcompileread = wasRead
         End Try
+    End Sub
+
+    Private Shared Function Index(name As String) As Integer
+        Return Enumerable.Range(1, illness.Length - 1).First(Function(i) TranslateDescription(illness(i)) = name)
+    End Function
+
+    <Fact>
+    Public Sub PatientFlagsAgeAndMinimumPChangeTheRanking()
+        Dim a As Analysis1 = Open()
+        Dim uti As Integer = Index("Urinary Tract Infection")
+        Dim kept As String = elements(uti)
+        Const urinary As String = "burning when urinating,frequent urination"
+        ' A pattern that applies only to women of child-bearing age (field 61).
+        elements(uti) = kept & Chr(2) & "61Y"
+        Try
+            a.Check2.Checked = True
+            a.patrealage.Text = "30"
+            Analyse(a, urinary)
+            Assert.Contains("Urinary Tract Infection", Ranked(a))
+            a.patrealage.Text = "70"
+            Analyse(a, urinary)
+            Assert.DoesNotContain("Urinary Tract Infection", Ranked(a))
+            a.Check2.Checked = False
+            a.Check1.Checked = True
+            a.patrealage.Text = "30"
+            Analyse(a, urinary)
+            Assert.DoesNotContain("Urinary Tract Infection", Ranked(a))
+        Finally
+            elements(uti) = kept
+            a.Check1.Checked = False
+        End Try
+        a.patrealage.Text = ""
+        Analyse(a, Inquiry)
+        Dim all As Integer = a.ListBox1.Items.Count
+        a.requiredmatches.Text = "70"
+        Analyse(a, Inquiry)
+        Assert.InRange(a.ListBox1.Items.Count, 1, all - 1)
+        ' "baby" in the inquiry marks the patient a baby for the age rules.
+        gpatientisababy = False
+        a.Text1.Text = "excessive crying,baby"
+        Assert.True(gpatientisababy)
+        gpatientisababy = False
+    End Sub
+
+    Private Shared Function PickPatient(a As Analysis1, name As String) As String
+        Dim item As String = Items(a.List7).First(Function(s) s.StartsWith(name & "    ["))
+        Ui.Run(Sub() a.List7.SelectedItem = item)
+        Return item
+    End Function
+
+    <Fact>
+    Public Sub APatientLoadsFromPatientDataAndSavesReloadsAndDeletesFieldForField()
+        Dim a As Analysis1 = Open()
+        Try
+            PickPatient(a, "Mary Jones")
+            Assert.Equal("rash,itchy skin or irritated skin,temperature or fever", a.Text1.Text)
+            Assert.True(a.Check2.Checked)
+            Assert.Equal("Salbutamol", a.medicationsbox.Text)
+            Assert.Equal(CStr(Today.Year - 1990), a.patrealage.Text)
+            ' Her record has allergies (47) but neither smoking, dialysis nor diabetes.
+            Assert.Equal("asthma" & vbTab & "migraine, allerg", a.historytextbox.Text)
+            PickPatient(a, "John Smith")
+            Assert.Equal("smoking" & vbTab & "high blood pressure" & vbTab & "high cholesterol, smoke", a.historytextbox.Text)
+
+            PickPatient(a, "Mary Jones")
+            a.Textabovelist.Text = "diabetes"
+            Ui.Run(Sub() a.SaveToolStripMenuItem.PerformClick(), DatabankTests.Answer("Ann Test"))
+            Assert.Contains(Ui.Said, Function(s) s.Contains("Added to Patients"))
+            Ui.Run(Sub() a.ReloadToolStripMenuItem.PerformClick())
+            Dim i As Integer = Array.FindIndex(gpatientdata, Function(r) r IsNot Nothing AndAlso r.StartsWith(Chr(1) & "15Ann Test" & Chr(1)))
+            Dim f = Function(id As String) GetFieldValuePatientData(i, id)
+            Assert.Equal({"Ann Test", "F", "diabetes.", "rash,itchy skin or irritated skin,temperature or fever", "Salbutamol", "Y"}, {f("15"), f("05"), f("04"), f("24"), f("26"), f("31")})
+            Assert.Contains("Ann Test", File.ReadAllText(Path.Combine(TestHost.DataFolder, "PatientData")))
+            Ui.Run(Sub() a.Button3.PerformClick())
+            a.medicationsbox.Text = ""
+            PickPatient(a, "Ann Test")
+            Assert.Equal("rash,itchy skin or irritated skin,temperature or fever", a.Text1.Text)
+            Assert.Equal("diabetes", a.Textabovelist.Text)
+            Assert.Equal("Salbutamol", a.medicationsbox.Text)
+            Assert.EndsWith(", diabetes", a.historytextbox.Text)
+
+            Ui.Run(Sub() a.DeleteToolStripMenuItem.PerformClick(), DatabankTests.Answer("Ann Test"))
+            Assert.Contains(Ui.Said, Function(s) s.Contains("Removed"))
+            Ui.Run(Sub() a.ReloadToolStripMenuItem.PerformClick())
+            Assert.DoesNotContain(Items(a.List7), Function(s) s.StartsWith("Ann Test"))
+            Assert.DoesNotContain("Ann Test", File.ReadAllText(Path.Combine(TestHost.DataFolder, "PatientData")))
+        Finally
+            TestHost.RestoreDataFile("PatientData")
+            Array.Clear(gpatientdata, 0, gpatientdata.Length)
+            OpenPatientData()
+            ' Loading a patient leaves the name as the last search text.
+            gsavesearchtext = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExplainShowsTheExplanationInForm13()
+        Dim a As Analysis1 = Open()
+        a.Text22.Text = "wheeze"
+        a.Text22.SelectAll()
+        Ui.Run(Sub() a.Button4.PerformClick())
+        Assert.Contains(Ui.Said, Function(s) s.Contains("A whistling sound made when air passes through narrowed airways."))
+        a.Text22.Text = ""
+        gcurkeyword = ""
+        Ui.Run(Sub() a.Button4.PerformClick())
+        Assert.Contains(Ui.Said, Function(s) s.Contains("First select a symptom from a list"))
+    End Sub
+
+    <Fact>
+    Public Sub CategoryHitsAndTheIRCUniverseViewOpenOnTheResults()
+        Dim a As Analysis1 = Open()
+        ' The categories come from the compilation matrix, built first as the main window asks.
+        Dim wasRead As Boolean = gcompileread
+        Ui.Run(Sub() a.Button2.PerformClick())
+        File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
+        gcompileread = wasRead
+        Analyse(a, Inquiry)
+        Ui.Run(Sub() a.mnCarHits.PerformClick(), Read)
+        Assert.Contains(Ui.Said, Function(s) s.StartsWith("Category Hits View|") AndAlso s.Contains("Infection"))
+        Ui.Run(Sub() a.IRCviewshow.PerformClick())
+        Assert.True(TestHost.Forms.IRCview.Visible)
+        TestHost.Forms.IRCview.Close()
+        Assert.Equal("Influenza", a.text9.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheInquiryCopiesAndPastesAndTheResultsGoToAFileAndThePrinter()
+        Dim a As Analysis1 = Open()
+        Dim kept As String = gsavedinquiry
+        Try
+            a.Check2.Checked = True
+            a.Text1.Text = Inquiry
+            Ui.Run(Sub() Ui.PressKey(a, Keys.F11))
+            Assert.Contains(Ui.Said, Function(s) s.Contains("Current inquiry copied/saved"))
+            Ui.Run(Sub() a.Button3.PerformClick())
+            a.Check2.Checked = False
+            Ui.Run(Sub() Ui.PressKey(a, Keys.F12))
+            Assert.Equal(Inquiry, a.Text1.Text)
+            Assert.True(a.Check2.Checked)
+        Finally
+            gsavedinquiry = kept
+            SaveSetupFile()
+        End Try
+        a.Check2.Checked = False
+        Analyse(a, Inquiry)
+        Dim target As String = Path.Combine(TestHost.WorkFolder, "results")
+        Ui.Run(Sub() a.mnprintit.PerformClick(), DatabankTests.Answer(target))
+        Dim written As String = target & " " & Date.Today.ToString("dd-MMM-yyyy") & ".txt"
+        Assert.Contains(Ui.Said, Function(s) s.Contains("Written to file"))
+        Assert.Contains("Inquiry: " & Inquiry, File.ReadAllLines(written))
+        Assert.Contains(File.ReadAllLines(written), Function(l) l.EndsWith("   Influenza"))
+
+        Ui.Run(Sub() a.PreviewToolStripMenuItem.PerformClick())
+        Assert.True(a.RichTextBox1.Visible)
+        Assert.Contains("Inquiry: " & Inquiry, a.RichTextBox1.Text)
+        Ui.Run(Sub() a.DismissPreviewToolStripMenuItem.PerformClick())
+        Assert.False(a.RichTextBox1.Visible)
+        Ui.Run(Sub() a.PreviewToolStripMenuItem.PerformClick())
+        Ui.Run(Sub() a.PrintPreviewToolStripMenuItem.PerformClick())
+        Assert.False(a.RichTextBox1.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsRulesTraceAndCommonDiagnosisChangeWhatTheAnalysisGives()
+        Dim a As Analysis1 = Open()
+        Const strep As String = "sore throat,temperature or fever"
+        ' IMPROVE[Streptococcal Sore Throat] raises its score while rules are on.
+        Analyse(a, strep)
+        Dim withRule As Double = Val(a.text3.Text)
+        Assert.Equal("Streptococcal Sore Throat", a.text9.Text)
+        Ui.Run(Sub() a.useuserrules.PerformClick())
+        Assert.False(guseuserrules)
+        Analyse(a, strep)
+        Ui.Run(Sub() a.useuserrules.PerformClick())
+        Assert.True(guseuserrules)
+        Assert.True(Val(a.text3.Text) < withRule OrElse a.text9.Text <> "Streptococcal Sore Throat")
+        ' A rule's THEN-INFORM message shows while messages are on.
+        Analyse(a, "temperature or fever,stiff neck", Read)
+        Assert.Contains(Ui.Said, Function(s) s.Contains("Fever with a stiff neck may be meningitis"))
+
+        ' A lone match is dropped with Ignore Single Matches on.
+        Ui.Run(Sub() a.IgnoreSingleMatchesToolStripMenuItem.PerformClick())
+        Analyse(a, "sneezing")
+        Assert.Contains(Ui.Said, Function(s) s.Contains("No information. Possible reasons"))
+        Ui.Run(Sub() a.IgnoreSingleMatchesToolStripMenuItem.PerformClick())
+        Analyse(a, "sneezing")
+        Assert.Equal("Common Cold", a.text9.Text)
+
+        Ui.Run(Sub() a.TraceOnToolStripMenuItem.PerformClick(), DatabankTests.Answer("Influenza"))
+        Analyse(a, Inquiry)
+        Ui.Run(Sub() a.ShowTraceResultsToolStripMenuItem.PerformClick())
+        Ui.Run(Sub() a.TraceOffToolStripMenuItem.PerformClick())
+        Assert.StartsWith("Approximate total is " & a.text3.Text, a.Text22.Text)
+        Assert.Equal("", gtraceillnessname)
+
+        Ui.Run(Sub() a.HypothyroidismToolStripMenuItem.PerformClick())
+        Assert.True(TestHost.Forms.DiseaseEntry.Visible)
+        Assert.Equal(Index("Hypothyroidism"), CInt(patternpointer))
+        TestHost.Forms.DiseaseEntry.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub RulesWithAMedicationClauseUseTheMedicationsPassedIn()
+        Dim slot As Integer = Array.IndexOf(DecisionLaws, "", 1)
+        DecisionLaws(slot) = Chr(1) & "15m" & Chr(1) & "03IF-INQUIRY-CONTAINS[cough] MEDICATION[Aspirin] THEN-INFORM[Aspirin and cough]"
+        Try
+            Ui.Run(Sub() RulesProcessor("cough", "", "", ""), Read)
+            Assert.Contains(Ui.Said, Function(s) s.Contains("Is patient's using Aspirin"))
+            Ui.Run(Sub() RulesProcessor("cough", "Paracetamol", "", ""), Read)
+            Assert.Empty(Ui.Said)
+        Finally
+            DecisionLaws(slot) = ""
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HelpItemsShowTheirTextsAndBackCloses()
+        Dim a As Analysis1 = Open()
+        For Each kv In {({"hcritadult", "Critical Symptoms in Adults"}), ({"hcritchild", "Critical Symptoms in Children"}), ({"hcritelder", "Critical Symptoms in the Elderly"}), ({"critpreg", "Critical Symptoms during Pregnancy"})}
+            Dim item As ToolStripMenuItem = CType(a.GetType().GetField("_" & kv(0), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(a), ToolStripMenuItem)
+            Ui.Run(Sub() item.PerformClick())
+            Dim f13 As Form13 = TestHost.Forms.Form13
+            Assert.Equal(kv(1), f13.Text)
+            Assert.NotEqual("", f13.Text1.Text)
+            f13.Close()
+        Next
+        Ui.Run(Sub() a.hdocs.PerformClick())
+        Dim db As Databank = TestHost.Forms.Databank
+        Ui.Run(Sub() Ui.Raise(db, "OnActivated"))
+        Assert.Equal("Documentation and General Concepts", db.Text3.Text)
+        Ui.Run(Sub() db.mnback.PerformClick())
+        ' Delete Compilation Matrix asks first; No leaves it (Yes ends the program).
+        Ui.Run(Sub() a.mline1.PerformClick(), DatabankTests.Answer("", "No"))
+        Assert.Contains(Ui.Said, Function(s) s.Contains("Confirm delete request?"))
+        Ui.Run(Sub() Ui.PressKey(a, Keys.F3))
+        Assert.False(a.Visible)
+        Assert.False(ganalysis1active)
     End Sub
 End Class
