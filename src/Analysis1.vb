@@ -116,7 +116,7 @@ allowsymptoms:
         Dim entrypos As Integer
         Dim gk As Short
         '---------------------------------------------------------
-        gpatientoutsidechildbearingage = False
+        gpatientoutsidechildbearingage = gfemaleoutsidechildbearingage
 
         ' With a blank age, age stays 0 and none of the age checks below run. gpatientiselderly
         ' also keeps whatever value it had from before.
@@ -159,7 +159,7 @@ allowsymptoms:
             gpatagenum = patrealage.Text
 
             If gpatientisawoman = True And gpatientisachild = False And gpatientiselderly = False Then
-                gpatientoutsidechildbearingage = True
+                gpatientoutsidechildbearingage = False
             End If
 
             If gpatagenum <> "" And gpatientisawoman = True Then
