@@ -37,6 +37,7 @@ Partial Class Analysis1
         Me.text15 = New System.Windows.Forms.Label()
         Me.xyz = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnBack = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnOpen = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnCopyInquiry = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnPasteInquiry = New System.Windows.Forms.ToolStripMenuItem()
         Me.mline1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -617,7 +618,7 @@ Partial Class Analysis1
         '
         'xyz
         '
-        Me.xyz.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnBack, Me.mnCopyInquiry, Me.mnPasteInquiry, Me.mline1, Me.mnClearLisa, Me.mnprintit, Me.PatientRecordsToolStripMenuItem, Me.PrintToolStripMenuItem, Me.TraceToolStripMenuItem, Me.ExitFlag})
+        Me.xyz.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnBack, Me.mnOpen, Me.mnCopyInquiry, Me.mnPasteInquiry, Me.mline1, Me.mnClearLisa, Me.mnprintit, Me.PatientRecordsToolStripMenuItem, Me.PrintToolStripMenuItem, Me.TraceToolStripMenuItem, Me.ExitFlag})
         Me.xyz.Name = "xyz"
         Me.xyz.Size = New System.Drawing.Size(69, 24)
         Me.xyz.Text = "Project"
@@ -627,6 +628,12 @@ Partial Class Analysis1
         Me.mnBack.Name = "mnBack"
         Me.mnBack.Size = New System.Drawing.Size(340, 26)
         Me.mnBack.Text = "<--- back (F3)"
+        '
+        'mnOpen
+        '
+        Me.mnOpen.Name = "mnOpen"
+        Me.mnOpen.Size = New System.Drawing.Size(340, 26)
+        Me.mnOpen.Text = "Open/Save/Save As"
         '
         'mnCopyInquiry
         '

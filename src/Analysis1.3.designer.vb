@@ -28,6 +28,7 @@ Partial Class Analysis1
     Public WithEvents text15 As System.Windows.Forms.Label
     Public WithEvents xyz As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnBack As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnOpen As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnCopyInquiry As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnPasteInquiry As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mline1 As System.Windows.Forms.ToolStripMenuItem

@@ -344,7 +344,7 @@ Partial Class Analysis1
         End If
     End Sub
 	
-	Public Sub mnOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Public Sub mnOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnOpen.Click
 
         ' Each field is Chr(1), a two-digit code and the value. The final Chr(1) closes the last
         ' field.

@@ -392,4 +392,30 @@ Public Class Analysis1Tests
         Assert.False(a.Visible)
         Assert.False(ganalysis1active)
     End Sub
+    <Fact>
+    Public Sub OpenSaveKeepsTheInquiryAndTicksUnderANameAndOpensThemAgain()
+        Dim a As Analysis1 = Open()
+        Dim userdata As String = Path.Combine(TestHost.DataFolder, "UserData")
+        Try
+            a.Text1.Text = "sore throat,cough"
+            a.Check2.Checked = True
+            Ui.Run(Sub() a.mnOpen.PerformClick(), Sub(f)
+                                                    CType(f, OpenSave).Text1.Text = "throat case"
+                                                    CType(f, OpenSave).Command2.PerformClick()
+                                                End Sub)
+            a.Text1.Text = ""
+            a.Check2.Checked = False
+            Ui.Run(Sub() a.mnOpen.PerformClick(), Sub(f)
+                                                    Dim os As OpenSave = CType(f, OpenSave)
+                                                    os.List1.SelectedIndex = os.List1.Items.IndexOf("throat case")
+                                                    os.Command1.PerformClick()
+                                                End Sub)
+            Assert.Equal("sore throat,cough", a.Text1.Text)
+            Assert.True(a.Check2.Checked)
+        Finally
+            a.Text1.Text = ""
+            a.Check2.Checked = False
+            File.Delete(userdata)
+        End Try
+    End Sub
 End Class
