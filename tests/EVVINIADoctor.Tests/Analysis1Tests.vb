@@ -418,4 +418,25 @@ Public Class Analysis1Tests
             File.Delete(userdata)
         End Try
     End Sub
+    <Fact>
+    Public Sub AFlowChartNamedInTheInquiryIsOfferedAndOpensItsDatabankRecord()
+        Dim a As Analysis1 = Open()
+        Dim offered As String() = {}
+        Analyse(a, "chest pain or discomfort", Sub(f)
+                                                   If TypeOf f Is InformForm1 Then
+                                                       Dim inf As InformForm1 = CType(f, InformForm1)
+                                                       offered = Items(inf.List1)
+                                                       inf.List1.SelectedIndex = 0
+                                                       Ui.Raise(inf.List1, "OnClick")
+                                                   Else
+                                                       f.Close()
+                                                   End If
+                                               End Sub)
+        Dim db As Databank = TestHost.Forms.Databank
+        Ui.Run(Sub() Ui.Raise(db, "OnActivated"))
+        Assert.Equal({"Chest Pain"}, offered)
+        Assert.Equal("flow chart - Chest Pain", db.Text3.Text)
+        db.Close()
+        a.Text1.Text = ""
+    End Sub
 End Class

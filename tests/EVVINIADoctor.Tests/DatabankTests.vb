@@ -46,7 +46,7 @@ Public Class DatabankTests
         symptomsfileopened = 0
         Array.Clear(ghelprecords, 0, ghelprecords.Length)
         Dim expected As New Dictionary(Of ToolStripMenuItem, String()) From {
-            {Main.mndatabank, {"DataBank", "Chest Pain Flow Chart", "Skin Structure"}},
+            {Main.mndatabank, {"DataBank", "flow chart - Chest Pain", "Skin Structure"}},
             {Main.mndictionary, {"Dictionary", "Anaemia", "Wheeze"}},
             {Main.mnDBdrugs, {"Drugs and Drug Therapies", "Aspirin", "Trimethoprim"}},
             {Main.mnDBlabs, {"Procedures and Laboratory Tests", "Ferritin", "serum ferritin"}},
@@ -96,9 +96,9 @@ Public Class DatabankTests
         Ui.Run(Sub() db.mnSearchText.PerformClick(), Answer("right lower lobe"))
         Assert.Equal({"Chest X-ray: Pneumonia"}, Listed(db))
         Ui.Run(Sub() db.mnsearchor.PerformClick(), Answer("fever, child"))
-        Assert.Equal({"Fever in Children Flow Chart"}, Listed(db))
+        Assert.Equal({"flow chart - Fever in Children"}, Listed(db))
         Ui.Run(Sub() db.mnSearchKeys.PerformClick(), Answer("chart, flow"))
-        Assert.Equal({"Chest Pain Flow Chart", "Fever in Children Flow Chart"}, Listed(db))
+        Assert.Equal({"flow chart - Chest Pain", "flow chart - Fever in Children"}, Listed(db))
         Ui.Run(Sub() db.searchtext.Text = "skin")
         Assert.Equal({"Skin Structure"}, Listed(db))
         Ui.Run(Sub() db.Button1.PerformClick())
@@ -110,7 +110,7 @@ Public Class DatabankTests
         Ui.Run(Sub() db.RadiologyAndXRayImagesToolStripMenuItem.PerformClick())
         Assert.Equal({"Chest X-ray: Pneumonia"}, Listed(db))
         Ui.Run(Sub() db.FlowChartsToolStripMenuItem.PerformClick())
-        Assert.Equal({"Chest Pain Flow Chart", "Fever in Children Flow Chart"}, Listed(db))
+        Assert.Equal({"flow chart - Chest Pain", "flow chart - Fever in Children"}, Listed(db))
         ' No record holds the word "image", so the list stays as it was.
         Ui.Run(Sub() db.ImagesToolStripMenuItem.PerformClick())
         Assert.Equal(2, db.List1.Items.Count)
