@@ -28,6 +28,8 @@ Public Class BrainTests
     ''' <summary>
     ''' Analysis Choices > Analysis 1: builds the compilation matrix as the start message asks (the
     ''' matrix stays in memory; the Compile file and flag are put back as the start left them).
+    ''' Hide it after, never close it: closing disposes its WebBrowser, and with no engine Mono's
+    ''' WebBrowsers (the main window's too) then throw on Navigate and Refresh.
     ''' </summary>
     Private Shared Function OpenAnalysis1() As Analysis1
         Dim a1 As Analysis1 = TestHost.Forms.Analysis1
@@ -63,7 +65,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainAnalysisOpensWithItsSelectionListsFilled()
-        OpenAnalysis1().Close()
+        OpenAnalysis1().Hide()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
             Assert.Equal({"0-2", "3-5", "6-9", "10-19", "20-29", "30-39", "40-49", "50-59", "60-69", "70-79", "80-89", "90-120"}, ba.Combo1.Items.Cast(Of String)())
@@ -84,6 +86,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub AnInquiryIsBuiltFromTheListsTheSearchAndAPatient()
+        OpenAnalysis1().Hide()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
             Ui.Run(Sub()
@@ -92,7 +95,10 @@ Public Class BrainTests
                    End Sub)
             Dim first As String = CStr(ba.List5.Items(0))
             Assert.StartsWith(ImproveFormat(first), ba.inquiry.Text)
-            Assert.All(Items(ba.List7), Sub(s) Assert.Contains("headache", s.ToLower()))
+            ' The relationship list (the matrix's symptoms) is searched into List1.
+            Assert.True(ba.List1.Visible)
+            Assert.NotEmpty(Items(ba.List1))
+            Assert.All(Items(ba.List1), Sub(s) Assert.Contains("headache", s.ToLower()))
             Ui.Run(Sub()
                        ba.List13.SelectedIndex = 2
                    End Sub)
@@ -310,6 +316,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainAnalysisIRCOpensFromAnalysisChoicesAndAnalyzes()
+        OpenAnalysis1().Hide()
         Dim irc As BrainAnalysisIRC = TestHost.Forms.BrainAnalysisIRC
         Ui.Run(Sub()
                    TestHost.Forms.StartupForm.BrainAnalysisUsingOnlyIRCsToolStripMenuItem.PerformClick()
@@ -383,6 +390,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainShowsEntriesFieldsImagesAndAddsFromTheSelectionLists()
+        OpenAnalysis1().Hide()
         Dim br As Brain = OpenBrain()
         Try
             Assert.Equal(10, br.List1.Items.Count)
@@ -535,7 +543,7 @@ Public Class BrainTests
             Assert.True(view.IsDisposed)
         Finally
             If Not view.IsDisposed Then view.Close()
-            a1.Close()
+            a1.Hide()
         End Try
     End Sub
 End Class

@@ -42,6 +42,10 @@ Friend Module TestHost
             File.Copy(f, Path.Combine(DataFolder, Path.GetFileName(f)))
         Next
         Environment.CurrentDirectory = WorkFolder
+        ' Mono's file dialogs open in the folder they last used, kept in ~/.mono/mwf_config by every
+        ' run on this machine; a folder since deleted leaves them on a virtual Desktop that refuses
+        ' a typed full path. Start them in the data folder, as "c:\" would be on Windows.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, {"FileDialog", "LastFolder", DataFolder})
         gdrivetouse = "c:"
         gusenetdirectory = "\EVVINIADirPro1"
     End Sub
@@ -82,10 +86,28 @@ Friend Module TestHost
 
     ''' <summary>Installs and starts the program once for the whole test run.</summary>
     Friend Sub Start()
-        If started Then Exit Sub
+        If started Then
+            Tidy()
+            Exit Sub
+        End If
         started = True
         LayWorkFolder()
         WriteSetupAsInstallationDoes()
         If Not RunStartSequence() Then Throw New InvalidOperationException("start sequence cancelled")
+    End Sub
+
+    ''' <summary>
+    ''' Each test starts where a user stands after the start, whatever ran before: the windows an
+    ''' earlier test left open are hidden, and the globals that a window closed without its Back
+    ''' (or a condition opened from another screen) leaves behind are cleared.
+    ''' </summary>
+    Private Sub Tidy()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Visible Then f.Hide()
+        Next
+        gmaintenancemode = False
+        patternpointer = 0
+        gentrytobrowserfromdisease = False
+        gmaintmainfieldname = ""
     End Sub
 End Module
