@@ -185,8 +185,10 @@ Public Class ConversationsTests
         Assert.Contains("There is a conversation titled 'Chest Pain - Evaluation Algorithm'. Do you wish to invoke conversation?", seen(0))
         Assert.Equal("Form18|This algorithm helps decide how urgent chest pain is. If the person is unconscious or not breathing call emergency services now.", seen(1))
         Assert.Equal("Form7|When does the pain come on?", seen(5))
-        Assert.StartsWith("Form18|See a doctor today", seen.Last())
-        Assert.Equal(7, seen.Count)
+        Assert.StartsWith("Form18|See a doctor today", seen(6))
+        ' The analysis then goes on to offer the chest pain flow chart.
+        Assert.StartsWith("InformForm1|", seen.Last())
+        Assert.Equal(8, seen.Count)
     End Sub
 
     ''' <summary>
