@@ -25,27 +25,6 @@ Public Class BrainTests
         Next
     End Function
 
-    ''' <summary>
-    ''' Analysis Choices > Analysis 1: builds the compilation matrix as the start message asks (the
-    ''' matrix stays in memory; the Compile file and flag are put back as the start left them).
-    ''' Hide it after, never close it: closing disposes its WebBrowser, and with no engine Mono's
-    ''' WebBrowsers (the main window's too) then throw on Navigate and Refresh.
-    ''' </summary>
-    Private Shared Function OpenAnalysis1() As Analysis1
-        Dim a1 As Analysis1 = TestHost.Forms.Analysis1
-        Dim compiled As Boolean = gcompileread
-        Ui.Run(Sub()
-                   TestHost.Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
-                   Ui.Raise(a1, "OnActivated")
-                   If CombinedSymptoms(1) = "" Then a1.Button2.PerformClick()
-               End Sub)
-        If Not compiled Then
-            gcompileread = False
-            File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
-        End If
-        Return a1
-    End Function
-
     ''' <summary>Databases > Brain/Mental Concerns > Analysis, as the window manager activates it.</summary>
     Private Shared Function OpenBrainAnalysis() As BrainAnalysis
         Dim ba As BrainAnalysis = Nothing
@@ -65,7 +44,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainAnalysisOpensWithItsSelectionListsFilled()
-        OpenAnalysis1().Hide()
+        TestHost.BuildCompilationMatrix()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
             Assert.Equal({"0-2", "3-5", "6-9", "10-19", "20-29", "30-39", "40-49", "50-59", "60-69", "70-79", "80-89", "90-120"}, ba.Combo1.Items.Cast(Of String)())
@@ -86,7 +65,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub AnInquiryIsBuiltFromTheListsTheSearchAndAPatient()
-        OpenAnalysis1().Hide()
+        TestHost.BuildCompilationMatrix()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
             Ui.Run(Sub()
@@ -112,6 +91,7 @@ Public Class BrainTests
             ba.Close()
         End Try
     End Sub
+
     <Fact>
     Public Sub AnalyzeRanksEntriesAreasNeurotransmittersAndIrcsAndShowsAResultsDetails()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
@@ -229,6 +209,7 @@ Public Class BrainTests
             ba.Close()
         End Try
     End Sub
+
     <Fact>
     Public Sub ClearSaveOpenWorksheetFilePreviewOptionsAndBackWork()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
@@ -316,7 +297,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainAnalysisIRCOpensFromAnalysisChoicesAndAnalyzes()
-        OpenAnalysis1().Hide()
+        TestHost.BuildCompilationMatrix()
         Dim irc As BrainAnalysisIRC = TestHost.Forms.BrainAnalysisIRC
         Ui.Run(Sub()
                    TestHost.Forms.StartupForm.BrainAnalysisUsingOnlyIRCsToolStripMenuItem.PerformClick()
@@ -390,7 +371,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub BrainShowsEntriesFieldsImagesAndAddsFromTheSelectionLists()
-        OpenAnalysis1().Hide()
+        TestHost.BuildCompilationMatrix()
         Dim br As Brain = OpenBrain()
         Try
             Assert.Equal(10, br.List1.Items.Count)
@@ -517,7 +498,7 @@ Public Class BrainTests
 
     <Fact>
     Public Sub IRCviewRanksUniversesAfterAnAnalysis1AnalysisAndOpensAConditionsEntry()
-        Dim a1 As Analysis1 = OpenAnalysis1()
+        Dim a1 As Analysis1 = TestHost.BuildCompilationMatrix()
         Dim view As IRCview = TestHost.Forms.IRCview
         Try
             Ui.Run(Sub()

@@ -7,24 +7,7 @@ Public Class DiseaseEntryTests
         TestHost.Start()
         ' The main window's first activation (the program's start) sets the database size limit.
         If Not gform1active Then Ui.Run(Sub() Ui.Raise(TestHost.Forms.StartupForm, "OnActivated"))
-        BuildCompilationMatrix()
-    End Sub
-
-    ''' <summary>
-    ''' The categories and the selection list come from the Compilation Matrix: build it as the start
-    ''' message says (Analysis 1, OK), then leave the data folder and the flag as the start left them.
-    ''' </summary>
-    Private Shared Sub BuildCompilationMatrix()
-        If CombinedSymptoms(1) <> "" Then Exit Sub
-        Dim a1 As Analysis1 = TestHost.Forms.Analysis1
-        Ui.Run(Sub()
-                   a1.Show()
-                   Ui.Raise(a1, "OnActivated")
-                   a1.Button2.PerformClick()
-               End Sub)
-        a1.Hide()
-        File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
-        gcompileread = False
+        TestHost.BuildCompilationMatrix()
     End Sub
 
     ''' <summary>Answers a dialog: types text into its box (InputBox, file name), then clicks a button.</summary>

@@ -5,7 +5,7 @@ Public Class HistoryLabTests
     End Sub
 
     Private Shared Function OpenHistory() As HistoryAnalysis
-        Compile()
+        TestHost.BuildCompilationMatrix()
         Dim h As HistoryAnalysis = TestHost.Forms.HistoryAnalysis
         Ui.Run(Sub()
                    TestHost.Forms.StartupForm.mnHist.PerformClick()

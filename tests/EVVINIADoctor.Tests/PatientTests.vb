@@ -1,23 +1,5 @@
 ''' <summary>Helpers the Patient Database, History Analysis and Laboratory Analysis tests share.</summary>
 Friend Module PatientHistoryLabSteps
-    ''' <summary>
-    ''' Builds the compilation matrix as the start message asks (Analysis 1, OK), once: the
-    ''' selection list and the risk-term list come from it. The warning flag is put back, as the
-    ''' main window's test expects it.
-    ''' </summary>
-    Friend Sub Compile()
-        If CombinedSymptoms(1) <> "" Then Exit Sub
-        Dim a As Analysis1 = TestHost.Forms.Analysis1
-        Ui.Run(Sub()
-                   TestHost.Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
-                   Ui.Raise(a, "OnActivated")
-                   a.Button2.PerformClick()
-               End Sub)
-        a.Hide()
-        gcompileread = False
-        File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
-    End Sub
-
     ''' <summary>Answers a dialog by pressing the button with this text (a MsgBox's OK, Yes …).</summary>
     Friend Function Press(text As String) As Action(Of Form)
         Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
@@ -104,7 +86,7 @@ Public Class PatientTests
 
     <Fact>
     Public Sub ASelectionListItemAsksItsQuestionOrShowsItsMessageThroughMessageBoxOur()
-        Compile()
+        TestHost.BuildCompilationMatrix()
         Dim p As PatientData = Open()
         p.List1.SelectedIndex = 2
         p.ButSymptoms.PerformClick()

@@ -5,27 +5,7 @@
 Public Class SymptomToolsTests
     Public Sub New()
         TestHost.Start()
-        BuildCompilationMatrix()
-    End Sub
-
-    ''' <summary>
-    ''' The symptom groups and the condition categories come from the Compilation Matrix, which the
-    ''' user builds once in Analysis 1 (OK), as the start message asks. Afterwards the Compile file
-    ''' and the flags are put back, so the start still warns of no matrix for other tests. Analysis1
-    ''' is hidden, not closed: under Mono a closed Analysis1 breaks later message boxes.
-    ''' </summary>
-    Friend Shared Sub BuildCompilationMatrix()
-        If condcategory(1) <> "" Then Exit Sub
-        Dim a As Analysis1 = TestHost.Forms.Analysis1
-        Ui.Run(Sub()
-                   TestHost.Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
-                   Ui.Raise(a, "OnActivated")
-                   a.Button2.PerformClick()
-                   a.Hide()
-               End Sub)
-        File.Delete(Path.Combine(TestHost.DataFolder, "Compile"))
-        gcompileread = False
-        gcompmessage = 0
+        TestHost.BuildCompilationMatrix()
     End Sub
 
     Private Shared Function Items(l As ListBox) As String()

@@ -84,6 +84,28 @@ Friend Module TestHost
         Return CBool(onStartup.Invoke(app, {New ApplicationServices.StartupEventArgs(New ReadOnlyCollection(Of String)(New List(Of String)))}))
     End Function
 
+    ''' <summary>
+    ''' Analysis Choices > Analysis 1, with the compilation matrix built as the start message asks
+    ''' (OK) when it is not yet in memory: the selection lists, groups and categories come from it.
+    ''' The Compile file and the flags are then put back as the start left them. Analysis1 is hidden,
+    ''' never closed: closing disposes its WebBrowser, after which Mono's WebBrowsers throw.
+    ''' </summary>
+    Friend Function BuildCompilationMatrix() As Analysis1
+        Dim a As Analysis1 = Forms.Analysis1
+        Ui.Run(Sub()
+                   Forms.StartupForm.Analysis1ToolStripMenuItem.PerformClick()
+                   Ui.Raise(a, "OnActivated")
+                   If CombinedSymptoms(1) = "" Then
+                       a.Button2.PerformClick()
+                       File.Delete(Path.Combine(DataFolder, "Compile"))
+                       gcompileread = False
+                       gcompmessage = 0
+                   End If
+               End Sub)
+        a.Hide()
+        Return a
+    End Function
+
     ''' <summary>Installs and starts the program once for the whole test run.</summary>
     Friend Sub Start()
         If started Then
