@@ -30,10 +30,6 @@ Public Class Analysis1Tests
         Ui.Run(Sub() Ui.Raise(a.analyze, "OnClick"), answer)
     End Sub
 
-    Private Shared Function Items(l As ListBox) As String()
-        Return l.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
-    End Function
-
     Private Shared Function Ranked(a As Analysis1) As String()
         Return Items(a.ListBox1).Select(Function(s) s.Substring(3, s.IndexOf("[") - 3).Trim()).ToArray()
     End Function

@@ -36,10 +36,6 @@ Public Class BrainTests
         Return ba
     End Function
 
-    Private Shared Function Items(l As ListBox) As List(Of String)
-        Return l.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToList()
-    End Function
-
     ' ---------------------------------------------------------------- BrainAnalysis
 
     <Fact>
@@ -102,11 +98,11 @@ Public Class BrainTests
                    End Sub)
             Assert.Equal("( 60) Migraine with aura - case 1", ba.ListBox1.Items(0))
             Assert.Equal(5, ba.ListBox1.Items.Count)
-            Dim areas As List(Of String) = Items(ba.List3)
+            Dim areas As String() = Items(ba.List3)
             Assert.Equal("Exact matches areas/functions", areas(0))
             Assert.Contains("3   occipital lobe", areas)
             Assert.Equal("Serotonin", areas.Last())
-            Dim ircs As List(Of String) = Items(ba.List6)
+            Dim ircs As String() = Items(ba.List6)
             Assert.Equal("Logical/Mathematical Reasoning IRCs", ircs(0))
             Assert.Contains(" 97   migraine", ircs)
             Assert.Contains("1.000   migraine", ircs)

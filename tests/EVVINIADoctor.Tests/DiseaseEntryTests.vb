@@ -35,10 +35,6 @@ Public Class DiseaseEntryTests
         Return lst
     End Function
 
-    Private Shared Function Items(l As ListBox) As String()
-        Return l.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
-    End Function
-
     Private Shared Function OpenForAdding() As DiseaseEntry
         Dim de As DiseaseEntry = TestHost.Forms.DiseaseEntry
         Ui.Run(Sub()

@@ -28,10 +28,6 @@ Public Class HistoryLabTests
         Ui.Run(Sub() l.List6.SelectedIndex = l.List6.Items.IndexOf(result))
     End Sub
 
-    Private Shared Function Items(list As ListBox) As String()
-        Return list.Items.Cast(Of String)().ToArray()
-    End Function
-
     ''' <summary>The DiseaseEntry a Full Details or ranked diagnosis opened, then closed.</summary>
     Private Shared Function EntryShown() As String
         Dim de As DiseaseEntry = TestHost.Forms.DiseaseEntry

@@ -8,10 +8,6 @@ Public Class SymptomToolsTests
         TestHost.BuildCompilationMatrix()
     End Sub
 
-    Private Shared Function Items(l As ListBox) As String()
-        Return l.Items.Cast(Of Object)().Select(Function(x) CStr(x)).ToArray()
-    End Function
-
     ''' <summary>DiseaseEntry as the click opened it, activated; returns the condition shown.</summary>
     Private Shared Function DiseaseEntryShows() As String
         Dim d As DiseaseEntry = TestHost.Forms.DiseaseEntry

@@ -46,6 +46,11 @@ Friend Module Ui
         Return s
     End Function
 
+    ''' <summary>The texts a list shows.</summary>
+    Friend Function Items(l As ListBox) As String()
+        Return l.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
+    End Function
+
     ''' <summary>Raises an event the way Windows Forms does, e.g. Raise(form, "OnActivated").</summary>
     Friend Sub Raise(target As Object, onMethod As String, Optional args As EventArgs = Nothing)
         Dim m As MethodInfo = target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
