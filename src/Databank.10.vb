@@ -313,9 +313,15 @@ Partial Friend Class Databank
 
         If twice = False Then
             ' Writes into the existing slot gcurrentrecord, so a rename keeps the record number
-            ' and never adds an entry.
+            ' and never adds an entry. The record is copied into the open database's own array, as
+            ' Update does.
             gbigonedata(gcurrentrecord) = CombineFields()
-            ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "dictionary" Then meddefs1(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "procedures" Then DiagnosisFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "drugs" Then MedicationFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "rules" Then DecisionLaws(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "helpfile" Then ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            If gdatabankdatabasename = "selectionlist" Then symptomsarray(gcurrentrecord) = gbigonedata(gcurrentrecord)
             gbigonetitle(gcurrentrecord) = Text3.Text
             gpatrecsupdated = 1
             gmessageboxshown = True

@@ -530,6 +530,9 @@ Partial Class Databank
         Loop
         staticpointer = 1
         i = 1
+        ' The selection is cleared first: List1 is sorted, so each keyword added before a selected
+        ' item would move the selection and look it up while usertext6 is still being refilled.
+        List1.ClearSelected()
         ' Keywords from field 08 of each record are packed into usertext6 from slot 1. userflags
         ' holds, at the same index, the record they came from. Example: two keywords from record 3
         ' and then one from record 5 give userflags 3, 3, 5.

@@ -363,8 +363,9 @@ L1:
 
     ''' <summary>
     ''' Builds the record from the screen, the reverse of ShowRecords: each field is Chr(1), a
-    ''' two-digit id and the value. The title comes first; empty sections are left out. Line
-    ''' breaks become tabs again through EncodeText, as the files hold them.
+    ''' two-digit id and the value. The title comes first; empty sections are left out. The record
+    ''' is given as the loader leaves it: line breaks become tabs again, and nothing is
+    ''' dictionary-coded (SaveToFile encodes when it writes).
     ''' </summary>
     Private Function CombineFields() As String
         Dim tempst As String
@@ -386,7 +387,7 @@ L1:
         ' The closing Chr(1) ends the last field.
         tempst = tempst & Chr(1)
 
-        CombineFields = EncodeText(tempst)
+        CombineFields = Replace(Replace(Trim(tempst), vbCr, vbTab), vbLf, "")
     End Function
 
     ''' <summary>

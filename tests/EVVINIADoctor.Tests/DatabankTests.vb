@@ -102,7 +102,7 @@ Public Class DatabankTests
         Ui.Run(Sub() db.searchtext.Text = "skin")
         Assert.Equal({"Skin Structure"}, Listed(db))
         Ui.Run(Sub() db.Button1.PerformClick())
-        Assert.Equal(7, db.List1.Items.Count)
+        Assert.Equal(11, db.List1.Items.Count)
         Ui.Run(Sub() db.Combo1.SelectedItem = "general")
         Assert.Equal({"Hand Washing", "Normal Vital Signs", "Skin Structure"}, Listed(db))
         Ui.Run(Sub() db.PhotographsToolStripMenuItem.PerformClick())
@@ -115,7 +115,7 @@ Public Class DatabankTests
         Ui.Run(Sub() db.ImagesToolStripMenuItem.PerformClick())
         Assert.Equal(2, db.List1.Items.Count)
         Ui.Run(Sub() db.ListAllToolStripMenuItem.PerformClick())
-        Assert.Equal(7, db.List1.Items.Count)
+        Assert.Equal(11, db.List1.Items.Count)
         Ui.Run(Sub() db.mnback.PerformClick())
 
         db = Open(Main.mnDBdrugs)
@@ -202,9 +202,7 @@ Public Class DatabankTests
             Ui.Run(Sub() db.mnRemove.PerformClick(), Answer("", "OK"))
             Assert.Contains("Removed", Ui.Said.Last())
             Assert.DoesNotContain("Hand Washing", Listed(db))
-            ' Back asks about the empty entry 11; closing the question carries on with the save.
             Ui.Run(Sub() Ui.PressKey(db, Keys.F3))
-            Assert.Contains("Entry 11 is empty", Ui.Said.Single())
 
             db = Open(Main.mndatabank)
             Assert.Contains("Ear Care, Basic", Listed(db))
@@ -279,7 +277,7 @@ Public Class DatabankTests
         Ui.Run(Sub() db.mnOverview.PerformClick())
         Ui.Run(Sub() db.mnback.PerformClick())
         db = Open(Main.mndatabank)
-        Assert.Equal(7, db.List1.Items.Count)
+        Assert.Equal(11, db.List1.Items.Count)
         Ui.Run(Sub() db.mnback.PerformClick())
         gwantdoctitle = ""
     End Sub
@@ -297,5 +295,77 @@ Public Class DatabankTests
         Assert.Contains("Entry by the same name already exists", Ui.Said.Single())
         Assert.Equal(0, CInt(gpatrecsupdated))
         Ui.Run(Sub() db.mnback.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub KeywordsOfAnAddedEntryShowAsTypedAndSearchKeywordsFindsThem()
+        Try
+            Dim db As Databank = Open(Main.mndictionary)
+            Ui.Run(Sub() db.ClearFieldsToolStripMenuItem.PerformClick())
+            db.Text3.Text = "Febrile Convulsion"
+            db.Text1.Text = "A fit in a young child with a high temperature."
+            db.Text2.Text = "fever, child"
+            Ui.Run(Sub() db.AddTheEntryToolStripMenuItem.PerformClick())
+            Pick(db, "Febrile Convulsion")
+            Assert.Equal("fever, child", db.Text2.Text)
+            Ui.Run(Sub() db.mnSearchKeys.PerformClick(), Answer("fever"))
+            Assert.Equal({"Febrile Convulsion"}, Listed(db))
+            Ui.Run(Sub() db.mnback.PerformClick())
+        Finally
+            TestHost.RestoreDataFile("Dictionary")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdatingASelectedProcedureSaysUpdatedOnceAndKeepsItOnScreen()
+        Dim db As Databank = Open(Main.mnDBlabs)
+        Pick(db, "Haemoglobin")
+        Ui.Run(Sub() db.searchtext.Text = "serum")
+        Pick(db, "serum ferritin")
+        Ui.Run(Sub() db.mnAddUpdate.PerformClick())
+        Assert.Contains("Updated", Ui.Said.Single())
+        Assert.Equal("Ferritin", db.Text3.Text)
+        Assert.Equal("Measures the body iron stores.", db.Text1.Text)
+        gpatrecsupdated = 0
+        Ui.Run(Sub() db.mnback.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub RenamingADrugLeavesTheHelpTopicsAsTheyWere()
+        Try
+            Dim db As Databank = Open(Main.mnDocs)
+            Dim topics As String() = Listed(db)
+            Assert.Contains("Brain/Mental Concerns Results Interpretation", topics)
+            Ui.Run(Sub() db.mnback.PerformClick())
+            db = Open(Main.mnDBdrugs)
+            Pick(db, "Aspirin")
+            db.Text3.Text = "Aspirin Tablets"
+            Ui.Run(Sub() db.mnRenameSave.PerformClick())
+            Assert.Contains("Renamed", Ui.Said.Single())
+            Ui.Run(Sub() db.mnback.PerformClick())
+            db = Open(Main.mnDocs)
+            Assert.Equal(topics, Listed(db))
+            Ui.Run(Sub() db.mnback.PerformClick())
+            Assert.Equal(File.ReadAllText(Path.Combine(TestHost.Repo, "data", "HelpFile")), File.ReadAllText(Path.Combine(TestHost.DataFolder, "HelpFile")))
+        Finally
+            TestHost.RestoreDataFile("Drugs")
+            medicationfileopened = 0
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavingTheShippedRulesAndDatabankAsksNoQuestion()
+        Try
+            For Each item As ToolStripMenuItem In {Main.mnRules, Main.mndatabank}
+                Dim db As Databank = Open(item)
+                Pick(db, Listed(db)(0))
+                Ui.Run(Sub() db.mnAddUpdate.PerformClick())
+                Ui.Run(Sub() db.mnback.PerformClick())
+                Assert.Empty(Ui.Said)
+            Next
+        Finally
+            TestHost.RestoreDataFile("Rules")
+            TestHost.RestoreDataFile("Databank")
+        End Try
     End Sub
 End Class
