@@ -30,7 +30,7 @@ Public Class SymptomFinder
         Label4.Visible = finder
         Text1.Text = ""
         If finder Then
-            Me.ClientSize = New System.Drawing.Size(670, 470)
+            Me.ClientSize = New System.Drawing.Size(Command2.Right + Label1.Left, Label4.Bottom + 10)
             Me.Text = "Symptom Finder"
             Label1.Text = "Type words of the symptom or sign and click Find"
             Command1.Text = "Find"
@@ -38,7 +38,7 @@ Public Class SymptomFinder
             ReadSymptomsFile()
             ShowWorksheetInquiry()
         Else
-            Me.ClientSize = New System.Drawing.Size(670, 80)
+            Me.ClientSize = New System.Drawing.Size(Command2.Right + Label1.Left, Command2.Bottom + 12)
             Me.Text = gnameconversation
             Label1.Text = ginputboxmessage
             Command1.Text = "OK"

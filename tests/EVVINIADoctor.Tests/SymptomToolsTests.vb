@@ -164,4 +164,14 @@ Public Class SymptomToolsTests
             gsavedinquiry = kept
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SymptomFinderShowsEveryControlInsideItsWindow()
+        Dim f As SymptomFinder = TestHost.Forms.SymptomFinder
+        TestHost.Forms.StartupForm.SymptomFinderToolStripMenuItem.PerformClick()
+        For Each c As Control In f.Controls
+            Assert.True(f.ClientRectangle.Contains(c.Bounds), c.Name)
+        Next
+        f.Close()
+    End Sub
 End Class
