@@ -2327,7 +2327,7 @@ Partial Class Analysis1
         Me.Button2.Location = New System.Drawing.Point(325, 124)
         Me.Button2.Margin = New System.Windows.Forms.Padding(4)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(99, 23)
+        Me.Button2.Size = New System.Drawing.Size(99, 25)
         Me.Button2.TabIndex = 0
         Me.Button2.Text = "OK"
         Me.Button2.UseVisualStyleBackColor = True
@@ -2368,10 +2368,10 @@ Partial Class Analysis1
         '
         'Button3
         '
-        Me.Button3.Location = New System.Drawing.Point(853, 45)
+        Me.Button3.Location = New System.Drawing.Point(853, 43)
         Me.Button3.Margin = New System.Windows.Forms.Padding(4)
         Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(119, 23)
+        Me.Button3.Size = New System.Drawing.Size(119, 25)
         Me.Button3.TabIndex = 258
         Me.Button3.Text = "Clear"
         Me.Button3.UseVisualStyleBackColor = True
@@ -2497,9 +2497,9 @@ Partial Class Analysis1
         '
         'Button6
         '
-        Me.Button6.Location = New System.Drawing.Point(853, 154)
+        Me.Button6.Location = New System.Drawing.Point(853, 153)
         Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(119, 24)
+        Me.Button6.Size = New System.Drawing.Size(119, 25)
         Me.Button6.TabIndex = 268
         Me.Button6.Text = "Clear Meds"
         Me.Button6.UseVisualStyleBackColor = True

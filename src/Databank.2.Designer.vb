@@ -1093,7 +1093,7 @@ Partial Class Databank
         Me.Button1.Location = New System.Drawing.Point(864, 112)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(105, 23)
+        Me.Button1.Size = New System.Drawing.Size(105, 25)
         Me.Button1.TabIndex = 41
         Me.Button1.Text = "Refresh"
         Me.Button1.UseVisualStyleBackColor = True

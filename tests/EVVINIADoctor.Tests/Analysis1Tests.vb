@@ -258,6 +258,15 @@ Public Class Analysis1Tests
         Assert.Contains(Ui.Said, Function(s) s.Contains("First select a symptom from a list"))
     End Sub
 
+    ''' <summary>Mono draws no caption on a button less than 22 pixels high.</summary>
+    <Fact>
+    Public Sub OKClearAndClearMedsAreTallEnoughToShowTheirCaptions()
+        Dim a As Analysis1 = Open()
+        For Each b As Button In {a.Button2, a.Button3, a.Button6}
+            Assert.True(b.Height >= 22, b.Text)
+        Next
+    End Sub
+
     <Fact>
     Public Sub CategoryHitsAndTheIRCUniverseViewOpenOnTheResults()
         Dim a As Analysis1 = Open()
