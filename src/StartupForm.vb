@@ -943,6 +943,10 @@ L0:         MsgBox("Format of URL not determined or other error")
         WebBrowser1.Refresh(WebBrowserRefreshOption.Completely)
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        WebBrowser1.Refresh()
+    End Sub
+
     ''' <summary>
     ''' Home always goes to gstartpageurl, the address chosen from the rules at activation, not to
     ''' whatever is in the address box. Timer2 is stopped first so it cannot move the bar during the
