@@ -278,6 +278,7 @@ Public Class Analysis1Tests
         Analyse(a, Inquiry)
         Ui.Run(Sub() a.mnCarHits.PerformClick(), Read)
         Assert.Contains(Ui.Said, Function(s) s.StartsWith("Category Hits View|") AndAlso s.Contains("Infection"))
+        Assert.Contains(Ui.Said, Function(s) s.Contains("the number of inquiry elements found in its disease patterns"))
         Ui.Run(Sub() a.IRCviewshow.PerformClick())
         Assert.True(TestHost.Forms.IRCview.Visible)
         TestHost.Forms.IRCview.Close()
