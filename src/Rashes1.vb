@@ -633,7 +633,7 @@ Partial Friend Class Rashes
             If temp1 = "R" Then ex = ex - 1
             If temp1 = "V" Then ex = ex - 2
             If temp1 = "E" Then ex = ex - 3
-            If temp1 = "R" Then ex = ex - 4
+            If temp1 = "X" Then ex = ex - 4
             If temp1 = "W" Then ex = ex - 5
             saveitprob(gk) = saveitprob(gk) + ex
             gk = gk + 1

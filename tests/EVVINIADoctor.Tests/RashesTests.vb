@@ -26,7 +26,7 @@ Public Class RashesTests
                    Ui.Raise(r.OLE1, "OnClick")
                End Sub)
         ' Score: areas and findings in the pattern, plus 5 less the field 22 prevalence penalty.
-        Assert.Equal({" 6 Chickenpox", " 4 Measles", " 3 Meningitis", " 1 Fifth Disease", " 1 Psoriasis"}, Listed(r).OrderByDescending(Function(s) Val(s)).ThenBy(Function(s) s).ToArray())
+        Assert.Equal({" 6 Chickenpox", " 5 Fifth Disease", " 5 Psoriasis", " 4 Measles", " 3 Meningitis"}, Listed(r).OrderByDescending(Function(s) Val(s)).ThenBy(Function(s) s).ToArray())
         Assert.Equal(" 6 Chickenpox", Listed(r)(0))
 
         ' The hands box looks for "hand", which no shipped rash pattern holds.
