@@ -196,12 +196,7 @@ On Error GoTo oops
         For i = 1 To 333
             If saveitpat(i) <= 0 Then Exit For
             t = "(" & Str(saveitprob(i)) & ") " & saveitkeysymp(i)
-            If i = 1 Then
-                dataoutstring = t
-            Else
-                dataoutstring = dataoutstring & vbCrLf & t
-            End If
-            PrintLine(31, dataoutstring)
+            PrintLine(31, t)
         Next i
 
         FileClose(31)

@@ -254,6 +254,7 @@ Public Class BrainTests
             Assert.StartsWith("EVVINIA-Doctor Brain Inquiry Analysis Results", lines(0))
             Assert.Equal("throbbing headache,nausea", lines(3))
             Assert.Equal("( 30) Migraine with aura - case 1", lines(5))
+            Assert.Equal(lines.Length - 5, lines.Skip(5).Distinct().Count())
 
             ' Print preview and dismiss.
             ba.PrintPreviewToolStripMenuItem.PerformClick()
