@@ -46,10 +46,12 @@ Public Class SimilarDisorders
 
     Private Sub Text1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Text1.TextChanged
         FillConditions(List1, Text1.Text, list1index)
+        Compare()
     End Sub
 
     Private Sub Text2_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Text2.TextChanged
         FillConditions(List2, Text2.Text, list2index)
+        Compare()
     End Sub
 
     Private Sub List1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles List1.SelectedIndexChanged
@@ -72,6 +74,8 @@ Public Class SimilarDisorders
         List3.Items.Clear()
         List4.Items.Clear()
         List5.Items.Clear()
+        Label4.Text = "Only in the first:"
+        Label5.Text = "Only in the second:"
         If List1.SelectedIndex < 0 Or List2.SelectedIndex < 0 Then Exit Sub
         first = list1index(List1.SelectedIndex + 1)
         second = list2index(List2.SelectedIndex + 1)

@@ -134,6 +134,10 @@ Public Class SymptomToolsTests
         Assert.Contains("itchy vesicles", Items(s.List4))
         Assert.Contains("white spots inside mouth", Items(s.List5))
         Assert.Equal(6, s.List4.Items.Count)
+        ' A new filter refills the list; the comparison goes with the condition it named.
+        s.Text2.Text = "psor"
+        Assert.Empty(s.List3.Items)
+        Assert.Equal("Only in the second:", s.Label5.Text)
         s.Command2.PerformClick()
         Assert.True(s.IsDisposed)
     End Sub
