@@ -25,5 +25,9 @@ if [ -n "${DISPLAY:-}" ]; then
   mono bin/EVVINIADoctorNetVersion10.exe
 else
   # A window manager activates the windows, as the forms' Activated handlers expect.
+  if ! dpkg -s openbox >/dev/null 2>&1; then
+    apt-get update -qq
+    DEBIAN_FRONTEND=noninteractive apt-get install -y -qq openbox >/dev/null
+  fi
   xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & mono bin/EVVINIADoctorNetVersion10.exe'
 fi
