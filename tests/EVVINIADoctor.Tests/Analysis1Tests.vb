@@ -258,6 +258,15 @@ Public Class Analysis1Tests
         Assert.Contains(Ui.Said, Function(s) s.Contains("First select a symptom from a list"))
     End Sub
 
+    ''' <summary>Mono draws no caption on a button less than 22 pixels high.</summary>
+    <Fact>
+    Public Sub OKClearAndClearMedsAreTallEnoughToShowTheirCaptions()
+        Dim a As Analysis1 = Open()
+        For Each b As Button In {a.Button2, a.Button3, a.Button6}
+            Assert.True(b.Height >= 22, b.Text)
+        Next
+    End Sub
+
     <Fact>
     Public Sub CategoryHitsAndTheIRCUniverseViewOpenOnTheResults()
         Dim a As Analysis1 = Open()
@@ -269,6 +278,7 @@ Public Class Analysis1Tests
         Analyse(a, Inquiry)
         Ui.Run(Sub() a.mnCarHits.PerformClick(), Read)
         Assert.Contains(Ui.Said, Function(s) s.StartsWith("Category Hits View|") AndAlso s.Contains("Infection"))
+        Assert.Contains(Ui.Said, Function(s) s.Contains("the number of inquiry elements found in its disease patterns"))
         Ui.Run(Sub() a.IRCviewshow.PerformClick())
         Assert.True(TestHost.Forms.IRCview.Visible)
         TestHost.Forms.IRCview.Close()
