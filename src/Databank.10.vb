@@ -313,15 +313,9 @@ Partial Friend Class Databank
 
         If twice = False Then
             ' Writes into the existing slot gcurrentrecord, so a rename keeps the record number
-            ' and never adds an entry. The record is copied into the open database's own array, as
-            ' Update does.
+            ' and never adds an entry. The record goes into the open database's own array only.
             gbigonedata(gcurrentrecord) = CombineFields()
-            If gdatabankdatabasename = "dictionary" Then meddefs1(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            If gdatabankdatabasename = "procedures" Then DiagnosisFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            If gdatabankdatabasename = "drugs" Then MedicationFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            If gdatabankdatabasename = "rules" Then DecisionLaws(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            If gdatabankdatabasename = "helpfile" Then ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            If gdatabankdatabasename = "selectionlist" Then symptomsarray(gcurrentrecord) = gbigonedata(gcurrentrecord)
+            StoreInOpenDatabase()
             gbigonetitle(gcurrentrecord) = Text3.Text
             gpatrecsupdated = 1
             gmessageboxshown = True

@@ -42,15 +42,8 @@ Partial Class Databank
         ' that array must stay aligned with gbigonetitle. Only "procedures" also reloads after the
         ' copy.
         gbigonedata(gcurrentrecord) = CombineFields()
-        If gdatabankdatabasename = "dictionary" Then meddefs1(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "procedures" Then
-            DiagnosisFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
-            ReloadProcedures()
-        End If
-        If gdatabankdatabasename = "drugs" Then MedicationFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "rules" Then DecisionLaws(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "helpfile" Then ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "selectionlist" Then symptomsarray(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        StoreInOpenDatabase()
+        If gdatabankdatabasename = "procedures" Then ReloadProcedures()
 
 
         gpatrecsupdated = 1

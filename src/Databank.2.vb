@@ -391,6 +391,19 @@ L1:
     End Function
 
     ''' <summary>
+    ''' Copies the current record into the open database's own array at the same index, so that
+    ''' array stays aligned with gbigonetitle. Add, Update and Rename use it.
+    ''' </summary>
+    Private Sub StoreInOpenDatabase()
+        If gdatabankdatabasename = "dictionary" Then meddefs1(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        If gdatabankdatabasename = "procedures" Then DiagnosisFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        If gdatabankdatabasename = "drugs" Then MedicationFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        If gdatabankdatabasename = "rules" Then DecisionLaws(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        If gdatabankdatabasename = "helpfile" Then ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        If gdatabankdatabasename = "selectionlist" Then symptomsarray(gcurrentrecord) = gbigonedata(gcurrentrecord)
+    End Sub
+
+    ''' <summary>
     ''' Appends one picked file to the comma-separated list in imagepaths.
     ''' </summary>
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click

@@ -219,12 +219,8 @@ L20:
         gbigonedata(gcurrentrecord) = CombineFields()
         ' The combined record is also copied into the source array for the active databank.
         ' Procedures are reloaded as well, so later lookups see the edit.
-        If gdatabankdatabasename = "dictionary" Then meddefs1(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "procedures" Then DiagnosisFile(gcurrentrecord) = gbigonedata(gcurrentrecord) : ReloadProcedures()
-        If gdatabankdatabasename = "drugs" Then MedicationFile(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "rules" Then DecisionLaws(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "helpfile" Then ghelprecords(gcurrentrecord) = gbigonedata(gcurrentrecord)
-        If gdatabankdatabasename = "selectionlist" Then symptomsarray(gcurrentrecord) = gbigonedata(gcurrentrecord)
+        StoreInOpenDatabase()
+        If gdatabankdatabasename = "procedures" Then ReloadProcedures()
         ' This flag marks the data as changed.
         gpatrecsupdated = 1
         Cursor = System.Windows.Forms.Cursors.Default
