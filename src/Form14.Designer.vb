@@ -32,21 +32,21 @@ Partial Class Form14
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
         Me.Label1.Location = New System.Drawing.Point(16, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(392, 24)
+        Me.Label1.Size = New System.Drawing.Size(392, 36)
         Me.Label1.TabIndex = 2
         Me.Label1.Text = "DANGER: seek medical help at once if any of these are present"
         '
         'List1
         '
         Me.List1.FormattingEnabled = True
-        Me.List1.Location = New System.Drawing.Point(16, 40)
+        Me.List1.Location = New System.Drawing.Point(16, 52)
         Me.List1.Name = "List1"
         Me.List1.Size = New System.Drawing.Size(392, 160)
         Me.List1.TabIndex = 1
         '
         'Command1
         '
-        Me.Command1.Location = New System.Drawing.Point(333, 210)
+        Me.Command1.Location = New System.Drawing.Point(333, 222)
         Me.Command1.Name = "Command1"
         Me.Command1.Size = New System.Drawing.Size(75, 25)
         Me.Command1.TabIndex = 0
@@ -60,7 +60,7 @@ Partial Class Form14
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Red
         Me.CancelButton = Me.Command1
-        Me.ClientSize = New System.Drawing.Size(424, 246)
+        Me.ClientSize = New System.Drawing.Size(424, 258)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.List1)
         Me.Controls.Add(Me.Command1)

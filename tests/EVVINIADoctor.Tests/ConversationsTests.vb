@@ -104,6 +104,14 @@ Public Class ConversationsTests
         End Try
     End Sub
 
+    ''' <summary>Mono's font is wider than the designer's: the Danger Signs heading needs two lines.</summary>
+    <Fact>
+    Public Sub TheDangerSignsHeadingHasRoomForItsWholeText()
+        Dim l As Label = TestHost.Forms.Form14.Label1
+        Assert.True(TextRenderer.MeasureText(l.Text, l.Font, l.Size, TextFormatFlags.WordBreak).Height <= l.Height)
+        Assert.True(TestHost.Forms.Form14.List1.Top >= l.Bottom)
+    End Sub
+
     <Fact>
     Public Sub TheTrialEditionRefusesTheOtherConversations()
         Assert.Equal(1, CInt(gactiveversionflag))
