@@ -324,6 +324,13 @@ Public Class BrainTests
             Assert.Equal(2002, saveitpat.Length)
             Assert.Equal(saveitprob.Length, saveitkeysymp.Length)
 
+            ' The emerging symptoms leave out the inquiry's own words.
+            irc.inquiry.Text = "headache,light,vomiting"
+            Ui.Run(Sub() Ui.Raise(irc.analyze, "OnClick"))
+            Dim emerging As String = irc.results.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Single(Function(l) l.StartsWith("IRC suggests new symptoms that may emerge include: "))
+            Assert.Contains("stiff neck", emerging)
+            Assert.DoesNotContain("vomiting", emerging.Split(":"c)(1).Split(","c).Select(Function(x) x.Trim()))
+
             irc.Button1.PerformClick()
             Assert.Equal("", irc.inquiry.Text)
             Assert.Equal(0, irc.resultslist.Items.Count)
