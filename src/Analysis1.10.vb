@@ -127,7 +127,7 @@ Partial Public Class Analysis1
 						gx2 = Trim(gx2) ' Trim string
 						x = Mid(x, element + 1, 10000) ' Read rest into temp
 						x = Trim(x)
-						If gx2 <> "" Then
+						If gx2 <> "" And combinedsymcount <= 19999 Then
 							CombinedSymptoms(combinedsymcount) = gx2
 							CombinedSymptomsProperName(combinedsymcount) = gx
 							CombinedSymptomsQuestion(combinedsymcount) = gf
@@ -138,7 +138,7 @@ Partial Public Class Analysis1
 
 					Loop
 
-					If x <> "" Then
+					If x <> "" And combinedsymcount <= 19999 Then
 						x = Trim(x)
 						CombinedSymptoms(combinedsymcount) = x
 						CombinedSymptomsProperName(combinedsymcount) = gx
@@ -150,8 +150,9 @@ Partial Public Class Analysis1
 			End If
 
 			g = g + 1
-			' The arrays hold 20000 entries. The count is clamped at 19999, so any later entry
-			' overwrites that last slot, and the message repeats for each further record.
+			' The arrays hold 20000 entries. The count is clamped at 19999, so any later main row
+			' overwrites that last slot, aliases past it are dropped, and the message repeats for
+			' each further record.
 			If combinedsymcount > 19999 Then 'beyond array size 20000
 				gmessageboxshown = True
 				MsgBox("Too many symptoms and aliases defined")
@@ -361,10 +362,10 @@ Partial Public Class Analysis1
 					gvalu = 0
 					gh = 1
 
-					' This last item is compared with exact case, unlike the items inside the
+					' This last item is compared ignoring case, like the items inside the
 					' loop.
 					Do While A4History(gh) <> ""
-						If A4History(gh) = gx Then gvalu = -1
+						If LCase(A4History(gh)) = LCase(gx) Then gvalu = -1
 						gh = gh + 1
 					Loop
 
@@ -396,8 +397,8 @@ Partial Public Class Analysis1
 		' the built list.
 		combinedsymcount = g
 
-		' New symptoms go into both the Selection List and the Additionals list. Entries of "0"
-		' and words already in CombinedSymptoms are skipped.
+		' New symptoms go into both the Selection List and the Additionals list. Entries of "0",
+		' words already in CombinedSymptoms and any past slot 19999 are skipped.
 		If newsymptoms(1) <> "" Then      'put the new symptoms on
 			g = 1
 			Do While newsymptoms(g) <> ""
@@ -408,7 +409,7 @@ Partial Public Class Analysis1
 						If CombinedSymptoms(h) = newsymptoms(g) Then newsymadded = True
 						h = h + 1
 					Loop
-					If newsymadded = False Then
+					If newsymadded = False And combinedsymcount <= 19999 Then
 						List1.Items.Add(newsymptoms(g))
 						List3.Items.Add(newsymptoms(g))
 						CombinedSymptoms(combinedsymcount) = newsymptoms(g)
@@ -533,6 +534,7 @@ Partial Public Class Analysis1
 		ProgressBar1.PerformStep()
 
 gskip:
+		FileClose(72)
 		' SaveCompilation runs only the first time this point is reached, because gcompmessage is
 		' set to 1 right after.
 		If gcompmessage = 0 Then 'Save compile file
