@@ -103,6 +103,7 @@ Partial Public Class Analysis1
         gpatientiselderly = False
         CheckBox1.Checked = False
         gfemaleoutsidechildbearingage = False
+        Check9.Checked = False
         gsuddenonset = False
         checkbox = 0
     End Sub
