@@ -267,7 +267,7 @@ Partial Public Class Analysis1
                     If x > 0 Then vit += 1
                     x = InStr(temps, "ECZEMA")
                     If x > 0 Then vit += 1
-                    x = InStr(temps, "PUSTUK")
+                    x = InStr(temps, "PUSTUL")
                     If x > 0 Then vit += 1
                     x = InStr(temps, "RASH")
                     If x > 0 Then vit += 1
@@ -279,7 +279,7 @@ Partial Public Class Analysis1
                     If x > 0 Then vit += 1
                     x = InStr(temps, "ACNE")
                     If x > 0 Then vit += 1
-                    x = InStr(temps, "VESCL")
+                    x = InStr(temps, "VESIC")
                     If x > 0 Then vit += 1
                     x = InStr(temps, "BLISTER")
                     If x > 0 Then vit += 1
