@@ -125,7 +125,7 @@ onerror:
         ' Stays True unless some illness is boosted below, including when no group qualifies.
         gnoircsatisfiesallsymptoms = True
         Dim position, savei, g, h, hit, additional As Integer
-        Dim temp, temp2, temp3, temp4 As String
+        Dim temp, temp2, temp3, temp4, wholecat As String
         Dim truecatmatch As Boolean
 
         Dim iui, iui2, iui3, iui4 As String
@@ -166,6 +166,8 @@ onerror:
             Do Until saveitpat(savei) = 0
                 truecatmatch = False
                 temp = GetDiseaseCategory(elements(saveitpat(savei)))
+                ' The infection groups below look for both words in the whole category text.
+                wholecat = UCase(temp)
                 ' Cleared for each illness so parts from the previous illness do not carry over.
                 temp2 = "" : temp3 = "" : temp4 = ""
 
@@ -182,13 +184,13 @@ onerror:
                     If temp2 <> "" And temp2 = iui Then truecatmatch = True
                     If temp3 <> "" And temp3 = iui Then truecatmatch = True
                     If temp4 <> "" And temp4 = iui Then truecatmatch = True
-                    If truecatmatch = False And iui = "Infection,Dermatitis" Then
-                        position = InStr(UCase(temp), "DERMATITIS") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui = "infection,dermatitis" Then
+                        position = InStr(wholecat, "DERMATITIS") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
 
-                    If truecatmatch = False And iui = "Infection,Brain" Then
-                        position = InStr(UCase(temp), "BRAIN") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui = "infection,brain" Then
+                        position = InStr(wholecat, "BRAIN") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
 
@@ -199,13 +201,13 @@ onerror:
                     If temp2 <> "" And temp2 = iui2 Then truecatmatch = True
                     If temp3 <> "" And temp3 = iui2 Then truecatmatch = True
                     If temp4 <> "" And temp4 = iui2 Then truecatmatch = True
-                    If truecatmatch = False And iui2 = "Infection,Dermatitis" Then
-                        position = InStr(UCase(temp), "DERMATITIS") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui2 = "infection,dermatitis" Then
+                        position = InStr(wholecat, "DERMATITIS") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
 
-                    If truecatmatch = False And iui2 = "Infection,Brain" Then
-                        position = InStr(UCase(temp), "BRAIN") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui2 = "infection,brain" Then
+                        position = InStr(wholecat, "BRAIN") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
                 End If
@@ -215,13 +217,13 @@ onerror:
                     If temp2 <> "" And temp2 = iui3 Then truecatmatch = True
                     If temp3 <> "" And temp3 = iui3 Then truecatmatch = True
                     If temp4 <> "" And temp4 = iui3 Then truecatmatch = True
-                    If truecatmatch = False And iui3 = "Infection,Dermatitis" Then
-                        position = InStr(UCase(temp), "DERMATITIS") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui3 = "infection,dermatitis" Then
+                        position = InStr(wholecat, "DERMATITIS") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
 
-                    If truecatmatch = False And iui3 = "Infection,Brain" Then
-                        position = InStr(UCase(temp), "BRAIN") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui3 = "infection,brain" Then
+                        position = InStr(wholecat, "BRAIN") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
                 End If
@@ -231,13 +233,13 @@ onerror:
                     If temp2 <> "" And temp2 = iui4 Then truecatmatch = True
                     If temp3 <> "" And temp3 = iui4 Then truecatmatch = True
                     If temp4 <> "" And temp4 = iui4 Then truecatmatch = True
-                    If truecatmatch = False And iui4 = "Infection,Dermatitis" Then
-                        position = InStr(UCase(temp), "DERMATITIS") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui4 = "infection,dermatitis" Then
+                        position = InStr(wholecat, "DERMATITIS") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
 
-                    If truecatmatch = False And iui4 = "Infection,Brain" Then
-                        position = InStr(UCase(temp), "BRAIN") : additional = InStr(UCase(temp), "INFECTION")
+                    If truecatmatch = False And iui4 = "infection,brain" Then
+                        position = InStr(wholecat, "BRAIN") : additional = InStr(wholecat, "INFECTION")
                         If position > 0 And additional > 0 Then truecatmatch = True
                     End If
                 End If
