@@ -76,9 +76,8 @@ Partial Public Class Analysis1
             Loop
         End If
 
-        ' This block checks the inquiry for abdominal pain but the candidate pattern for back
-        ' pain.
-        y = InStr(LCase(goriginalinquiry), "severe abdominal pain")
+        ' This block checks both the inquiry and the candidate pattern for back pain.
+        y = InStr(LCase(goriginalinquiry), "severe acute back pain")
         If y > 0 Then
             j = 1
             Do While saveitpat(j) <> 0
