@@ -184,10 +184,10 @@ Partial Public Class Analysis1
             Dim x As Integer = 1
             Do While saveitpat(x) <> Nothing
                 temp1 = GetFieldFromMain(elements(saveitpat(x)), "04")
-                ' Here the field must equal "KIDNEY" exactly and in the same case, while the
-                ' boosting branch below uppercases it and accepts any field that contains the
-                ' word.
-                If temp1 = "KIDNEY" Then
+                ' As in the boosting branch below, the field is uppercased and any field that
+                ' contains the word counts.
+                temp1 = UCase(temp1)
+                If InStr(temp1, "KIDNEY") > 0 Then
                     saveitsingle(x) = (saveitsingle(x)) / 2
                     If gtraceillnessname <> "" Then TraceAlgorithmResults(x, "MPKID kidney related inquiry", saveitsingle(x), "")
                 End If
@@ -209,11 +209,11 @@ Partial Public Class Analysis1
     Private Sub ProbSleepSymps()
         'In MPSLP we address the probabilties related to sleep disorders
         Dim found As Boolean
-        ' This routine triggers on the voice and speech words and adjusts illnesses whose category
+        ' This routine triggers on sleep words and adjusts illnesses whose category
         ' contains "SLEEP DISORDERS".
-        If InStr(UCase(goriginalinquiry), "VOICE") > 0 Then found = True
-        If InStr(UCase(goriginalinquiry), "SPEECH") > 0 Then found = True
-        If InStr(UCase(goriginalinquiry), "TALK") > 0 Then found = True
+        If InStr(UCase(goriginalinquiry), "SLEEP") > 0 Then found = True
+        If InStr(UCase(goriginalinquiry), "INSOMNIA") > 0 Then found = True
+        If InStr(UCase(goriginalinquiry), "SNOR") > 0 Then found = True
         If found = True Then
             Dim x As Integer = 1
             Do While saveitpat(x) <> Nothing
