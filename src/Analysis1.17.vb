@@ -35,7 +35,7 @@ Partial Public Class Analysis1
 				'if it is ear and heart is in it then ear does not match
 				If word(i) = "EAR" And tempvalue >= 2 Then
 					'word found we must check 1 before for HE
-					If InStr(UCase(goriginalinquiry), "HEART") - 1 = tempvalue Then
+					If InStr(UCase(goriginalinquiry), "HEART") + 1 = tempvalue Then
 						matched = False
 					End If
 				End If
@@ -330,7 +330,7 @@ On_Error_1:
 			End If
 
 			'this rule for Thymus is for a test environment only but could be useful
-			tempstring = InStr(goriginalinquiry, "thymus")
+			tempstring = InStr(UCase(goriginalinquiry), "THYMUS")
 			If tempstring > 0 Then
 				tempstring = InStr(gxlatedpattern(saveitpat(index)), "THYMUS")
 				If tempstring > 0 Then
