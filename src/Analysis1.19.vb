@@ -438,7 +438,7 @@ Private Sub AIBrain()
             oLocal = oLocal + 1
         End If
 
-        If InStr(oLocal2, "UNUSUAL EYE NOVE") > 0 Then
+        If InStr(oLocal2, "UNUSUAL EYE MOVE") > 0 Then
             oitemLocal(oLocal) = "BRAIN"
             oLocal = oLocal + 1
         End If
