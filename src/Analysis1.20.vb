@@ -149,10 +149,9 @@ Partial Public Class Analysis1
                 htsymptoms(q) = "SWOLL"
                 q = q + 1
             End If
-            ' "URIN" is also found inside "BLOOD IN URINE", so that phrase alone adds two
-            ' keywords. That gives shour = 2 and passes the threshold below, and it also counts
-            ' twice against any pattern holding it.
-            If InStr(strin, "URIN") > 0 Then
+            ' "URIN" is also found inside "BLOOD IN URINE", so that phrase is set aside here and
+            ' "URIN" counts only for another mention of urine.
+            If InStr(Replace(strin, "BLOOD IN URINE", ""), "URIN") > 0 Then
                 htsymptoms(q) = "URIN"
                 q = q + 1
             End If
@@ -408,8 +407,8 @@ Partial Public Class Analysis1
                 ' The score moves halfway toward guseprobability. For example, 0.2 with
                 ' guseprobability 0.8 gives 0.5.
                 saveitsingle(senarind) = (saveitsingle(senarind) + guseprobability) / 2 'add angina to the pattern
+                If gtraceillnessname <> "" Then TraceAlgorithmResults(senarind, "differentiating angina from heart block", saveitsingle(senarind), "")
             End If
-            If gtraceillnessname <> "" Then TraceAlgorithmResults(senarind, "differentiating angina from heart block", saveitsingle(senarind), "")
         End If
 
         If aa12 = True Then
