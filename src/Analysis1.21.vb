@@ -383,7 +383,7 @@ Jumpoutpat:
         If r = 0 Then
             ' A remembered answer is used first. An empty answer means the question has not been
             ' answered yet, so the dialog asks it and the reply is remembered.
-            t = AI5GLLisaPleaseProvideAnAnswer("Intermittent symptoms?")
+            t = AI5GLLisaPleaseProvideAnAnswer("intermittent symptoms")
             If t = "" Then
                 gnameconversation = "Request for clarification"
                 ' globalsavetemp1 to 3 are set before Form18 is shown, and globalsavetemp23 is
