@@ -11,7 +11,7 @@ Partial Public Class Analysis1
         Dim Counter As Integer
         Dim Total As Integer
 
-        Tvar = UCase(Tvar)
+        Tvar = UCase(goriginalinquiry)
 
         ' Terms are matched as substrings, so overlapping terms count more than once. "SEVERE
         ' HEADACHE" also scores "HEADACHE", and "RECURRENT INFECTIONS" also scores "INFECTION".
@@ -129,7 +129,7 @@ Partial Public Class Analysis1
                 ' compared with.
                 Dim ff As Single = Countws / Total
                 If ff > 1 Then ff = 1
-                saveitpat(Counter) = (saveitpat(Counter) + ff) / 2
+                saveitsingle(Counter) = (saveitsingle(Counter) + ff) / 2
 
                 If gtraceillnessname <> "" Then TraceAlgorithmResults(Counter, "free form matching prob", saveitsingle(Counter), "")
 
@@ -372,6 +372,7 @@ L0:
         Me.Cursor = Cursors.WaitCursor
         gdatabankdatabasename = "helpfile"
         My.Forms.Databank.Show()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub Text21_GotFocus(sender As Object, e As EventArgs) Handles Text21.GotFocus
