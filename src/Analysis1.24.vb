@@ -293,8 +293,8 @@ problem:
         Do Until saveitpat(x) = 0 'compare if the words in the inquiry share common meanings
             j = 0
             Dim w1, w2, w3, w4, w5, d1 As String
-            ' These are cleared once per pattern, not once per word, so a synonym set by an
-            ' earlier word stays in force for the later words of the same pattern.
+            ' These are cleared again for each word, so a synonym set by an earlier word does
+            ' not carry over to the later words of the same pattern.
             w1 = "" : w2 = "" : w3 = "" : w4 = "" : w5 = ""
             d1 = illdesc(saveitpat(x))
             ' Only the first 300 characters count, cut before translation, so text beyond them
@@ -309,6 +309,7 @@ problem:
                 If word(a) = "" Then Exit For
                 If a >= 50 Then Exit For
                 t = UCase(word(a))
+                w1 = "" : w2 = "" : w3 = "" : w4 = "" : w5 = ""
                 ' Each test below runs on t as already rewritten, so rewrites can chain and the
                 ' last matching rule decides t; reordering these blocks changes the result.
                 e = InStr(t, "ABDOM", CompareMethod.Binary)
@@ -363,17 +364,17 @@ problem:
                 If e > 0 Then
                     t = "DIARRH"
                 End If
-                ' This needs a space after EAR inside the word entry, so EARLY or a bare EAR does
-                ' not match; the padded result must then appear with spaces on both sides in the
-                ' description.
+                ' This needs a space or a period after EAR inside the word entry, so EARLY or a
+                ' bare EAR does not match; the padded result must then appear with spaces on both
+                ' sides in the description.
                 e = InStr(t, "EAR ", CompareMethod.Binary)
                 If e > 0 Then
                     t = " EAR "
-                    If e = 0 Then
-                        e = InStr(t, " EAR.", CompareMethod.Binary)    ' replacement of word
-                        If e > 0 Then
-                            t = " EAR "
-                        End If
+                End If
+                If e = 0 Then
+                    e = InStr(t, " EAR.", CompareMethod.Binary)    ' replacement of word
+                    If e > 0 Then
+                        t = " EAR "
                     End If
                 End If
                 e = InStr(t, "EATING", CompareMethod.Binary)
@@ -422,11 +423,11 @@ problem:
                 e = InStr(t, "ITCH", CompareMethod.Binary)
                 If e > 0 Then
                     t = "ITCH"
-                    If e = 0 Then
-                        e = InStr(t, "IRRIT", CompareMethod.Binary)   'replace with a common word
-                        If e > 0 Then
-                            t = "IRRIT"
-                        End If
+                End If
+                If e = 0 Then
+                    e = InStr(t, "IRRIT", CompareMethod.Binary)   'replace with a common word
+                    If e > 0 Then
+                        t = "IRRIT"
                     End If
                 End If
                 e = InStr(t, "JOINT", CompareMethod.Binary)
