@@ -124,28 +124,28 @@ dd56G:
 
             'Look at common cancer causes.
 
-            Length1 = InStr(gxlatedpattern(saveitpat(pp)), "CANCER")
+            Length1 = InStr(commoncause, "CANCER")
             ' Each further keyword is tried only while no earlier one matched. Any hit leaves
             ' Length1 above zero.
             If (Length1 = 0) Then
 
-                Length1 = InStr(gxlatedpattern(saveitpat(pp)), "HIV")
+                Length1 = InStr(commoncause, "HIV")
             End If
             If (Length1 = 0) Then
 
-                Length1 = InStr(gxlatedpattern(saveitpat(pp)), "CHEMOTHERAPY")
+                Length1 = InStr(commoncause, "CHEMOTHERAPY")
             End If
             If (Length1 = 0) Then
 
-                Length1 = InStr(gxlatedpattern(saveitpat(pp)), "HOMOSEXUAL")
+                Length1 = InStr(commoncause, "HOMOSEXUAL")
             End If
             If (Length1 = 0) Then
 
-                Length1 = InStr(gxlatedpattern(saveitpat(pp)), "GAY MALE")
+                Length1 = InStr(commoncause, "GAY MALE")
             End If
             If (Length1 = 0) Then
 
-                Length1 = InStr(gxlatedpattern(saveitpat(pp)), "DRUG USER")
+                Length1 = InStr(commoncause, "DRUG USER")
             End If
 
         End If
@@ -504,7 +504,7 @@ DoneProcessOpts4:
                 End If
 
                 If ((Len(chkname)) > 300) Then
-                    chkname = Microsoft.VisualBasic.Mid(chkname, 300)
+                    chkname = Microsoft.VisualBasic.Mid(chkname, 1, 300)
                 End If
                 chkname = TranslateDescription(chkname)
                 chkname = UCase(chkname)
