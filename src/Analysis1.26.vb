@@ -14,6 +14,7 @@ Partial Public Class Analysis1
         Dim j As Integer
         Dim counter As Integer
         Dim counter1 As Integer
+        Dim k As Integer
 
         Dim flagA As Boolean
         Dim flagD As Boolean
@@ -48,9 +49,10 @@ Partial Public Class Analysis1
                 If i = 0 Then i = InStr(as2, "ABDOM")
                 Do While i > 0 And counter1 < 20
                     counter1 = counter1 + 1
-                    i = InStr(i + 1, as2, "ABDOM")
-                    If i = 0 Then i = InStr(i + 1, as2, "VOMIT")
-                    If i = 0 Then i = InStr(i + 1, as2, "ABDOM")
+                    k = i
+                    i = InStr(k + 1, as2, "ABDOM")
+                    If i = 0 Then i = InStr(k + 1, as2, "VOMIT")
+                    If i = 0 Then i = InStr(k + 1, as2, "ABDOM")
                 Loop
             End If
 
@@ -400,13 +402,13 @@ pexit:
             ' pattern.
             If flagab = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "ABDOMINAL CRAMPS") > 0 Then
                 snq = True
-            ElseIf flagbdi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLOOD IN DIARHEA") > 0 Then
+            ElseIf flagbdi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLOOD IN DIARRHEA") > 0 Then
                 snq = True
-            ElseIf flagbdi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLOOD IN DIARHOEA") > 0 Then
+            ElseIf flagbdi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLOOD IN DIARRHOEA") > 0 Then
                 snq = True
             ElseIf flagbur = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLOOD IN URINE") > 0 Then
                 snq = True
-            ElseIf flagbvi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLURRED VISION OR DEAFNESS") > 0 Then
+            ElseIf flagbvi = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "BLURRED VISION OR IMPAIRED VISION") > 0 Then
                 snq = True
             ElseIf flagdea = True AndAlso InStr(gxlatedpattern(saveitpat(findit)), "IMPAIRED HEARING OR DEAFNESS") > 0 Then
                 snq = True
