@@ -222,7 +222,7 @@ AnotherError:
             End If
 
             If InStr(gasta, "EAR", CompareMethod.Binary) > 0 Then
-                If InStr(gastb, "HEART", CompareMethod.Binary) <= 0 Then 'patch for heart matching
+                If InStr(gastb, "EAR", CompareMethod.Binary) > 0 And InStr(gastb, "HEART", CompareMethod.Binary) <= 0 Then 'patch for heart matching
                     sngprob = sngprob + sngprobandcount
                 End If
             End If
