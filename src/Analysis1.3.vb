@@ -33,9 +33,9 @@ Partial Public Class Analysis1
         While CombinedSymptoms(currpat) <> ""
             startpos = InStr(1, UCase(CombinedSymptoms(currpat)), workstring1)
             ' Both parts must occur somewhere in the phrase, in any order. With no separator
-            ' workstring3 stays empty, and InStr with an empty search string returns 1, so the
-            ' single term decides alone.
-            If startpos > 0 And workstring2 <> "" Then startpos = InStr(1, UCase(CombinedSymptoms(currpat)), workstring3)
+            ' workstring3 stays empty and the second test is skipped, so the single term decides
+            ' alone.
+            If startpos > 0 And workstring3 <> "" Then startpos = InStr(1, UCase(CombinedSymptoms(currpat)), workstring3)
             If startpos > 0 Then
                 'convert stored to display version
                 fullitem = CombinedSymptoms(currpat)
