@@ -558,7 +558,7 @@ Partial Public Class Analysis1
                 If temparrayinquiry(counter) = "swollen elbow/s" And IsThereAnAlternateMatch(gxlatedpattern(pnumber), "SWOLLEN JOINT/S", "") = True Then
                     temparraymatched(counter) = 1
                     If work = "" Then
-                        work = "Inquiry items not matched directly but considered as matched" & nl & nl & "   " & "swollen elbows/s"
+                        work = "Inquiry items not matched directly but considered as matched" & nl & nl & "   " & "swollen elbow/s"
                     Else
                         work = work & nl & "   " & "swollen elbow/s"
                     End If
