@@ -39,12 +39,14 @@ Partial Class Analysis1
             message = ""
             zless = CStr(List6.SelectedItem)
             j = 1
-            ' The term is stored in the first empty slot of savehistory. At least one empty slot
-            ' must exist, or the index runs past the end of the array.
-            Do While savehistory(j) <> ""
+            ' The term is stored in the first empty slot of savehistory. If no slot is empty,
+            ' the term is not stored.
+            Do While j <= UBound(savehistory) AndAlso savehistory(j) <> ""
                 j = j + 1
             Loop
-            savehistory(j) = zless
+            If j <= UBound(savehistory) Then
+                savehistory(j) = zless
+            End If
             zess1 = Trim(zless)
             j = 1
             Do While j < gsavea1ptr
@@ -95,6 +97,7 @@ Partial Class Analysis1
         globalsavetemp2 = globalsavetemp2 + nl + "F11 save current inquiry"
         globalsavetemp2 = globalsavetemp2 + nl + "F12 recall saved inquiry"
         Form13.Show()
+        Me.Cursor = Windows.Forms.Cursors.Default
     End Sub
 
     Public Sub mnAskInfo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnAskInfo.Click
@@ -386,6 +389,12 @@ Partial Class Analysis1
 			Combo4.Text = GetFieldFromUserData(guserdata(gcurrentrecord), "05")
 			requiredmatches.Text = GetFieldFromUserData(guserdata(gcurrentrecord), "06")
 			patrealage.Text = GetFieldFromUserData(guserdata(gcurrentrecord), "07")
+			Check1.CheckState = CheckState.Unchecked
+			Check2.CheckState = CheckState.Unchecked
+			Check3.CheckState = CheckState.Unchecked
+			Check9.CheckState = CheckState.Unchecked
+			Check4.CheckState = CheckState.Unchecked
+			Check5.CheckState = CheckState.Unchecked
 			If GetFieldFromUserData(guserdata(gcurrentrecord), "08") = "M" Then
 				Check1.CheckState = CheckState.Checked
 			End If
@@ -633,6 +642,8 @@ Partial Class Analysis1
         MsgBox("Written to file")
         Exit Sub
 L0:
+        On Error Resume Next
+        FileClose(31)
         MsgBox("File not written. May already exist")
         Exit Sub
 
