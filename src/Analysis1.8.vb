@@ -210,6 +210,7 @@ Partial Public Class Analysis1
         ' are in place when that form opens.
         ghelpcalled = 0 'v1770
         Form13.Show() 'v12
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Sub hcritchild_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles hcritchild.Click
@@ -227,6 +228,7 @@ Partial Public Class Analysis1
         globalsavetemp2 = TranslateDescription(globalsavetemp2)
         ghelpcalled = 0 'v1770
         Form13.Show() 'v12
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Sub hcritelder_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles hcritelder.Click
@@ -244,6 +246,7 @@ Partial Public Class Analysis1
         globalsavetemp2 = TranslateDescription(globalsavetemp2)
         ghelpcalled = 0 'v1770
         Form13.Show() 'v12
+        Me.Cursor = Cursors.Default
     End Sub
 	
     Public Sub hdocs_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles hdocs.Click
@@ -251,6 +254,7 @@ Partial Public Class Analysis1
         gwantdoctitle = "Documentation and General Concepts"
         gdatabankdatabasename = "helpfile"
         Databank.Show() 'v6
+        Me.Cursor = Cursors.Default
     End Sub
 
     Public Sub hfirstime_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles hfirstime.Click
@@ -258,6 +262,7 @@ Partial Public Class Analysis1
         Me.Cursor = Cursors.WaitCursor
         gdatabankdatabasename = "helpfile"
         Databank.Show() 'v6
+        Me.Cursor = Cursors.Default
     End Sub
 	
     Private Sub Combo4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo4.SelectedIndexChanged
@@ -384,6 +389,9 @@ norecord:
         gftremble = False
         gfvulva = False 'v1608
         gfabdomenmeals = False  'v1794
+        gfbreast = False
+        gfurinary = False
+        gfecg = False
     End Sub
 	
     Private Sub CheckList4CheckedItems()
@@ -420,6 +428,9 @@ norecord:
         gfvulva = False 'v1608
         gftremble = False 'v1608
         gfabdomenmeals = False  'v1794
+        gfbreast = False
+        gfurinary = False
+        gfecg = False
 
 
         ' Each test compares against the exact text added in Command7_Click, so renaming an item
@@ -694,13 +705,14 @@ norecord:
         globalsavetemp3 = "" 'v1850
         globalsavetemp1 = "Critical Symptoms during Pregnancy"
         nl = Chr(13) & Chr(10)
-        globalsavetemp2 = critical(1)
-        For i = 64 To 74
+        globalsavetemp2 = critical(64)
+        For i = 65 To 74
             globalsavetemp2 = globalsavetemp2 & nl & nl & critical(i)
         Next i
         globalsavetemp2 = TranslateDescription(globalsavetemp2)
         ghelpcalled = 0
         Form13.Show()
+        Me.Cursor = Cursors.Default
 
     End Sub
 	
