@@ -592,6 +592,7 @@ L0:
         Dim targetb As String
         Dim foundb As Short
         targetb = Trim(CStr(List2.SelectedItem))
+        If targetb = "" Then Exit Sub
         ' The text after the first space, once trimmed, is the symptom: "12  fever" gives "fever".
         ' If there is no space, InStr returns 0 and the whole text is used.
         foundb = InStr(targetb, " ")
