@@ -46,7 +46,7 @@ Partial Class Brain
 		' message. An empty path from LoadAPicture shows nothing.
 		On Error GoTo DisplayImageError
 		If b = "" Then Return
-		Picture1.Image = System.Drawing.Image.FromFile(b)
+		ShowPictureFile(b)
 		Picture1.Visible = True
 		' Display starts at picture 1, so only the right arrow can apply.
 		If gimagetable(gcurrentpictureptr + 1) <> "" Then rightarrowmain.Visible = True
@@ -54,6 +54,11 @@ Partial Class Brain
 		Return
 DisplayImageError: 
 		MsgBox("Missing picture " & gimagetable(gcurrentpictureptr))
+	End Sub
+	Private Sub ShowPictureFile(ByVal path As String)
+		Dim previous As System.Drawing.Image = Picture1.Image
+		Picture1.Image = System.Drawing.Image.FromFile(path)
+		If previous IsNot Nothing Then previous.Dispose()
 	End Sub
 	Private Sub FormatFields()
 		Dim iptr As Short
@@ -64,6 +69,7 @@ DisplayImageError:
         If gmaintmaincurptr = 0 Then Return
         ClearFields()
         Picture4.Visible = False
+        If Picture1.Image IsNot Nothing Then Picture1.Image.Dispose()
         Picture1.Image = Nothing
         ' Clearing the table leaves empty slots at 0 and after the last path, and that is how the
         ' arrows find both ends.
@@ -239,6 +245,7 @@ DisplayImageError:
 		Loop 
 		FileClose(72)
 OpenFileError: 
+		FileClose(72)
 	End Sub
 	Private Sub SaveToFile()
 
@@ -260,6 +267,8 @@ OpenFileError:
 		gdatabaseupdated = False
 		FileClose(13)
 SaveToFileError: 
+		FileClose(13)
+		If gdatabaseupdated Then MsgBox("The data could not be saved", , ggeneraltitle)
 	End Sub
 	''' <summary>
 	''' Resets every label to the unselected colour; callers then mark the chosen one white.
@@ -283,10 +292,10 @@ SaveToFileError:
 		Me.Cursor = Cursors.WaitCursor
 		dialog = New OpenFileDialog
 		dialog.InitialDirectory = "c:\"
-		dialog.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.png"
+		dialog.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.jpg"
 		dialog.FilterIndex = 1
 		dialog.RestoreDirectory = True
-		dialog.ShowDialog()
+		If dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Me.Cursor = Cursors.Default : Exit Sub
 		If images.Text = "" Then
 			images.Text = dialog.FileName
 		Else
@@ -326,7 +335,7 @@ SaveToFileError:
 		' Picture4_Click sets gsavecurptr before opening DiseaseEntry; a non-zero value reselects
 		' that entry.
 		If Not (gsavecurptr = 0) Then gmaintmaincurptr = gsavecurptr : FormatFields() : labfield1_Click(labfield1, New System.EventArgs())
-		If ghelpenabled And Not gbrainpresactive Then MsgBox("There are two aspects to this function. There is the maintenance (add/update) and analysis funciton.")
+		If ghelpenabled Then MsgBox("There are two aspects to this function. There is the maintenance (add/update) and analysis funciton.")
 		gbrainpresactive = True
 		gentrypointer = 0
 		gdatabaseupdated = False
@@ -508,7 +517,7 @@ SaveToFileError:
 		gcurrentpictureptr = gcurrentpictureptr - 1
 		b = LoadAPicture(gimagetable(gcurrentpictureptr))
 		On Error GoTo DisplayImageError
-		Picture1.Image = System.Drawing.Image.FromFile(b)
+		ShowPictureFile(b)
 		Picture1.Visible = True
 		rightarrowmain.Visible = True
 
@@ -531,6 +540,8 @@ DisplayImageError:
 		Dim a, aptr As Short
 		Dim b As Boolean
 		Dim s, st As String
+		' BuildList1 clears List1, which fires this with no item; the current entry is kept.
+		If List1.SelectedItem Is Nothing Then Exit Sub
 		Me.Cursor = Cursors.WaitCursor
         gmaintmaincurptr = 0
         gcurrententryname = ""
@@ -566,7 +577,7 @@ DisplayImageError:
 		Loop
 
         ' a has already moved one past the matching record, hence a - 1.
-        gmaintmaincurptr = a - 1
+        If b Then gmaintmaincurptr = a - 1
 
 		gimage = ""
 
@@ -576,6 +587,7 @@ DisplayImageError:
 	End Sub
 	Private Sub List2_SelectedIndexChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles List2.SelectedIndexChanged
         Dim x, b As String
+		If List2.SelectedItem Is Nothing Then Exit Sub
 
         ' labfield6_Click makes Symptoms/Signs current, so the gmaintmainfieldname check below
         ' always passes and the item goes into field 6.
@@ -652,6 +664,7 @@ DisplayImageError:
 	End Sub
 	Private Sub List6_SelectedIndexChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles List6.SelectedIndexChanged
 		Dim s, st As String
+		If List6.SelectedItem Is Nothing Then Exit Sub
 
         labfield6_Click(labfield6, New System.EventArgs())
 
@@ -730,7 +743,7 @@ DisplayImageError:
 			If gbrainmindarray(a) <> "0" AndAlso LCase(TranslateDescription(GetFieldValue(gbrainmindarray(a), "15"))) = LCase(st) Then b = True
 			a = a + 1
 		Loop 
-		gmaintmaincurptr = a - 1
+		If b Then gmaintmaincurptr = a - 1
 		gimage = ""
 		FormatFields()
 		labfield1_Click(labfield1, New System.EventArgs())
@@ -767,6 +780,7 @@ DisplayImageError:
 		Loop 
 		If b Then
 			MsgBox("Entry by the same name already exists", , ggeneraltitle)
+			Me.Cursor = Cursors.Default
 			Exit Sub
 		End If
 		Me.Cursor = Cursors.WaitCursor
@@ -791,21 +805,31 @@ DisplayImageError:
         Me.Cursor = Cursors.WaitCursor
 		If gdatabaseupdated Then SaveToFile()
 		' Only this path saves. Exit (without saving) ends the process directly.
+		If gdatabaseupdated Then Me.Cursor = Cursors.Default : Exit Sub
 		Close()
 	End Sub
 	Public Sub mncopy_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnCopy.Click
-		' Clipboard.SetText throws on an empty string. With no selection the error is skipped,
-		' after the clipboard has already been cleared.
-		On Error Resume Next
+		' With nothing selected, the clipboard is left as it was. A clipboard error is reported
+		' to the user.
+		On Error GoTo CopyFailed
+		If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
 		Clipboard.SetText(Text1.SelectedText)
+		Exit Sub
+CopyFailed:
+		MsgBox("Unable to copy to the clipboard")
 	End Sub
 	Public Sub mnCut_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnCut.Click
-		' As in copy, an empty selection makes SetText fail and the error is skipped.
-		On Error Resume Next
+		' As in copy, an empty selection leaves the clipboard as it was. A clipboard error is
+		' reported and the selection is kept.
+		On Error GoTo CutFailed
+		If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
 		Clipboard.SetText(Text1.SelectedText)
 		Text1.SelectedText = ""
+		Exit Sub
+CutFailed:
+		MsgBox("Unable to copy to the clipboard")
 	End Sub
 	Public Sub mnexitnosave_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnExitNoSave.Click
 		' End stops the program at once: no closing handlers run, and database changes not yet
@@ -866,7 +890,7 @@ DisplayImageError:
                 Text1.SelectionLength = Len(s)
             End If
 		End If
-			gsavesearchtext = t
+			gsavesearchtext = s
 			glastoffeset = a
 
 	End Sub
@@ -948,8 +972,8 @@ DisplayImageError:
 	''' <summary>
 	''' Undo takes the top of the stack, which is the slot before the first empty one. The top
 	''' usually equals the current text, so it steps back one more when a &gt; 2. Example: stack
-	''' "a","ab","abc" with Text1 "abc" gives a = 3, then 2, so Text1 becomes "ab" and slot 2 is
-	''' cleared.
+	''' "a","ab","abc" with Text1 "abc" gives a = 3, then 2, so Text1 becomes "ab" and slots 3 and 2
+	''' are cleared.
 	''' </summary>
 	Public Sub mnundo_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnundo.Click
 		Dim a As Short
@@ -960,7 +984,7 @@ DisplayImageError:
 		Loop 
 		If a > 1 Then a = a - 1
 		If gundo(a) <> "" Then
-			If gundo(a) = Text1.Text And a > 2 Then a = a - 1
+			If gundo(a) = Text1.Text And a > 2 Then gundo(a) = "" : a = a - 1
 			Text1.Text = gundo(a)
 			gundo(a) = ""
 		End If
@@ -992,7 +1016,7 @@ DisplayImageError:
 		gcurrentpictureptr = gcurrentpictureptr + 1
 		b = LoadAPicture(gimagetable(gcurrentpictureptr))
 		On Error GoTo DisplayImageError
-		Picture1.Image = System.Drawing.Image.FromFile(b)
+		ShowPictureFile(b)
 		Picture1.Visible = True
         leftarrowmain.Visible = True
 
@@ -1171,6 +1195,7 @@ DisplayImageError:
     End Sub
 
     Private Sub List4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles List4.SelectedIndexChanged
+		If List4.SelectedItem Is Nothing Then Exit Sub
 		labfield8_Click(labfield8, New System.EventArgs())
 
 		' Appends the item to field 8 as a comma list.
@@ -1434,7 +1459,7 @@ DisplayImageError:
         If s = "" Then Exit Sub
 		s = LCase(s)
 		' A trailing "s" is dropped as a crude singular: "headaches" becomes "headache".
-		If Microsoft.VisualBasic.Right(s, 1) = "s" Then
+		If Microsoft.VisualBasic.Right(s, 1) = "s" AndAlso s <> "aids" Then
 			s = Mid(s, 1, Len(s) - 1)
 		End If
 
