@@ -790,9 +790,9 @@ Partial Friend Class BrainAnalysis
 			addclause = ImproveFormat(addclause)
 		End If
 
-		' InStr is a substring test. Once "headache/s - severe" is in the inquiry, choosing
-		' "headache/s" is reported as already present.
-		If InStr(inquiry.Text, addclause) > 0 Then
+		' The test matches whole comma-separated entries, so "headache/s - severe" in the inquiry
+		' does not stop "headache/s" being added.
+		If InStr("," & Replace(inquiry.Text, ", ", ",") & ",", "," & addclause & ",") > 0 Then
 			' Setting the flag around MsgBox means the Activated that follows its closing only
 			' restores the cursor and focus.
 			gmessageboxshown = True
@@ -806,8 +806,8 @@ Partial Friend Class BrainAnalysis
 		' Trimming first lets the trailing-comma test see a comma that was followed by spaces.
 		' "nausea," plus "fatigue" gives "nausea,fatigue", and "nausea" plus "fatigue" gives the
 		' same.
+		inquiry.Text = Trim(inquiry.Text)
 		If inquiry.Text <> "" Then
-			inquiry.Text = Trim(inquiry.Text)
 
 			If Strings.Right(inquiry.Text, 1) = "," Then
 				inquiry.Text = inquiry.Text & addclause
