@@ -112,7 +112,7 @@ Partial Friend Class BrainAnalysis
                     If gg > 0 Then historyofmigraines.CheckState = System.Windows.Forms.CheckState.Checked
                     gg = InStr(gyear, "light sensit")
                     If gg > 0 Then light.CheckState = System.Windows.Forms.CheckState.Checked
-                    gg = InStr(gyear, "photophobt")
+                    gg = InStr(gyear, "photophob")
                     If gg > 0 Then light.CheckState = System.Windows.Forms.CheckState.Checked
                     gg = InStr(gyear, "sound sensit")
                     If gg > 0 Then sound.CheckState = System.Windows.Forms.CheckState.Checked
@@ -148,9 +148,9 @@ Partial Friend Class BrainAnalysis
                         If gage <= 11 Then child.CheckState = System.Windows.Forms.CheckState.Checked
                         If gage >= 65 Then over70.CheckState = System.Windows.Forms.CheckState.Checked
 
-                        ' An age of 0 or below matches no band, so Combo1 stays empty. Ages above
+                        ' An age below 0 matches no band, so Combo1 stays empty. Ages above
                         ' 89 all fall into "90-120".
-                        If gage > 0 And gage < 3 Then Combo1.Text = "0-2"
+                        If gage >= 0 And gage < 3 Then Combo1.Text = "0-2"
                         If gage > 2 And gage < 6 Then Combo1.Text = "3-5"
                         If gage > 5 And gage < 10 Then Combo1.Text = "6-9"
                         If gage > 9 And gage < 20 Then Combo1.Text = "10-19"
@@ -267,9 +267,9 @@ Partial Friend Class BrainAnalysis
         ' ImproveFormat first.
         If gcurrentlist <> "hl" Then ginquiry = ImproveFormat(ginquiry)
 
-        ' Any substring match counts as already present. An item contained within a longer phrase
-        ' already in the inquiry is refused.
-        gx = InStr(inquiry.Text, ginquiry)
+        ' Only a whole comma-separated entry counts as already present, so "headache" can join an
+        ' inquiry that holds "throbbing headache".
+        gx = InStr("," & Replace(inquiry.Text, ", ", ",") & ",", "," & ginquiry & ",")
         If gx > 0 Then
             ' The flag stays True only while the modal box is open.
             gmessageboxshown = True
@@ -278,8 +278,8 @@ Partial Friend Class BrainAnalysis
             Exit Sub
         End If
 
+        inquiry.Text = Trim(inquiry.Text)
         If inquiry.Text <> "" Then
-            inquiry.Text = Trim(inquiry.Text)
             ' When the inquiry already ends with a comma, no second comma is added.
             If VB.Right(inquiry.Text, 1) = "," Then
                 inquiry.Text = inquiry.Text & ginquiry
@@ -300,8 +300,8 @@ Partial Friend Class BrainAnalysis
         ' once.
         ginquiry = List7.SelectedItem
         ginquiry = ImproveFormat(ginquiry)
+        inquiry.Text = Trim(inquiry.Text)
         If inquiry.Text <> "" Then
-            inquiry.Text = Trim(inquiry.Text)
             If VB.Right(inquiry.Text, 1) = "," Then
                 inquiry.Text = inquiry.Text & ginquiry
             Else
