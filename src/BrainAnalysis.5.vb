@@ -215,7 +215,7 @@ Partial Friend Class BrainAnalysis
 		List8.Items.Add(("Multiple Sclerosis 1 in 700"))
 		List8.Items.Add(("Aneurysm (burst)about 1 in 10,000 in USA"))
 		List8.Items.Add(("Huntington's disease (chorea) 1 in 10,000"))
-		List8.Items.Add(("Brain tumour 1 in 20,000"))
+		If gusaversion <> 1 Then List8.Items.Add(("Brain tumour 1 in 20,000"))
 		
 		If gusaversion = 1 Then
 			List8.Items.Add(("Brain tumor 1 in 20,000"))
