@@ -143,10 +143,9 @@ Partial Friend Class BrainAnalysis
 					'find out if diagnosis list is present
 					pointer = VB.InStr(LCase(thefield), "diagnosis history:")
 					If pointer > 0 Then
-						' Len("Diagnosis history:") is 18, so the text is taken from character 19
-						' of the field. This relies on the label opening the first sentence,
-						' whatever position InStr found it at.
-						thefield = Mid(thefield, Len("Diagnosis history:") + 1, 32000)
+						' Len("Diagnosis history:") is 18, so the text is taken from the character
+						' just after the label, at whatever position InStr found it.
+						thefield = Mid(thefield, pointer + Len("Diagnosis history:"), 32000)
 						thefield = Trim(thefield)
 						templist = ParseUsingComma(thefield)
 						
@@ -185,6 +184,10 @@ Partial Friend Class BrainAnalysis
 			brainpointer = brainpointer + 1
 		Loop 
 		
+		p = 1
+		Do While saveitkeysymp(p) <> ""
+			p = p + 1
+		Loop 
 		gsavea1ptr = p
 		SortShortList()
 		
