@@ -125,13 +125,13 @@ Partial Class BrainAnalysis
             List1.Items.Clear()
             counter = 1
             While gbigone(counter) <> ""
-                thestartpos = InStr(gbigone(counter), aMCR)
+                thestartpos = InStr(LCase(gbigone(counter)), aMCR)
                 If thestartpos > 0 Then
                     If secondMCR = "" Then
                         List1.Items.Add(gbigone(counter))
                     End If
                     If secondMCR <> "" Then
-                        thestartpos = InStr(gbigone(counter), secondMCR)
+                        thestartpos = InStr(LCase(gbigone(counter)), secondMCR)
                         If thestartpos > 0 Then List1.Items.Add(gbigone(counter))
                     End If
                 End If
@@ -160,6 +160,7 @@ Partial Class BrainAnalysis
                     ' field 16 in brackets.
                     temp = samicheck & "    [" & patientpart & "]"
                     thestartpos = InStr(LCase(temp), aMCR)
+                    If thestartpos > 0 And secondMCR <> "" Then thestartpos = InStr(LCase(temp), secondMCR)
                     If thestartpos > 0 Then
                         ' The key wraps both fields in Chr(1) delimiters, so identical pairs from
                         ' different records count as one patient.
