@@ -64,6 +64,7 @@ Public Class Conversations
     Private Sub UpdateConversationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateConversationToolStripMenuItem.Click
 
         Dim newprocedure, temp3 As String
+        Dim counter As Integer
 
         Me.Cursor = Cursors.WaitCursor
         ' gspecupdated is 0 until ListClicked finds a conversation or a new one is added.
@@ -75,6 +76,12 @@ Public Class Conversations
         newprocedure = Text1.Text
         newprocedure = RemoveCRLFf(newprocedure)
         Text2.Text = Trim(Text2.Text)
+        If InStr(Text2.Text, ",") > 0 Or InStr(Text2.Text, ";") > 0 Or InStr(Text2.Text, "[") > 0 Or InStr(Text2.Text, "]") > 0 Then MsgBox("The characters , ; [ ] are not allowed as part of the name") : Me.Cursor = Cursors.Default : Exit Sub
+        counter = 1
+        Do While gbigone(counter) <> ""
+            If counter <> gspecupdated And LCase(Mid(gbigone(counter), 1, Len(Text2.Text) + 2)) = LCase(Text2.Text) + "//" Then MsgBox("Conversation by the same name already exists") : Me.Cursor = Cursors.Default : Exit Sub
+            counter = counter + 1
+        Loop
         temp3 = Text2.Text + "//" + newprocedure
         ' The selected slot is overwritten in place under the trimmed name, so gspecupdated still
         ' points at it.
@@ -101,15 +108,15 @@ Public Class Conversations
         If counter = 0 Then whatcharacter = "]" : counter = InStr(Text2.Text, "]")
         If counter > 0 Then MsgBox("The character " + whatcharacter + " is not allowed as part of the name") : Me.Cursor = Cursors.Default : Exit Sub
         Me.Cursor = Cursors.Default
-        temp3 = Text2.Text + "//"
+        temp3 = LCase(Trim(Text2.Text)) + "//"
         flen = Len(temp3)
         isthere = 0
         counter = 1
         ' Names are compared with "//" appended, so "Cough" does not match "Cough Algorithm". The
-        ' comparison is case-sensitive and uses Text2 before trimming.
+        ' comparison ignores case and uses Text2 after trimming.
         Do While gbigone(counter) <> "" And isthere = 0
 
-            If Mid(gbigone(counter), 1, flen) = temp3 Then isthere = counter
+            If LCase(Mid(gbigone(counter), 1, flen)) = temp3 Then isthere = counter
             counter = counter + 1
         Loop
         If isthere <> 0 Then MsgBox("Conversation by the same name already exists") : Me.Cursor = Cursors.Default : Exit Sub
@@ -550,22 +557,31 @@ widtherror:
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
 
 
-        ' Clipboard.SetText throws on empty text. With no selection, the error is swallowed and
-        ' the clipboard is left cleared.
-        On Error Resume Next
+        ' With nothing selected, the clipboard is left as it was. A clipboard error is reported
+        ' to the user.
+        On Error GoTo CopyFailed
+        If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text1.SelectedText)
+        Exit Sub
+CopyFailed:
+        MsgBox("Unable to copy to the clipboard")
 
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
 
-        ' As with Copy, an empty selection leaves the clipboard cleared and Text1 unchanged.
-        On Error Resume Next
+        ' As with Copy, an empty selection leaves the clipboard as it was. A clipboard error is
+        ' reported and the selection is kept.
+        On Error GoTo CutFailed
+        If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text1.SelectedText)
         Text1.SelectedText = ""
+        Exit Sub
+CutFailed:
+        MsgBox("Unable to copy to the clipboard")
 
     End Sub
 
@@ -1012,7 +1028,7 @@ widtherror:
         PrintLine(31, temp6)
         temp6 = " "
         PrintLine(31, temp6)
-        temp6 = Text1.Text
+        temp6 = ""
         PrintLine(31, temp6)
         temp6 = ""
         PrintLine(31, temp6)
@@ -1024,6 +1040,7 @@ widtherror:
         MsgBox("Written to file")
         Exit Sub
 8:
+        FileClose(31)
         MsgBox("File not written. May already exist or file path error.")
     End Sub
 
