@@ -171,6 +171,7 @@ Partial Class Databank
             Dim stedata As String
             Dim stetrans As String
             stedata = gpatsfield9
+            header4.Text = "" : header5.Text = "" : header6.Text = "" : header7.Text = "" : header8.Text = ""
             If stedata <> "" And slen = False Then
                 stedata = EncodeText(stedata)
                 mpos = InStr(stedata, vbTab)
@@ -207,7 +208,7 @@ Partial Class Databank
 
             End If
             ' An empty field9 blanks all five headers.
-            If stedata = "" Then
+            If gpatsfield9 = "" Then
                 header4.Text = "" : header5.Text = "" : header6.Text = "" : header7.Text = "" : header8.Text = ""
             End If
 
@@ -463,7 +464,7 @@ Partial Class Databank
                 prntext = ""
                 hit2 = InStr(gbigonedata(dnum), Chr(1) & "06")
                 If hit2 > 0 Then		'find the treatment
-                    prntext = Mid(gbigonedata(dnum), hit2 + 2, 32000) 'end of category <term>
+                    prntext = Mid(gbigonedata(dnum), hit2 + 3, 32000) 'end of category <term>
                     hit2 = InStr(prntext, Chr(1))
                     If hit2 > 0 Then
                         prntext = Mid(prntext, 1, hit2)
