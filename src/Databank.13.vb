@@ -273,7 +273,9 @@ Partial Class Databank
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         ' Any failure from here on, such as a missing file, jumps to the fallback.
         On Error GoTo Label989
+        Dim oldimage As Image = Picture2.Image
         Picture2.Image = Image.FromFile(apicturefile)
+        If oldimage IsNot Nothing Then oldimage.Dispose()
 
         ' Each arrow is shown only when the neighbouring slot is non-empty.
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
@@ -475,7 +477,9 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
+        Dim oldimage As Image = Picture2.Image
         Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
+        If oldimage IsNot Nothing Then oldimage.Dispose()
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
@@ -497,7 +501,9 @@ Label989:
         End If
 
         If picturequalified <> "" Then
+            oldimage = Picture2.Image
             Picture2.Image = Image.FromFile(picturequalified)
+            If oldimage IsNot Nothing Then oldimage.Dispose()
 
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True
@@ -531,7 +537,9 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
+        Dim oldimage As Image = Picture2.Image
         Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
+        If oldimage IsNot Nothing Then oldimage.Dispose()
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
@@ -553,7 +561,9 @@ Label989:
         End If
 
         If picturequalified <> "" Then
+            oldimage = Picture2.Image
             Picture2.Image = Image.FromFile(picturequalified)
+            If oldimage IsNot Nothing Then oldimage.Dispose()
 
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True
