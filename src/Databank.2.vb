@@ -412,7 +412,7 @@ L1:
         Cursor = Cursors.WaitCursor
 
         d.InitialDirectory = "c:\"
-        d.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.png"
+        d.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.jpg"
         d.FilterIndex = 1
         d.RestoreDirectory = True
         d.ShowDialog()
