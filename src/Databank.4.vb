@@ -152,12 +152,16 @@ Partial Friend Class Databank
 	End Sub
 	
 	Sub mncopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mncopy.Click
-		' With nothing selected, SetText gets an empty string and raises an error. Resume Next
-		' swallows that error, so the clipboard is left cleared.
-		On Error Resume Next
+		' With nothing selected, the clipboard is left as it was. A clipboard error is reported
+		' to the user.
+		On Error GoTo CopyFailed
+		If Text1.SelectedText = "" Then Exit Sub
 		My.Computer.Clipboard.Clear()
 		
 		Clipboard.SetText(Text1.SelectedText) '--to place text on clipboard
+		Exit Sub
+CopyFailed:
+		MsgBox("Unable to copy to the clipboard")
 		
 	End Sub
 	
@@ -178,14 +182,18 @@ Partial Friend Class Databank
 	End Sub
 	
 	Sub mnCut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnCut.Click
-		' As with copy, an empty selection makes SetText fail silently. The clipboard ends up
-		' cleared and the next line changes nothing.
-		On Error Resume Next
+		' As with copy, an empty selection leaves the clipboard as it was. A clipboard error is
+		' reported and the selection is kept.
+		On Error GoTo CutFailed
+		If Text1.SelectedText = "" Then Exit Sub
 		My.Computer.Clipboard.Clear()
 		
 		Clipboard.SetText(Text1.SelectedText)
 		' This removes the selection from the box after its text has gone to the clipboard.
 		Text1.SelectedText = ""
+		Exit Sub
+CutFailed:
+		MsgBox("Unable to copy to the clipboard")
 		
 	End Sub
 	
