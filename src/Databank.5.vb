@@ -239,7 +239,7 @@ Partial Friend Class Databank
         ' The US spelling goes before Ethionamide and the British one after Methyldopa, so the
         ' list stays alphabetical in either spelling.
         If gusaversion = 1 Then
-            Text1.Text = Text1.Text & nl & nl & "Estrogens"
+            Text1.Text = Text1.Text & nl & "Estrogens"
         End If
         Text1.Text = Text1.Text & nl & "Ethionamide"
         Text1.Text = Text1.Text & nl & "Griseofulvin"
@@ -271,8 +271,7 @@ Partial Friend Class Databank
         Text1.Text = Text1.Text & nl & "Sedatives"
 
         Text1.Text = Text1.Text & nl & nl & UCase("Spermatogenesis or Oogenesis")
-        Text1.Text = Text1.Text & nl & nl & UCase("Spermatogenesis or Oogenesis")
-        Text1.Text = Text1.Text & nl & "Cytotoxic agents"
+        Text1.Text = Text1.Text & nl & nl & "Cytotoxic agents"
 
         Text1.Text = Text1.Text & nl & nl & UCase("priapism")
         Text1.Text = Text1.Text & nl & nl & "Trazodone"
