@@ -95,6 +95,7 @@ Partial Friend Class Databank
 			Text1.Text = Text1.Text & nl & "Diarrhea or Colitis"
 		End If
 		Text1.Text = Text1.Text & nl & "Diffuse Hepatocellular Damage"
+		Text1.Text = Text1.Text & nl & "Malabsorption"
 		Text1.Text = Text1.Text & nl & "Nausea or Vomiting"
 		Text1.Text = Text1.Text & nl & "Pancreatitis"
 		If gusaversion = 0 Then
@@ -103,6 +104,8 @@ Partial Friend Class Databank
 		If gusaversion = 1 Then
 			Text1.Text = Text1.Text & nl & "Peptic Ulceration or Hemorrhage"
 		End If
+		Text1.Text = Text1.Text & nl & "Gallstones/Biliary Pseudolithiasis"
+		Text1.Text = Text1.Text & nl & "Intestinal Ulceration"
 		Text1.Text = Text1.Text & nl & nl & UCase("Cholestatic Hepatitis")
 		Text1.Text = Text1.Text & nl & nl & "Acetohexamide"
 		Text1.Text = Text1.Text & nl & "Anabolic steroids"
