@@ -34,7 +34,7 @@ Partial Friend Class Databank
             Text1.Text = Text1.Text & NL & "Haemolytic Anaemia (in G6DP deficiency)"
         End If
         If gusaversion = 1 Then
-            Text1.Text = Text1.Text & NL & "Haemolytic Anemia (in G6DP deficiency)"
+            Text1.Text = Text1.Text & NL & "Hemolytic Anemia (in G6DP deficiency)"
         End If
         Text1.Text = Text1.Text & NL & "Leukocytosis"
         Text1.Text = Text1.Text & NL & "Lymphadenopathy"
@@ -417,9 +417,9 @@ Partial Friend Class Databank
 		mnCrossRef.Visible = False
 		Cursor = System.Windows.Forms.Cursors.WaitCursor
 		SaveToFile()
-		' gdatabankhalfview is not assigned here, so the drugs data set opens with whatever view
-		' flag the previous load left.
+		' The drugs data set opens in the full view, whatever view the previous load left.
 		gdatabankdatabasename = "drugs"
+		gdatabankhalfview = False
 		OpenRecords()
 		Text = "Drugs and Drug Therapies"
 		gsavedatankcaption = Text
