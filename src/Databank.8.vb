@@ -62,10 +62,8 @@ Partial Friend Class Databank
         If gusaversion = 1 Then
             Text1.Text = Text1.Text & nl & "Hyponatremia"
         End If
-        Text1.Text = Text1.Text & nl & nl & "Metabolic Acidosis"
-        Text1.Text = Text1.Text & nl & nl & "Excaberation of porphyria"
-        Text1.Text = Text1.Text & nl & nl & UCase("acne")
-        Text1.Text = ""
+        Text1.Text = Text1.Text & nl & "Metabolic Acidosis"
+        Text1.Text = Text1.Text & nl & "Excaberation of porphyria"
         If gusaversion = 0 Then
             ' Headings go through UCase so that they stand apart from the mixed-case drug names
             ' beneath them.
