@@ -22,7 +22,8 @@ Partial Friend Class Databank
 		Text1.Text = "Aseptic Meningitis/Stroke"
 		
 		Text1.Text = Text1.Text & nl & "Seizures"
-		Text1.Text = Text1.Text & nl & "CNS/Vasculitis/Cerebral Hemorrhage"
+		If gusaversion = 0 Then Text1.Text = Text1.Text & nl & "CNS/Vasculitis/Cerebral Haemorrhage"
+		If gusaversion = 1 Then Text1.Text = Text1.Text & nl & "CNS/Vasculitis/Cerebral Hemorrhage"
 		Text1.Text = Text1.Text & nl & "Excaberations of Myasthenia"
 		Text1.Text = Text1.Text & nl & "Extrapyramidal Effects"
 		Text1.Text = Text1.Text & nl & "Headaches"
@@ -138,8 +139,9 @@ Partial Friend Class Databank
 	Public Sub mnnut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnnut.Click
 		
 		Text3.Text = "Nutritional Status/Vitamins/Minerals"
-		' This handler only adds to List1. Text1 is not touched, so the text of the last topic
+		' This handler only fills List1. Text1 is not touched, so the text of the last topic
 		' stays on the form beside this list while Text3 shows the new title.
+		List1.Items.Clear()
 		List1.Items.Add("Albumin")
 		List1.Items.Add("Albumin/globulin ratio")
 		List1.Items.Add("Aluminium")
