@@ -78,12 +78,13 @@ Partial Friend Class Databank
         'open the file for output
         FileOpen(69, filepath, OpenMode.Output)
 
-        ' Writing stops at the first empty title, and "0" placeholders are left out. Every loaded
-        ' record is written, not only those shown in List1, so patient and other entries in
+        ' Writing stops at the first empty title, and "0" placeholders and removed records are
+        ' left out. A record without field 15 keeps its "0" title and is still written. Every
+        ' loaded record is written, not only those shown in List1, so patient and other entries in
         ' Databank both survive a save.
         x = 1
         Do While (gBigONEtitle(x) <> "")
-            If gBigONEtitle(x) <> "0" Then
+            If gBigONEtitle(x) <> "0" Or (gBigONEdata(x) <> "0" And GetFieldValue(x, "15") = "") Then
 
                 text = EncodeText(gBigONEdata(x))
 
@@ -104,6 +105,8 @@ Partial Friend Class Databank
         Exit Sub
 
 saveerror:
+
+        FileClose(69)
 
         Dim question2 As String
 
@@ -390,8 +393,8 @@ saveerror:
         Array.Clear(gBigONEdata, 0, gBigONEdata.Length)
 
 
-        ' On any failure, such as a missing file, the rest is skipped. The arrays stay partly
-        ' filled and List1 is not rebuilt.
+        ' On any failure, such as a missing file, the rest is skipped. The arrays are cleared
+        ' and List1 is not rebuilt.
         On Error GoTo skip
 
         Dim filepath As String
@@ -419,11 +422,11 @@ saveerror:
                 gBigONEdata(x) = LineInput(58)
 
 
-                ' This branch has no "0" handling: the title is taken straight from field 15. A
-                ' record without field 15 gives an empty title, which ends the list and save loops
-                ' at that index.
+                ' The title is taken from field 15. A record without field 15 gets a "0" title,
+                ' so the list skips it and the save still writes it.
                 gBigONEdata(x) = TranslateDescription(gBigONEdata(x))
                 mystring = GetFieldValue(x, "15")
+                If mystring = "" Then mystring = "0"
                 gBigONEtitle(x) = mystring
 
                 x = x + 1
@@ -594,8 +597,12 @@ saveerror:
 
         End If
 
+        Exit Sub
 
 skip:
+        FileClose(58)
+        Array.Clear(gBigONEtitle, 0, gBigONEtitle.Length)
+        Array.Clear(gBigONEdata, 0, gBigONEdata.Length)
 
     End Sub
 
