@@ -382,9 +382,9 @@ Partial Public Class DiseaseEntry
             End If
             k = k + 1
         Loop
-        ' k is incremented once more after the match, so k - 1 is the matching index. If
-        ' illness(1) is empty, this gives 0 and FormatFields returns without loading anything.
-        MainModule1.gmaintmaincurptr = k - 1
+        ' k is incremented once more after the match, so k - 1 is the matching index. Without a
+        ' match the pointer stays 0 and FormatFields returns without loading anything.
+        If matchfound Then MainModule1.gmaintmaincurptr = k - 1
         MainModule1.gmaintnewentry = False
         FormatFields()
         labdescription_Click(labdescription, New System.EventArgs())
