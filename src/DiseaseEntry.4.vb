@@ -415,8 +415,9 @@ Partial Public Class DiseaseEntry
             End If
             x = x + 1
         End While
-        ' x has already moved one past the matching slot, hence the minus one.
-        gmaintmaincurptr = x - 1
+        ' x has already moved one past the matching slot, hence the minus one. Without a match
+        ' the pointer stays 0 and FormatFields returns without loading anything.
+        If flag Then gmaintmaincurptr = x - 1
         ' Both values must be set before the description click below, or its "no entry selected"
         ' guard would stop it.
         gmaintnewentry = False
@@ -515,6 +516,7 @@ Partial Public Class DiseaseEntry
         FileClose(1)
         Exit Sub
 L0:
+        FileClose(1)
         gmessageboxshown = True
         MsgBox("Save may have failed. You may need to try again.", 0)
         gmessageboxshown = False
