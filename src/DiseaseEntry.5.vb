@@ -54,7 +54,7 @@ Partial Public Class DiseaseEntry
             gmessageboxshown = False
             Exit Sub
         Else
-        Dim start, finish As Short
+        Dim start, finish As System.Int32
 
 
             If IsNumeric(agefrom1.Text) and IsNumeric(ageto1.Text) Then
@@ -105,7 +105,7 @@ Partial Public Class DiseaseEntry
             gmessageboxshown = False
             Exit Sub
         Else
-        Dim start, finish As Short
+        Dim start, finish As System.Int32
 
 
             If IsNumeric(agefrom2.Text) and IsNumeric(ageto2.Text) Then
@@ -146,7 +146,7 @@ Partial Public Class DiseaseEntry
         ' slot 1.
         While illness(i) <> ""
             ' The selected slot is skipped so an entry can keep its own name.
-            If Not gmaintmaincurptr = i And UCase(illness(i)) = UCase(findname) Then
+            If Not gmaintmaincurptr = i And UCase(TranslateDescription(illness(i))) = UCase(findname) Then
                 o = True
             End If
             i = i + 1
