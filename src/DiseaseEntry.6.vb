@@ -133,7 +133,7 @@ Partial Public Class DiseaseEntry
         If treatments <> "" Then
             Dim position As Integer
             position = InStr(treatments, "<$%$PICTURE>")
-            If position > 0 Then save = Mid(treatments, 1, position - 1)
+            If position > 0 Then treatments = Mid(treatments, 1, position - 1)
             ' A treatment of only spaces is trimmed to empty, so the block below skips its
             ' heading.
             treatments = Trim(treatments)
@@ -473,7 +473,12 @@ Partial Public Class DiseaseEntry
         On Error GoTo L0
         Cursor = Cursors.WaitCursor
         templine2 = LoadAPicture(gshowpicture)
-        If templine2 <> "" Then Picture1.Image = System.Drawing.Image.FromFile(templine2)
+        Dim newimage As System.Drawing.Image = Nothing
+        If templine2 <> "" Then newimage = System.Drawing.Image.FromFile(templine2)
+        If newimage IsNot Nothing Then
+            If Picture1.Image IsNot Nothing Then Picture1.Image.Dispose()
+            Picture1.Image = newimage
+        End If
         ' An empty path from LoadAPicture is reported the same way as a load error.
         If error1 = 1 Or templine2 = "" Then
             msg = "Picture path " & gshowpicture & " not found"
@@ -482,6 +487,7 @@ Partial Public Class DiseaseEntry
             Cursor = Cursors.Default
             Exit Sub
         End If
+        Cursor = Cursors.Default
         PictureShow.ShowDialog()
         Exit Sub
 L0:
