@@ -159,7 +159,7 @@ Partial Public Class DiseaseEntry
         End If
         If gmainttypical <> "" Then
             sconclusivesymps = EncodePattern(gmainttypical)
-            sconclusivesymps = RemoveCRLF(gmainttypical)
+            sconclusivesymps = RemoveCRLF(sconclusivesymps)
             smessage = smessage & ChrW(2) & "26" & sconclusivesymps
         End If
         ' The group pattern combines the typical symptoms and the ill-patient symptoms,

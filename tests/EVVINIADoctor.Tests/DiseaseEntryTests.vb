@@ -215,7 +215,7 @@ Public Class DiseaseEntryTests
             Assert.True(i > 0)
             Assert.Equal("An updated test condition.", TranslateDescription(illdesc(i)))
             Dim fields As String = TranslateDescription(elements(i))
-            For Each f In {"04Infection", "06cough", "13cough", "14night time cough", "20.C.E", "25" & picture, "26cough,night time cough"}
+            For Each f In {"04Infection", "06cough", "13cough", "14night time cough", "20.C.E", "25" & picture, "260A8,night time cough"}
                 Assert.Contains(ChrW(2) & f & ChrW(2), fields)
             Next
         Finally
