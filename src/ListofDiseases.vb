@@ -120,7 +120,7 @@ Public Class ListofDiseases
                     gdisorderlist2(x) = Str(y)
                     x = x + 1
                     j = j + 1
-                    If x > 29998 Then MsgBox("Over 30,000 aliases/conditions - max is 30,000, others ignored") : x = 29998
+                    If x > 29998 Then MsgBox("Over 30,000 aliases/conditions - max is 30,000, others ignored") : x = 29998 : Exit For
                 Loop
             End If
 
