@@ -90,7 +90,7 @@ Partial Module MainModule1
                 thisrejectis = "applies only to female of child-bearing age"
             End If
 
-            pt1 = InStr(tempcompare1, "Pregnant")
+            pt1 = InStr(tempcompare1, "PREGNANT")
 
             If pt1 > 0 Then
                 reject1 = False
