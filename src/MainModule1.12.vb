@@ -108,8 +108,9 @@ Partial Module MainModule1
 
         ' When no name matches, the globals still run and Run5GLCode receives empty code.
         Run5GLCode()
+        ExecuteConversation = True
 
-' Errors above jump here. The result is never assigned, so callers always get False.
+' Errors above jump here and leave the result False.
 ExecuteConversationError:
 
     End Function
@@ -138,8 +139,8 @@ ExecuteConversationError:
         If bu = 0 Then
             Exit Function
         End If
-        ' This is the first "[" anywhere in the rule, not necessarily the one after the keyword.
-        bu = InStr(bv, "[", vbBinaryCompare)
+        ' This is the first "[" after the keyword.
+        bu = InStr(bu, bv, "[", vbBinaryCompare)
         If bu = 0 Then
             Exit Function
         End If
@@ -385,7 +386,7 @@ ExecuteConversationError:
         co = Mid(co, 1, cn - 1)
         cm = co
         cm = Trim(cm)
-        ' The user is asked only when no list is given. A non-empty list always yields False.
+        ' The user is asked only when no list is given. A non-empty list is searched for the name.
         If medlist = "" Then
             cl = "Is patient's using " & cm
             glisamsgaskyesorno = True
@@ -395,6 +396,8 @@ ExecuteConversationError:
             If glisamsgreplyis = "YES" Then
                 r = True
             End If
+        ElseIf cm <> "" And InStr(UCase(medlist), UCase(cm), vbBinaryCompare) > 0 Then
+            r = True
         End If
 
         Return (r)
@@ -422,8 +425,8 @@ ExecuteConversationError:
         cr = Mid(cr, 1, cq - 1)
         cp = cr
         cp = Trim(cp)
-        ' This tests whole-list equality, case-insensitively, not containment.
-        If UCase(cp) = UCase(histlist) Then
+        ' This tests containment, case-insensitively.
+        If cp <> "" And InStr(UCase(histlist), UCase(cp), vbBinaryCompare) > 0 Then
             r = True
         End If
 
