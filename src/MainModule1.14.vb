@@ -88,6 +88,7 @@ Partial Module MainModule1
         Loop
         FileClose(39)
 trap1:
+        FileClose(39)
     End Sub
     Public Function a5glStatAskInput(ByVal currentprocedure As String, ByVal statnum As Short, ByVal statis As String) As String
         Dim t2, t3, t4 As String
@@ -230,6 +231,9 @@ trap1:
         ' The bracket text is split at the first "/", e.g. [abc/Fever] gives gfromsql "abc" and
         ' gfromsq2 "Fever".
         t7 = InStr(1, t5, "/")
+        If t7 = 0 Then
+            Exit Function
+        End If
         gfromsql = Mid(t5, 1, t7 - 1)
         gfromsq2 = Mid(t5, t7 + 1, 1000)
         gfromsq2 = Mid(gfromsq2, 1, Len(gfromsq2))
