@@ -300,7 +300,7 @@ Partial Module MainModule1
         codearray(x) = "joint cancer or mass or " & otumour
         codearray2(x) = "0MX"
         x = x + 1
-        codearray(x) = "peritoneal" & otumour
+        codearray(x) = "peritoneal " & otumour
         codearray2(x) = "0MY"
         x = x + 1
         codearray(x) = otumour & " of the colon"
@@ -693,10 +693,10 @@ Partial Module MainModule1
             cv = cx & nl & cy
             ' The search restarts from the start because each tab is replaced by a line break, so
             ' the loop ends once no tab remains. Text without a tab, including an empty string, is
-            ' returned unchanged.
+            ' only trimmed.
             cu = InStr(1, cv, cw)
         Loop
-        temp1 = Trim(cv) ' get rid of last space
+        cv = Trim(cv) ' get rid of last space
 
         Return (cv)
 
