@@ -292,6 +292,7 @@ Partial Module MainModule1
         ginstalledoncomputername = temp1
         FileClose(62)
 leavesubnow:
+        FileClose(62)
     End Sub
     Function EncodeText(temp1is As String) As String
         Dim tempo4, tempo1 As Integer, temp1 As String
@@ -319,7 +320,8 @@ leavesubnow:
             tempo4 = 1
             ' Repeats until the phrase no longer occurs, so every occurrence is replaced.
             Do While tempo4 > 0
-                If descodes3(db) = False Then
+                tempo4 = 0
+                If descodes3(tempptr) = False Then
                     tempo4 = InStr(1, temp1, descodes2(tempptr))
                     If tempo4 > 0 Then
                         ' The marker is ChrW(8) followed by the last two characters of the table
@@ -507,6 +509,7 @@ leaveall:
             gtotalnumberoflabs = dl - 1
         End If
 leaveitnow:
+        FileClose(18)
     End Sub
     Sub LoadMedicationFile()
         ' The flag becomes 1 only after a complete read, so a failed open or read leaves it 0 and
@@ -526,5 +529,6 @@ leaveitnow:
             FileClose(14)
         End If
 leaveitnow:
+        FileClose(14)
     End Sub
 End Module
