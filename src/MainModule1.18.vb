@@ -27,9 +27,10 @@ Partial Module MainModule1
 
         gpool2loaded = ds - 1
         FileClose(69)
-
+        Exit Sub
 
 x999:
+        FileClose(69)
     End Sub
     '-------------------------------------------------------------------------------------------------------------
     Public Function GetExplanation(optis As Integer, wordis As String) As String
@@ -64,44 +65,44 @@ x999:
         ev = Trim(ev)
         dv = Len(ev)
 
-        If Mid(ev, dv, 1) = "." Then
+        If Right(ev, 1) = "." Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = ";" Then
+        If Right(ev, 1) = ";" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = ":" Then
+        If Right(ev, 1) = ":" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = "," Then
+        If Right(ev, 1) = "," Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = "'" Then
+        If Right(ev, 1) = "'" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = ")." Then
+        If Right(Trim(originalinfo), 2) = ")." And Right(ev, 1) = ")" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = "(" Then
+        If Right(ev, 1) = "(" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
         ' A trailing S is dropped as a plural, so "FEVERS" is looked up as "FEVER".
-        If Mid(ev, dv, 1) = "S" Then
+        If Right(ev, 1) = "S" Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = "." Then
+        If Right(ev, 1) = "." Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
-        If Mid(ev, dv, 1) = Chr(34) Then
+        If Right(ev, 1) = Chr(34) Then
             ev = Mid(ev, 1, Len(ev) - 1)
         End If
 
@@ -257,10 +258,13 @@ x999:
                         ef = eg + 1
 
                         Do While word(ef) <> ""
-                            word(eg) = word(ef)
-                            words2(eg) = words2(ef)
+                            word(ef - 1) = word(ef)
+                            words2(ef - 1) = words2(ef)
                             ef = ef + 1
                         Loop
+                        word(ef - 1) = ""
+                        words2(ef - 1) = ""
+                        eg = eg - 1
                     End If
                     eg = eg + 1
                 Loop
@@ -339,6 +343,7 @@ x999:
 
             Do While DiagnosisFile(er) <> "" And ey = 0
                 ed = DiagnosisFile(er)
+                ee = False
                 en = InStr(1, ed, "||")
                 If en > 0 Then
                     ec = Mid(ed, 1, en - 1)
@@ -403,7 +408,7 @@ x999:
                             If du > 0 Then
                                 fb = "(medical procedure or test) " & Mid(fb, 1, du - 1)
                                 ey = 1
-                                dt = GetFieldFromMed(DiagnosisFile(er), "7")
+                                dt = GetFieldFromMed(DiagnosisFile(er), "07")
                                 dt = TranslateDescription(dt)
                                 dt = FormatViewSingleSpace(dt, vbTab)
                                 fb = fb & nl & nl & dt
@@ -731,7 +736,7 @@ x999:
                         carpos = InStr(parseout, ",")
                     Loop
 
-                    If sympgroup = parseout Then
+                    If parseout = sympis Then
                         sympfound = counter
                     End If
                 End If
