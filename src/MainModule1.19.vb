@@ -69,7 +69,7 @@ Partial Module MainModule1
         If temp <> "" Or temp2 <> "" Then
             line01 = "   " + temp
             If temp2 <> "" Then
-                If line01 <> "" Then
+                If temp <> "" Then
                     line01 = line01 + " , " + temp2
                 Else
                     line01 = "   " + temp2
@@ -184,7 +184,9 @@ Partial Module MainModule1
             End While
             FileClose(18)
         End If
+        Exit Sub
 nogo:
+        FileClose(18)
     End Sub
 
     ''' <summary>
@@ -512,6 +514,7 @@ nogo:
                                 'increment measure for each matching question
                                 i2 = 1
                                 While word(i2) <> ""
+                                    addon = False
                                     Dim x1 As Short
                                     x1 = 1
                                     While ginferon(x1) <> ""
