@@ -207,9 +207,10 @@ Partial Module MainModule1
         ' Any failure from here on jumps to skiperror. The count update and the setting of
         ' gmaindbaloaded are then skipped, so both keep their earlier values.
         On Error GoTo skiperror
-        ' Only these tables are emptied before the read; illdesc, gusualpresentingsymptoms and
-        ' gstrongindicators are not cleared here.
+        ' Only these tables are emptied before the read; illdesc is not cleared here.
         Array.Clear(illness, 0, illness.Length)
+        Array.Clear(gusualpresentingsymptoms, 0, gusualpresentingsymptoms.Length)
+        Array.Clear(gstrongindicators, 0, gstrongindicators.Length)
         Array.Clear(patterns, 0, patterns.Length)
         Array.Clear(articles, 0, articles.Length)
         Array.Clear(diagnosis, 0, diagnosis.Length)
@@ -378,8 +379,8 @@ Partial Module MainModule1
         ' y is the next free slot, so the count is one less.
         gentriesinmaindatabase = y - 1
         gmaindbaloaded = -1
-        FileClose(71)
 skiperror:
+        FileClose(71)
 
     End Sub
     ''' <summary>
