@@ -94,9 +94,9 @@ Partial Module MainModule1
 
                     p = InStr(tempstr, "inherited disease")
                     If p > 0 Then b = "inherited"
-                    p = InStr(LCase(tempstr), "tia")
-                    If p > 0 Then b = "TIA"
+                    If System.Text.RegularExpressions.Regex.IsMatch(tempstr, "\btia\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then b = "TIA"
 
+                    If eptr > UBound(illness) Then ReDim Preserve illness(eptr + 100)
                     illness(eptr) = b
                     eptr = eptr + 1
                 End If
@@ -277,7 +277,7 @@ Partial Module MainModule1
                 If p > 0 Then tempstr = "aneurysm"
                 p = InStr(symptxt, "bleeding")
                 If p > 0 Then tempstr = "bleeding"
-                p = InStr(symptxt, "psychiatrc")
+                p = InStr(symptxt, "psychiatr")
                 If p > 0 Then tempstr = "psychiatric"
 
                 p = InStr(symptxt, "B6")
@@ -286,8 +286,7 @@ Partial Module MainModule1
                 If p > 0 Then tempstr = "disease process"
                 p = InStr(symptxt, "immune response")
                 If p > 0 Then tempstr = "immune response"
-                p = InStr(LCase(symptxt), "tia")
-                If p > 0 Then tempstr = "TIA"
+                If System.Text.RegularExpressions.Regex.IsMatch(symptxt, "\btia\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then tempstr = "TIA"
                 If tempstr <> "" Then
                     ' Scores stay between 0 and 1000, so they fit in a Short after rounding.
                     ginferonmeasure(eptr) = CShort(g)
