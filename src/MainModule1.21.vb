@@ -964,10 +964,9 @@ Partial Module MainModule1
 
 
         If matchnow = 0 Then
-            ' "tic" is a plain substring test, so any symptom containing those letters, such as
-            ' "spasticity" or "optic", also enters this block. It then scores 5 whenever the
-            ' description mentions tremor, shake or trembling.
-            matchnow = InStr(symptomis, "tic")
+            ' "tic" is only matched at the start of a word, so a symptom that merely contains
+            ' those letters, such as "spasticity" or "optic", does not enter this block.
+            matchnow = InStr(" " & symptomis, " tic")
         End If
 
         If symptomis = "tremors or trembling" Or matchnow > 0 Then
@@ -1068,9 +1067,9 @@ Partial Module MainModule1
             matchnow = InStr(symptomis, "limb")
         End If
 
-        ' Only the exact menu text enters this block. It then matches on "muscle", "face" or
-        ' "droop" in the description.
-        If symptomis = "weakness - muscle/s" Then
+        ' The exact menu text or any symptom holding the trigger words enters this block. It then
+        ' matches on "muscle", "face" or "droop" in the description.
+        If symptomis = "weakness - muscle/s" Or matchnow > 0 Then
             matchnow = InStr(patternis, "muscle")
             If matchnow > 0 Then
                 ResultNow = 5
