@@ -42,6 +42,11 @@ Partial Module MainModule1
         ' calls. If no area contains "YJ", gtumorsymptoms stays empty and the scan runs again on
         ' every call.
         If gtumorsymptoms = "" Then
+            ganeurysmsymptoms = ""
+            gbleedingsymptoms = ""
+            ginfectionsymptoms = ""
+            gimmuneprocesssymptoms = ""
+            gTIAsymptoms = ""
             y = 1
             ' gbrainarea is 1-based and ends at its first empty entry. Tag matching is
             ' case-sensitive, and one area can feed several lists. Each list starts with a comma.
