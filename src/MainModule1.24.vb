@@ -448,7 +448,7 @@ Partial Module MainModule1
                     compa5 = InStr(symptomis, "eye")
                     If compa5 = 0 Then compa5 = InStr(symptomis, "optic")
                     If compa5 = 0 Then compa5 = InStr(symptomis, "retina")
-                    If compa5 = 0 Then compa5 = InStr(symptomis, "optic")
+                    If compa5 = 0 Then compa5 = InStr(symptomis, "cornea")
                     If compa5 = 0 Then compa5 = InStr(symptomis, "pupil")
                     If compa5 > 0 Then
                         compa5 = InStr(sayind, "eye")
@@ -494,7 +494,7 @@ Partial Module MainModule1
                 If compa5 > 0 Then
                     compa5 = InStr(sayind, "numb")
                     If compa5 = 0 Then compa5 = InStr(sayind, "tingling")
-                    If compa5 = 0 Then compa5 = InStr(sayind, "loss of sense")
+                    If compa5 = 0 Then compa5 = InStr(sayind, "loss of sens")
                     If compa5 = 0 Then compa5 = InStr(sayind, "paralysis")
                     If compa5 = 0 Then
                         'decrease count by one
