@@ -290,7 +290,7 @@ Partial Module MainModule1
             status = 0
         End If
         If cnt3 > 0 And cnt2 > 0 Then
-            If CSng(cnt3 / cnt2) > 0.1 Then
+            If cnt3 / cnt2 > 0.1 Then
                 status = 1
             End If
         End If
@@ -484,12 +484,12 @@ Partial Module MainModule1
             d = d + 1
         Loop
 
-        Array.Clear(gtemparray1, 0, gtemparray1.Length)
-        Array.Clear(gtemparray2, 0, gtemparray2.Length)
         d = 1
         Do While guniversename(d) <> ""
             abd = 0
             k = 1
+            Array.Clear(gtemparray1, 0, gtemparray1.Length)
+            Array.Clear(gtemparray2, 0, gtemparray2.Length)
             ' Drops the comma that the concatenation above puts before the first unmatched word.
             guniversenotmatched(d) = Mid(guniversenotmatched(d), 2, 32000)
             areaname = CStr(ParseUsingComma(guniversenotmatched(d)))
@@ -505,9 +505,9 @@ Partial Module MainModule1
                 fnd = fnd + 1
             Loop
             i = 1
-            ' abd is reset for every entry and the inner loop stops at its first hit, so each area
+            ' abd is reset for every entry and both loops stop at the first hit, so each area
             ' gains at most 1 match here.
-            Do While gtemparray1(i) <> ""
+            Do While gtemparray1(i) <> "" And abd = 0
                 areaname = CStr(ParseUsingComma(gtemparray2(i)))
 
                 ab2 = False
