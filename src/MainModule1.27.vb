@@ -147,7 +147,7 @@ Partial Module MainModule1
       If InStr(word2is, "clumsin") > 0 Then wordis = wordis + "coordination" : bfoundcount = 1
     End If
     If bfoundcount = 0 Then
-      If InStr(word2is, "difficulty tucking") > 0 Then wordis = "coordination" : bfoundcount = 1
+      If InStr(word2is, "difficulty tucking") > 0 Then wordis = wordis + "coordination" : bfoundcount = 1
     End If
 
     If bfoundcount = 0 Then
