@@ -33,10 +33,10 @@ Partial Module MainModule1
                     ' Reads word from index 1 up to its first empty entry after ParseUsingComma
                     ' has run.
                     While (word(n2) <> "")
-                        ' This is a substring test. A word already present inside a longer stored
-                        ' word, such as "ache" inside "headache", is not added. The same test
-                        ' keeps a rerun from adding the same words again.
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        ' Each word is matched between commas, so only an exact repeat is
+                        ' skipped; "ache" is still added when "headache" is present. The same
+                        ' test keeps a rerun from adding the same words again.
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             ' The first word added to an empty slot gives the list a leading
                             ' comma, for example ",fever".
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
@@ -80,7 +80,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -121,7 +121,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -161,7 +161,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -201,7 +201,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -241,7 +241,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -281,7 +281,7 @@ Partial Module MainModule1
                     Dim ret As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
@@ -418,12 +418,12 @@ Partial Module MainModule1
                     End If
                 End If
                 ' A symptom with a second grandparent also adds its parent code to that group.
-                If (x2 <> "") Then
+                If (x2 <> "" AndAlso InStr(GetFieldFromDatabank(symptomsarray(ii), "03"), ",") = 0) Then
                     n4As = 1
                     While (sympgroup1(n4As) <> x2 And n4As < 999)
                         n4As = n4As + 1
                     End While
-                    sx = XlateSympCode(sx)
+                    sx = Trim(sx)
                     'look for a comma in string2
                     n4 = InStr(sympgroup2(n4As), "," & sx & ",")
                     If n4 = 0 Then
@@ -476,7 +476,7 @@ Partial Module MainModule1
                     Dim ret4 As String = ParseUsingComma(LCase(gxlatedpattern(n)))
                     n2 = 1
                     While (word(n2) <> "")
-                        If (InStr(gIRCuniversymptoms(i), word(n2)) = 0) Then
+                        If (InStr(gIRCuniversymptoms(i) & ",", "," & word(n2) & ",") = 0) Then
                             gIRCuniversymptoms(i) = gIRCuniversymptoms(i) & "," & word(n2)
                         End If
                         If (Len(gIRCuniversymptoms(i)) > 30000) Then
