@@ -49,7 +49,7 @@ Lc:             sympfound = False
                             ' "> 15" means the word joins its slot's list on the 16th counted
                             ' occurrence, with a leading comma, e.g. ",headache".
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(1), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(1) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(1) = gbraintopsymptomsnames(1) + "," + word(i)
                                 End If
                             End If
@@ -58,7 +58,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(2), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(2) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(2) = gbraintopsymptomsnames(2) + "," + word(i)
                                 End If
                             End If
@@ -67,7 +67,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(3), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(3) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(3) = gbraintopsymptomsnames(3) + "," + word(i)
                                 End If
                             End If
@@ -76,7 +76,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(4), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(4) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(4) = gbraintopsymptomsnames(4) + "," + word(i)
                                 End If
                             End If
@@ -85,7 +85,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(5), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(5) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(5) = gbraintopsymptomsnames(5) + "," + word(i)
                                 End If
                             End If
@@ -94,7 +94,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(6), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(6) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(6) = gbraintopsymptomsnames(6) + "," + word(i)
                                 End If
                             End If
@@ -103,7 +103,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(7), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(7) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(7) = gbraintopsymptomsnames(7) + "," + word(i)
                                 End If
                             End If
@@ -112,7 +112,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(8), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(8) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(8) = gbraintopsymptomsnames(8) + "," + word(i)
                                 End If
                             End If
@@ -121,7 +121,7 @@ Lc:             sympfound = False
                             gbrainsymptom3(j) = gbrainsymptom3(j) + 1
                             sympfound = True
                             If gbrainsymptom3(j) > 15 Then
-                                If InStr(gbraintopsymptomsnames(9), word(i)) = 0 Then
+                                If InStr(gbraintopsymptomsnames(9) + ",", "," + word(i) + ",") = 0 Then
                                     gbraintopsymptomsnames(9) = gbraintopsymptomsnames(9) + "," + word(i)
                                 End If
                             End If
@@ -212,6 +212,7 @@ Na:         x = x + 1
 
         ' Second pass: build the distinct list of brain areas from field "08", split on commas.
         Array.Clear(gbrainarea, 0, gbrainarea.Length) : Array.Clear(gbrainareasymptoms, 0, gbrainareasymptoms.Length)
+        Array.Clear(gbrainareasymptomsmore, 0, gbrainareasymptomsmore.Length)
         Dim ta As String, tb As String
         Dim h As Short = 1
         x = 1
@@ -248,6 +249,7 @@ Na1:        x = x + 1
 ' area's text, case-sensitive.
 Lx:     While gbrainarea(x) <> ""
             Dim by As Integer = 1
+            p = 1
             While gbrainmindarray(by) <> ""
                 ta = GetFieldValueBrain(gbrainmindarray(by), "06")
                 tb = GetFieldValueBrain(gbrainmindarray(by), "08")
@@ -263,7 +265,7 @@ Zx2x:               While word(i) <> ""
                         ' The list is kept as ",a,b,", starting and ending with a comma, so
                         ' ",word," finds only whole entries. The trailing comma is dropped before
                         ' appending: ",a," becomes ",a" and then ",a,b,".
-                        If InStr(gbrainareasymptoms(x), "," + word(i) + ",") = 0 Then
+                        If InStr(gbrainareasymptoms(x), "," + word(i) + ",") = 0 And InStr(gbrainareasymptomsmore(x), "," + word(i) + ",") = 0 Then
                             If p = 1 Then
                                 If Right(gbrainareasymptoms(x), 1) = "," Then gbrainareasymptoms(x) = Mid(gbrainareasymptoms(x), 1, Len(gbrainareasymptoms(x)) - 1)
                                 If Right(gbrainareasymptoms(x), 1) = "," Then gbrainareasymptoms(x) = Mid(gbrainareasymptoms(x), 1, Len(gbrainareasymptoms(x)) - 1)
@@ -275,7 +277,7 @@ Zx2x:               While word(i) <> ""
                                 gbrainareasymptomsmore(x) = gbrainareasymptomsmore(x) + "," + word(i) + ","
                             End If
                             ' Past 32000 characters, new words go to gbrainareasymptomsmore
-                            ' instead; p is set once and stays 2 from then on.
+                            ' instead; p is set once and stays 2 for the rest of this area.
                             If Len(gbrainareasymptoms(x)) > 32000 Then 'setup two parts, above threshold start second variable
                                 p = 2
                             End If
@@ -292,13 +294,13 @@ Zx2x:               While word(i) <> ""
         x = 1
         ' Fourth pass: pick a category from field "08" and pass a leading symptom pair to
         ' ConvertBrainSympsToHighLevel.
-        While gbrainmindarray(x + 1) <> ""
+        While gbrainmindarray(x) <> ""
             tb = GetFieldValueBrain(gbrainmindarray(x), "08")
             ta = GetFieldValueBrain(gbrainmindarray(x), "06")
             If tb <> "" And ta <> "" Then
                 Dim cat As String = ""
                 ' Later checks overwrite earlier ones, so the last keyword matched wins. "tia" is
-                ' matched in any case, unlike the other keywords.
+                ' matched as a whole word in any case, unlike the other keywords.
                 If InStr(tb, "YJ") > 0 Then cat = "tumor"
                 If InStr(tb, "aneurysm") > 0 Then cat = "aneurysm"
                 If InStr(tb, "migraine") > 0 Then cat = "migraine"
@@ -307,7 +309,7 @@ Zx2x:               While word(i) <> ""
                 If InStr(tb, "B6") > 0 Then cat = "infection"
                 If InStr(tb, "51") > 0 Then cat = "disease process"
                 If InStr(tb, "immune") > 0 Then cat = "immune response"
-                If InStr(LCase(tb), "tia") > 0 Then cat = "TIA"
+                If System.Text.RegularExpressions.Regex.IsMatch(tb, "\btia\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then cat = "TIA"
                 If cat <> "" Then
                     ta = TranslateDescription(ta)
                     Dim kw As String = ParseUsingComma(ta)
