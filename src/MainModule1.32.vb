@@ -127,6 +127,7 @@ On Error GoTo ErrorHandlerExit
         gpatrecsupdated = 0
 
 ErrorHandlerExit:
+        FileClose(34)
         Exit Sub
     End Sub
     ''' <summary>
@@ -440,6 +441,7 @@ ErrorHandlerExit:
                 Dim symptomgroup2 As String
                 symptomgroup2 = TranslateDescription(valuetouse)
                 number2 = ParseUsingComma(symptomgroup2)
+                nextcheck = True
                 'handle multiples
 
                 Dim ppp1 As Short
@@ -684,6 +686,7 @@ ErrorHandlerExit:
         gcompileread = True
 
 ErrorHandlerExit:
+        FileClose(91)
         Exit Sub
     End Sub
     ''' <summary>
@@ -726,6 +729,7 @@ ErrorHandlerExit:
         FileClose(79)
 
 ErrorHandlerExit:
+        FileClose(79)
         Exit Sub
     End Sub
     ''' <summary>
@@ -737,12 +741,15 @@ ErrorHandlerExit:
 
         Dim fname4 As String = filename
         Dim sw As StreamWriter = New StreamWriter(fname4)
-        Dim pointer1 As Integer = 1
-        Do Until gunicodearray(pointer1) = ""
-            sw.WriteLine(gunicodearray(pointer1))
-            pointer1 = pointer1 + 1
-        Loop
-        sw.Close()
+        Try
+            Dim pointer1 As Integer = 1
+            Do Until gunicodearray(pointer1) = ""
+                sw.WriteLine(gunicodearray(pointer1))
+                pointer1 = pointer1 + 1
+            Loop
+        Finally
+            sw.Close()
+        End Try
 
     End Sub
     Sub OpenUnicodeFile(ByVal filename As String)
@@ -755,16 +762,19 @@ ErrorHandlerExit:
         ' stop at the first empty entry. Slot 0 is never filled.
         Array.Clear(gunicodearray, 0, gunicodearray.Length)
         sr = New StreamReader(fname3)
-        linv = sr.ReadLine
-        Dim linno As Integer = 1
-        ' A file with more lines than the array has slots raises an error, which is not caught
-        ' here.
-        Do While (Not linv Is Nothing)
-            gunicodearray(linno) = linv
+        Try
             linv = sr.ReadLine
-            linno = linno + 1
-        Loop
-        sr.Close()
+            Dim linno As Integer = 1
+            ' A file with more lines than the array has slots raises an error, which is not caught
+            ' here, but the file is still closed.
+            Do While (Not linv Is Nothing)
+                gunicodearray(linno) = linv
+                linv = sr.ReadLine
+                linno = linno + 1
+            Loop
+        Finally
+            sr.Close()
+        End Try
 
     End Sub
     Function UnicodeStringToBytes(ByVal str As String) As Byte()
