@@ -252,7 +252,7 @@ Partial Module MainModule1
             noswap = True
             qs7 = qs + 1
             Do Until gsympasscount(qs7) = "" Or noswap = False
-                If gsympasscount(qs7) > gsympasscount(qs) Then
+                If Val(gsympasscount(qs7)) > Val(gsympasscount(qs)) Then
                     quer4 = gsympassassociation(qs)
                     qs9 = gsympasscount(qs)
                     gsympassassociation(qs) = gsympassassociation(qs7)
