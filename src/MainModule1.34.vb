@@ -368,12 +368,12 @@ ErrorHandler:
         Dim NotedSymptoms$, CandidateDescription$
         On Error GoTo ErrorHandler
         If I_AM_AWAKE Then
-            If saveitpat(1) >= 0.9 Then [continue] = True
+            If saveitsingle(1) >= 0.9 Then [continue] = True
             While I_AM_ABLE_TO_DO
-                If saveitpat(1) > 0.9 Then     'if the first score here after the probability list has finished is too low then its probability is considered too low and loop pointers are increased to the next illness
+                If saveitsingle(1) > 0.9 Then     'if the first score here after the probability list has finished is too low then its probability is considered too low and loop pointers are increased to the next illness
                     Dim a As Integer
                     NotedSymptoms = UCase(TranslateDescription(GetFieldFromMain(elements(saveitpat(1)), "27")))     'get the list of symptoms of the first element of saveitpat this was the lst saved above
-                    If saveitpat(2) <= 0.8 Then [continue] = True
+                    If saveitsingle(2) <= 0.8 Then [continue] = True
                     If [continue] Then
                         a = 2                           ' start looking from the second element
                         While [continue]
