@@ -82,7 +82,7 @@ Partial Module MainModule1
             ' Only the leading run of entries scored exactly 100 is searched, and the search stops
             ' at index 2000.
             Do While saveitsingle(ct) = 100 And ct < 2000
-                If UCase(TranslateDescription(illness(saveitpat(ct))) = "FEVER OF UNKNOWN ORIGIN") Then fever = True
+                If UCase(TranslateDescription(illness(saveitpat(ct)))) = "FEVER OF UNKNOWN ORIGIN" Then fever = True
                 ct = ct + 1
             Loop
             If Not fever Then
@@ -125,10 +125,10 @@ Partial Module MainModule1
         If old Then
             Dim nb As Integer = 0
             sp = InStr(UCase(goriginalinquiry), "MENTAL CHANGES")
-            If sp > 0 Then nb = nb - 1
+            If sp > 0 Then nb = nb + 1
             If sp = 0 Then
                 sp = InStr(UCase(goriginalinquiry), "BEHAV")
-                If sp > 0 Then nb = nb - 1
+                If sp > 0 Then nb = nb + 1
             End If
             If nb > 0 Then
                 I_UNDERSTAND_HOW = True
