@@ -163,6 +163,7 @@ Partial Module MainModule1
                 End If
                 If causestest <> "" Then
                     ParseUsingComma(ganalysis1especially)
+                    j = 1
                     ' Each cause term found applies the pull toward 1 again, so two hits take 0.4
                     ' to 0.7 and then to 0.85. The scan stops at the first empty entry in word.
                     While word(j) <> ""
@@ -268,7 +269,7 @@ Partial Module MainModule1
     ''' </summary>
     Public Sub AIDE002()
         Dim i, themovefactor2 As Integer
-        Dim yeschestpain, yestingling As Boolean
+        Dim yeschestpain, yestingling, yesurine As Boolean
 
         themovefactor2 = InStr(UCase(goriginalinquiry), "CHEST PAIN AFTER EXERTION")
         If themovefactor2 > 0 Then
@@ -285,6 +286,7 @@ Partial Module MainModule1
         themovefactor2 = InStr(UCase(goriginalinquiry), "BURNING SENSATION WHEN PASSING URINE")
         If themovefactor2 > 0 Then
             themovefactor2 = InStr(UCase(goriginalinquiry), "URETHRAL DISCHARGE")
+            If themovefactor2 > 0 Then yesurine = True
         End If
 
         'Now reflect on the massive total number of matches suggesting that the number combined with a high score makes a stronger pattern
@@ -300,9 +302,9 @@ Partial Module MainModule1
         End If
 
 
-        ' Once either flag is set, every pair below is tested on each candidate's pattern,
+        ' Once any flag is set, every pair below is tested on each candidate's pattern,
         ' whichever flag was set. A candidate holding two pairs goes from 0.2 to 0.6 to 0.8.
-        If yeschestpain = True Or yestingling = True Then
+        If yeschestpain = True Or yestingling = True Or yesurine = True Then
             i = 1
             While saveitpat(i) <> 0
                 themovefactor2 = InStr(UCase(gxlatedpattern(saveitpat(i))), "CHEST PAIN AFTER EXERTION")
@@ -397,7 +399,12 @@ Partial Module MainModule1
                                     ' several rows match that name.
                                     k = InStr(ret, uu)
                                     If k = 0 Then ret = ret & " Medication(" & word(p) & ") can cause: " & temparrayinquiry(tt)
-                                    foundresults = False
+                                    If k > 0 Then
+                                        k = InStr(k + Len(uu), ret, " Medication(")
+                                        If k = 0 Then k = Len(ret) + 1
+                                        ret = Mid(ret, 1, k - 1) & ", " & temparrayinquiry(tt) & Mid(ret, k)
+                                    End If
+                                    If k = 0 Then foundresults = False
                                 End If
                             End If
                             tt = tt + 1
