@@ -530,7 +530,7 @@ Partial Module MainModule1
         codearray(i) = "wound slow to heal"
         codearray2(i) = "0{X"
         i = i + 1
-        codearray(i) = "0X-ray: mass in lung"
+        codearray(i) = "X-ray: mass in lung"
         codearray2(i) = "0[F"
         i = i + 1
         codearray(i) = "yellow-green stools"
