@@ -110,7 +110,7 @@ Partial Module MainModule1
             tempstr = Mid$(tempstr, position1 + 1, 10000)
             tempstr = Trim(tempstr)
             position = position + 1
-            If (position = 149) Then
+            If (position > 149) Then
                 position = 149
             End If
             position1 = InStr(1, tempstr, ",")
@@ -240,6 +240,7 @@ terminate:
         grulefileopen = 0
         rulefilenew = gdrivetouse & gusenetdirectory & "\Rules"
         On Error GoTo terminate
+        FileClose(51)
         FileOpen(51, rulefilenew, OpenMode.Input)
         counter1 = 1
         Do While EOF(51) = False
@@ -279,6 +280,7 @@ terminate:
 
         patientdatafile = gdrivetouse & gusenetdirectory & "\PatientData"
         On Error GoTo terminate
+        FileClose(22)
         FileOpen(22, patientdatafile, OpenMode.Input)
         ' Cleared once the file is open, so records a shorter file no longer holds are not kept.
         Array.Clear(gpatientdata, 0, gpatientdata.Length)
@@ -300,6 +302,7 @@ terminate:
 
         patientdatafile = gdrivetouse & gusenetdirectory & "\DiscernedDescription"
         On Error GoTo terminate
+        FileClose(23)
         FileOpen(23, patientdatafile, OpenMode.Input)
         counter3 = 1
         Do While EOF(23) = False
@@ -331,7 +334,10 @@ terminate:
             Loop
             FileClose(55)
         End If
+        Exit Sub
 terminate:
+        FileClose(55)
+        Array.Clear(CatAssTable1, 0, CatAssTable1.Length)
     End Sub
     Public Function GetFieldValuePatientData(ByVal recordptr As Short, ByVal fieldid As String) As String
         ' InStr results are held in a Short, so a record must stay under 32768 characters.
