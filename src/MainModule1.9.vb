@@ -23,7 +23,7 @@ Partial Module MainModule1
         ' here.
         temp1 = GetFieldFromMain(elements(patptr), "61")
 
-        Dim startb(25), endb(25), startlike(25), extend1(25), change1(25) As String
+        Dim startb(50), endb(50), startlike(50), extend1(50), change1(50) As String
         Dim likelystartbool, likelyendbool, likelyextend1, likelychange1, likelystartlike As Boolean
         Dim likelystartstring As String
         Dim catstarti, catendi, result As Integer
