@@ -2,6 +2,7 @@ Option Strict Off
 Option Explicit On
 Friend Class MessageBoxOur
     Inherits System.Windows.Forms.Form
+    Private showingFollowUp As Boolean
     Private Sub NoteResponse()
 
 
@@ -67,6 +68,7 @@ Friend Class MessageBoxOur
         If glisamsginformifyes <> "" Then
             ' The form stays open to show the follow-up text and closes only when there is none.
             Me.Text1msgbox.Text = glisamsginformifyes
+            showingFollowUp = True
         End If
 
         If glisamsginformifyes = "" Then
@@ -89,9 +91,10 @@ Friend Class MessageBoxOur
     End Sub
     ''' <summary>
     ''' Runs every time the form is activated, so the buttons, colours and reply are reset before
-    ''' each display.
+    ''' each display, except while a follow-up text is being shown.
     ''' </summary>
     Private Sub MessageBox_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+        If showingFollowUp Then Exit Sub
 
         Text1msgbox.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
 
@@ -145,6 +148,9 @@ Friend Class MessageBoxOur
         End If
         Command1.Focus()
 
+    End Sub
+    Private Sub MessageBox_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Not Me.Visible Then showingFollowUp = False
     End Sub
     Private Sub MessageBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
