@@ -27,17 +27,18 @@ Public Class Printer
         Dim stringFormat As New StringFormat()
         Dim y As Single = e.PageSettings.HardMarginY
         While Lines.Count > 0
-            Dim s As String = Lines.Dequeue()
-            Dim stringSize As SizeF = e.Graphics.MeasureString(s, _myfont, e.PageSettings.Bounds.Size, stringFormat)
+            Dim s As String = Lines.Peek()
             Dim rect As New RectangleF(e.PageSettings.HardMarginX, y, e.PageBounds.Width - (e.PageSettings.HardMarginX * 2), e.PageBounds.Height - (e.PageSettings.HardMarginY * 2))
-            e.Graphics.DrawString(s, _myfont, Brushes.Black, rect)
-            y += stringSize.Height
+            Dim stringSize As SizeF = e.Graphics.MeasureString(s, _myfont, New SizeF(rect.Width, rect.Height), stringFormat)
             ' Setting HasMorePages leaves the rest of the queue for the next PrintPage call, which
             ' starts again at the top margin.
-            If (y > e.PageSettings.Bounds.Height - (e.PageSettings.HardMarginY * 2)) Then
+            If y > e.PageSettings.HardMarginY AndAlso (y + stringSize.Height > e.PageSettings.Bounds.Height - (e.PageSettings.HardMarginY * 2)) Then
                 e.HasMorePages = True
                 Return
             End If
+            e.Graphics.DrawString(s, _myfont, Brushes.Black, rect)
+            Lines.Dequeue()
+            y += stringSize.Height
         End While
     End Sub
 End Class
