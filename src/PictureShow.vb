@@ -95,7 +95,9 @@ Partial Friend Class PictureShow
 
 		If auxpicture <> "" Then
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+            Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
+            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
 		End If
 
 
@@ -149,11 +151,14 @@ PictureErrorHandler:
 
 		gshowpicture = gpicturearray(gpicturepointer)
 		Dim auxpicture As String
+		On Error GoTo PictureErrorHandler
 		auxpicture = LoadAPicture(gshowpicture)
 
 		If auxpicture <> "" Then
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+            Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
+            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
 		End If
 
 		If loopflag = 1 Or auxpicture = "" Then
@@ -173,6 +178,11 @@ PictureErrorHandler:
 			End If
 		End If
 		On Error GoTo 0
+		Exit Sub
+
+PictureErrorHandler:
+		loopflag = 1
+		Resume Next
 	End Sub
 
 	Private Sub Picture3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Picture3.Click
@@ -195,7 +205,9 @@ PictureErrorHandler:
 
 		If auxpicture <> "" Then
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+            Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
+            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
 		End If
 
 		If errorflag = 1 Or auxpicture = "" Then
@@ -214,6 +226,7 @@ PictureErrorHandler:
 
 PictureErrorHandler: 
 
+		errorflag = 1
 		msg = "Missing picture"
 		If auxpicture <> "" Then
 			msg = "Missing picture, path used was " & auxpicture
