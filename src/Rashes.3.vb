@@ -9,6 +9,7 @@ Partial Friend Class Rashes
         gdatabankdatabasename = "helpfile"
         ' Both globals are assigned first, so their values are already set when Databank opens.
         Databank.Show()
+        Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
 End Class
