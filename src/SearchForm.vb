@@ -258,7 +258,7 @@ Friend Class SearchForm
 		inquiry3.Text = "acid"
 		inquiry4.Text = ""
 		
-		Combo1.Text = "History and Causes and Associations"
+		Combo1.Text = "Causes and Associations"
 		
 		search_Click(Analysis1, New System.EventArgs())
 	End Sub
@@ -279,6 +279,7 @@ Friend Class SearchForm
 		
 		inquiry1.Text = "angiograph"
         inquiry2.Text = "coronary,heart"
+        inquiry3.Text = ""
         inquiry4.Text = ""
 		
 		Combo1.Text = "Diagnosis"
@@ -526,7 +527,7 @@ Friend Class SearchForm
                 description = UCase(description)
             End If
             If Combo1.Text = "Causes and Associations" Then
-                description = totalzz & " " & TranslateDescription((commoncauses(i)))
+                description = TranslateDescription((commoncauses(i)))
                 description = UCase(description)
             End If
 
@@ -668,10 +669,10 @@ Friend Class SearchForm
                         totalzz = TranslateDescription((GetFieldFromMain((elements(i)), "27")))
                     End If
                     If Combo1.Text = "Causes and Associations" Then
-                        totalzz = totalzz & " " & TranslateDescription((commoncauses(i)))
+                        totalzz = TranslateDescription((commoncauses(i)))
                     End If
                     If Combo1.Text = "Incidence" Then
-                        totalzz = TranslateDescription((GetFieldFromMain((elements(i)), "28")))
+                        totalzz = TranslateDescription((GetFieldFromMain((elements(i)), "22")))
                         description = totalzz
                         description = UCase(description)
                     End If
@@ -700,7 +701,7 @@ Friend Class SearchForm
                 newfield = GetFieldFromMain((elements(i)), "14")
                 newfield = TranslateDiagCode(newfield)
                 total = total & " " & newfield & " " & TranslateDescription((GetFieldFromMain((elements(i)), "15")))
-                If InStr(LCase(total), LCase(inquiry1.Text)) > 0 Then
+                If InStr(LCase(total), LCase(Trim(key1(1)))) > 0 Then
                     yes = illness(i)
                     yes = TranslateDescription((yes))
                     List1.Items.Add(yes)
