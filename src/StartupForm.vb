@@ -1056,10 +1056,9 @@ L0:     MsgBox("Failed. File error, the folder already exists or path name error
                     If illness(g) = "" Then Exit For
                     wanted = 0
                     entry = illdesc(g)
-                    MsgBox(entry)
                     entry = TranslateDescription(entry)
                     position = InStr(entry, answer)
-                    Do While position > 1 And wanted < 2000
+                    Do While position > 0 And wanted < 2000
                         wanted = wanted + 1
                         Dim leftpart As String = Mid$(entry, 1, position - 1)
                         rest = Mid$(entry, position + Len(answer), 32000)
