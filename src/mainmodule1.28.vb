@@ -36,7 +36,9 @@ Partial Module MainModule1
             ' file again.
             gbrowserfilemodified = False
         End If
+        Exit Sub
 Whoops:
+        FileClose(6)
     End Sub
 
     ''' <summary>
@@ -315,27 +317,37 @@ Whoops:
             While userflags(qg) <> 0
                 g5 = True
                 ' Each count goes into the first of the five slots whose best so far it beats, and
-                ' the old holder is not moved down. For counts 3 then 5, both land in the first
-                ' slot, which ends at 5, and the second slot keeps index 0.
+                ' the holders from that slot down move one slot lower. For counts 3 then 5, the
+                ' first slot ends at 5 and the second at 3.
                 If userflags(qg) > jl Then
+                    jm = k7 : gm = k8
+                    k7 = jh : k8 = i7
+                    jh = jj : i7 = ji
+                    jj = jl : ji = jk
                     jl = userflags(qg)
                     jk = qg
                     g5 = False
                 End If
 
                 If g5 And userflags(qg) > jj Then
+                    jm = k7 : gm = k8
+                    k7 = jh : k8 = i7
+                    jh = jj : i7 = ji
                     jj = userflags(qg)
                     ji = qg
                     g5 = False
                 End If
 
                 If g5 And userflags(qg) > jh Then
+                    jm = k7 : gm = k8
+                    k7 = jh : k8 = i7
                     jh = userflags(qg)
                     i7 = qg
                     g5 = False
                 End If
 
                 If g5 And userflags(qg) > k7 Then
+                    jm = k7 : gm = k8
                     k7 = userflags(qg)
                     k8 = qg
                     g5 = False
@@ -377,6 +389,7 @@ Whoops:
         FileClose(89)
         Exit Sub
 Whoops2:
+        FileClose(89)
         Dim qr As String = "Save to file CatSympAss failed"
         ' gmessageboxshown stays True while the message box is open.
         gmessageboxshown = True
@@ -410,9 +423,9 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        ' InStr matches substrings, so a symptom contained in one already stored
-                        ' is skipped. For example, "ache" is skipped once "headache" is present.
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        ' Each symptom is matched between commas, so only an exact repeat is
+                        ' skipped. For example, "ache" is still added when "headache" is present.
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         ' The cap can cut the last symptom partway through. The list also starts
@@ -450,7 +463,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -486,7 +499,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -523,7 +536,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -559,7 +572,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -595,7 +608,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -631,7 +644,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -667,7 +680,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
@@ -703,7 +716,7 @@ Whoops2:
                     ParseUsingComma(LCase(gxlatedpattern(i5)))
                     i4 = 1
                     While word(i4) <> ""
-                        If InStr(gIRCuniversymptoms(xx), word(i4)) = 0 Then
+                        If InStr(gIRCuniversymptoms(xx) & ",", "," & word(i4) & ",") = 0 Then
                             gIRCuniversymptoms(xx) = gIRCuniversymptoms(xx) & "," & word(i4)
                         End If
                         If Len(gIRCuniversymptoms(xx)) > 30000 Then
