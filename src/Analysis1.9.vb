@@ -261,11 +261,11 @@ Partial Public Class Analysis1
 
     Private Sub ProbabilityCalculationsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProbabilityCalculationsToolStripMenuItem.Click
         Me.Cursor = Cursors.WaitCursor
-        ' Both globals are set before Show, so they are in place when Databank opens. The wait
-        ' cursor is not reset here.
+        ' Both globals are set before Show, so they are in place when Databank opens.
         gwantdoctitle = "Analysis 1 - Probability Calculations"
         gdatabankdatabasename = "helpfile"
         Databank.Show()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
@@ -273,6 +273,7 @@ Partial Public Class Analysis1
         gwantdoctitle = "Analysis 1 - Specific Fields"
         gdatabankdatabasename = "helpfile"
         Databank.Show()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub MainMenu1_Click(sender As Object, e As EventArgs) Handles MainMenu1.Click
