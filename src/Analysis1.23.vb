@@ -110,6 +110,7 @@ Partial Public Class Analysis1
         globalsavetemp2 = globalsavetemp2 & nl & "Example. You might select 'eyes crossed or misaligned eyeball movements', but there is also 'unusual eye movements'."
         globalsavetemp2 = globalsavetemp2 & nl & "Try these together or alternatively in the inquiry."
         Form13.Show()
+        Cursor = Cursors.Default
     End Sub
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
