@@ -932,13 +932,15 @@ Partial Public Class Analysis1
 
         i = 1
 
-        ' Takes the first empty slot, so savehistory must end with an empty entry. Picking the
+        ' Takes the first empty slot; if no slot is empty, the item is not stored. Picking the
         ' same item twice stores it twice.
-        Do While savehistory(i) <> ""
+        Do While i <= UBound(savehistory) AndAlso savehistory(i) <> ""
             i = i + 1
         Loop
 
-        savehistory(i) = c
+        If i <= UBound(savehistory) Then
+            savehistory(i) = c
+        End If
 
         ' The untrimmed item goes into the history; trimming below only affects the search.
         If historytextbox.Text = "" Then
