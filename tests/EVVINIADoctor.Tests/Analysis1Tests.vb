@@ -152,6 +152,24 @@ Public Class Analysis1Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PickingHistoryItemsPastTheLastHistorySlotGoesOn()
+        Dim a As Analysis1 = Open()
+        ' A history of 149 items fills as many history slots; the third pick after it finds none
+        ' free.
+        a.historytextbox.Text = String.Join(",", Enumerable.Range(1, 149).Select(Function(i) "visit " & i))
+        Analyse(a, Inquiry)
+        Dim two As String() = Items(a.List2).Take(2).ToArray()
+        Ui.Run(Sub()
+                   For Each item As String In {two(0), two(1), two(0)}
+                       a.List2.SelectedItem = item
+                   Next
+               End Sub)
+        Assert.EndsWith("visit 149," & two(0) & "," & two(1) & "," & two(0), a.historytextbox.Text)
+        Array.Clear(savehistory, 0, savehistory.Length)
+        Ui.Run(Sub() a.Button5.PerformClick())
+    End Sub
+
     Private Shared Function Index(name As String) As Integer
         Return Enumerable.Range(1, illness.Length - 1).First(Function(i) TranslateDescription(illness(i)) = name)
     End Function
