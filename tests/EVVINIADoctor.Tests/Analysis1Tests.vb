@@ -429,6 +429,7 @@ Public Class Analysis1Tests
                                                 End Sub)
             a.Text1.Text = ""
             a.Check2.Checked = False
+            a.Check3.Checked = True ' a tick the saved inquiry does not hold
             Ui.Run(Sub() a.mnOpen.PerformClick(), Sub(f)
                                                     Dim os As OpenSave = CType(f, OpenSave)
                                                     os.List1.SelectedIndex = os.List1.Items.IndexOf("throat case")
@@ -436,9 +437,11 @@ Public Class Analysis1Tests
                                                 End Sub)
             Assert.Equal("sore throat,cough", a.Text1.Text)
             Assert.True(a.Check2.Checked)
+            Assert.False(a.Check3.Checked)
         Finally
             a.Text1.Text = ""
             a.Check2.Checked = False
+            a.Check3.Checked = False
             File.Delete(userdata)
         End Try
     End Sub
