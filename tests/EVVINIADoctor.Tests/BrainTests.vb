@@ -89,6 +89,29 @@ Public Class BrainTests
     End Sub
 
     <Fact>
+    Public Sub AShorterSymptomJoinsAnInquiryThatHoldsALongerOneAndTwoTermsFindOnlyPatientsWithBoth()
+        TestHost.BuildCompilationMatrix()
+        Dim ba As BrainAnalysis = OpenBrainAnalysis()
+        Try
+            Ui.Run(Sub()
+                       ba.search.Text = "rash"
+                       ba.List1.SelectedIndex = ba.List1.Items.IndexOf("slapped cheek facial rash")
+                       ba.List1.SelectedIndex = ba.List1.Items.IndexOf("rash")
+                   End Sub)
+            Assert.Equal("slapped cheek facial rash,rash", ba.inquiry.Text)
+            Ui.Run(Sub()
+                       Ui.Raise(ba.Label17, "OnClick")
+                       ba.search.Text = "john jones"
+                   End Sub)
+            Assert.Contains(Ui.Said, Function(m) m.Contains("Not found"))
+            Assert.Empty(Items(ba.List8))
+        Finally
+            Ui.Run(Sub() ba.Command6.PerformClick())
+            ba.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnalyzeRanksEntriesAreasNeurotransmittersAndIrcsAndShowsAResultsDetails()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
