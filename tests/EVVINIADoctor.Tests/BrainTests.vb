@@ -230,6 +230,32 @@ Public Class BrainTests
     End Sub
 
     <Fact>
+    Public Sub TheMisdiagnosisReportReadsTheHistoryAfterItsLabelAndRanksEveryCount()
+        Dim br As Brain = OpenBrain()
+        Dim ba As BrainAnalysis = Nothing
+        Try
+            Ui.Run(Sub()
+                       br.mnNewEntry.PerformClick()
+                       br.entryname.Text = "Headache - case 11"
+                       Ui.Raise(br.labfield1, "OnClick")
+                       br.Text1.Text = "Seen by the GP, diagnosis history: anxiety, sinusitis, migraine. Now improved."
+                       br.mnAdd.PerformClick()
+                   End Sub)
+            ba = OpenBrainAnalysis()
+            Ui.Run(Sub() ba.mnRepMisd.PerformClick())
+            Assert.Equal({"( 5) migraine", "( 2) sinusitis", "( 2) anxiety"}, Items(ba.List8).Take(3))
+            Assert.All(Items(ba.List8).Skip(3), Sub(x) Assert.StartsWith("( 1) ", x))
+        Finally
+            If ba IsNot Nothing Then ba.Close()
+            gdatabaseupdated = False
+            br.Close()
+            Array.Clear(gbrainmindarray, 0, gbrainmindarray.Length)
+            TestHost.Forms.Brain.OpenFile()
+            TestHost.Forms.Brain.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClearSaveOpenWorksheetFilePreviewOptionsAndBackWork()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Dim userdata As String = Path.Combine(TestHost.DataFolder, "UserData")
