@@ -148,6 +148,24 @@ Public Class BrainTests
     End Sub
 
     <Fact>
+    Public Sub ACorneaSymptomIsScoredLikeTheOtherEyePartsInTheIrcs()
+        Dim ba As BrainAnalysis = OpenBrainAnalysis()
+        Try
+            Dim ircs = Function(inquiry As String) As String()
+                           Ui.Run(Sub()
+                                      ba.inquiry.Text = inquiry
+                                      Ui.Raise(ba.analyze, "OnClick")
+                                  End Sub)
+                           Return Items(ba.List6)
+                       End Function
+            Dim retina As String() = ircs("retina ulcer,headache")
+            Assert.Equal(retina, ircs("cornea ulcer,headache"))
+        Finally
+            ba.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Combo1sChildAndAdolescentAgeGroupsJoinTheAnalyzedInquiry()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
