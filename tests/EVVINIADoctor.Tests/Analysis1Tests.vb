@@ -304,6 +304,17 @@ Public Class Analysis1Tests
     End Sub
 
     <Fact>
+    Public Sub SymptomSignAssociationsListTheCategoryCountedMostOftenFirst()
+        Dim a As Analysis1 = Open()
+        ' Influenza is a category of all ten symptoms, Pneumonia of four of them.
+        a.Text1.Text = "temperature or fever,headache/s,cough,sore throat,feeling unwell,breathing difficulties or shortness of breath,chest pain or discomfort,catarrh or runny nose,lethargy or lassitude or fatigue or exhaustion,muscle pain/s or muscle ache/s"
+        Ui.Run(Sub() a.SymptomSignAssociationsToolStripMenuItem.PerformClick())
+        Dim shown As String = Ui.Said.Single(Function(s) s.Contains("Count of categories"))
+        Dim counts As String() = shown.Substring(shown.IndexOf("Count of categories")).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal({"Influenza ( 10)", "Pneumonia ( 4)"}, counts.Skip(1).Take(2).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub TheInquiryCopiesAndPastesAndTheResultsGoToAFileAndThePrinter()
         Dim a As Analysis1 = Open()
         Dim kept As String = gsavedinquiry
