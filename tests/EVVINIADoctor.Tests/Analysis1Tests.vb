@@ -405,6 +405,25 @@ Public Class Analysis1Tests
     End Sub
 
     <Fact>
+    Public Sub AMedicationOnTwoRowsOfTheDrugsFileListsTheInquirySymptomsOfBothUnderItsName()
+        Dim a As Analysis1 = Open()
+        If MedicationFile(1) = "" Then LoadMedicationFile()
+        Dim slot As Integer = Array.FindIndex(MedicationFile, 1, Function(r) r = "")
+        ' A second row naming aspirin, as for another of its forms.
+        MedicationFile(slot) = Chr(1) & "15Aspirin Dispersible" & Chr(1) & "04aspirin" & Chr(1) & "06rash, headache/s."
+        ' A question that an earlier dialog left unanswered would be shown in its place.
+        glisamsgaskyesorno = False
+        Try
+            a.medicationsbox.Text = "aspirin"
+            Analyse(a, "nausea,rash,headache/s", Read)
+            Assert.Contains(Ui.Said, Function(s) s.Contains("Medication(aspirin) can cause: nausea, rash, headache/s"))
+        Finally
+            MedicationFile(slot) = ""
+            a.medicationsbox.Text = ""
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HelpItemsShowTheirTextsAndBackCloses()
         Dim a As Analysis1 = Open()
         For Each kv In {({"hcritadult", "Critical Symptoms in Adults"}), ({"hcritchild", "Critical Symptoms in Children"}), ({"hcritelder", "Critical Symptoms in the Elderly"}), ({"critpreg", "Critical Symptoms during Pregnancy"})}
