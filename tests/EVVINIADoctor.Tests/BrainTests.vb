@@ -166,6 +166,21 @@ Public Class BrainTests
     End Sub
 
     <Fact>
+    Public Sub AnalyzeListsTheNewAreasOfARecordThatAlsoNamesAnAreaListedBefore()
+        Dim ba As BrainAnalysis = OpenBrainAnalysis()
+        Try
+            ' case 2 names migraine, already listed from case 1, before trigeminal nerve
+            Ui.Run(Sub()
+                       ba.inquiry.Text = "sensitivity to light"
+                       Ui.Raise(ba.analyze, "OnClick")
+                   End Sub)
+            Assert.Contains(Items(ba.List3), Function(s) s.EndsWith("trigeminal nerve"))
+        Finally
+            ba.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Combo1sChildAndAdolescentAgeGroupsJoinTheAnalyzedInquiry()
         Dim ba As BrainAnalysis = OpenBrainAnalysis()
         Try
