@@ -276,6 +276,16 @@ Public Class Analysis1Tests
         Assert.Contains(Ui.Said, Function(s) s.Contains("First select a symptom from a list"))
     End Sub
 
+    <Fact>
+    Public Sub ExplainFindsAPluralTermSelectedWithTheFullStopAfterIt()
+        Dim a As Analysis1 = Open()
+        a.Text22.Text = "coughs."
+        a.Text22.SelectAll()
+        Ui.Run(Sub() a.Button4.PerformClick())
+        Assert.Contains(Ui.Said, Function(s) s.Contains("A sudden forceful release of air from the lungs."))
+        a.Text22.Text = ""
+    End Sub
+
     ''' <summary>Mono draws no caption on a button less than 22 pixels high.</summary>
     <Fact>
     Public Sub OKClearAndClearMedsAreTallEnoughToShowTheirCaptions()
