@@ -52,12 +52,11 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        ' The duplicate test is a plain substring search over the whole list, so a
-                        ' word is also skipped when it sits inside a longer word already stored.
-                        ' With ",headache" present, "ache" is never added. The search is
+                        ' Each word is matched between commas, so only an exact repeat is
+                        ' skipped. With ",headache" present, "ache" is still added. The search is
                         ' case-sensitive, which holds here because the words come from a
                         ' lowercased pattern.
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             ' Every word is written with a comma in front, so a list that starts
                             ' empty begins with a comma, as in ",cough,fever".
@@ -121,7 +120,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -176,7 +175,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(1), word(k))
+                        e = InStr(gIRCuniversymptoms(1) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(1) = gIRCuniversymptoms(1) & "," & word(k)
                         End If
@@ -233,7 +232,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -291,7 +290,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -349,7 +348,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -409,7 +408,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -473,7 +472,7 @@ Partial Module MainModule1
 
                         ' Slot 20 here is the same slot as regionIndex, so both must change
                         ' together.
-                        e = InStr(gIRCuniversymptoms(20), word(k))
+                        e = InStr(gIRCuniversymptoms(20) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -538,7 +537,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -597,7 +596,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -655,7 +654,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -710,7 +709,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -766,7 +765,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -822,7 +821,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -880,7 +879,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -939,7 +938,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -995,7 +994,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
@@ -1050,7 +1049,7 @@ Partial Module MainModule1
                     k = 1
                     Do While word(k) <> ""
 
-                        e = InStr(gIRCuniversymptoms(regionIndex), word(k))
+                        e = InStr(gIRCuniversymptoms(regionIndex) & ",", "," & word(k) & ",")
                         If e = 0 Then
                             gIRCuniversymptoms(regionIndex) = gIRCuniversymptoms(regionIndex) & "," & word(k)
                         End If
