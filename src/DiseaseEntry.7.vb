@@ -158,11 +158,15 @@ Partial Public Class DiseaseEntry
     End Sub
 
     Private Sub mnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnCopy.Click
-        ' Clipboard errors are swallowed. Clipboard.SetText throws on an empty string, so copying
-        ' with no selection leaves the clipboard cleared.
-        On Error Resume Next
+        ' With nothing selected, the clipboard is left as it was. A clipboard error is reported
+        ' to the user.
+        On Error GoTo CopyFailed
+        If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text1.SelectedText)
+        Exit Sub
+CopyFailed:
+        MsgBox("Unable to copy to the clipboard")
     End Sub
 
     Private Sub mnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnPaste.Click
@@ -172,13 +176,18 @@ Partial Public Class DiseaseEntry
 
 
     ''' <summary>
-    ''' The selection is removed even if copying to the clipboard failed.
+    ''' An empty selection leaves the clipboard as it was. A clipboard error is reported and the
+    ''' selection is kept.
     ''' </summary>
     Private Sub mnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnCut.Click
-        On Error Resume Next
+        On Error GoTo CutFailed
+        If Text1.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text1.SelectedText)
         Text1.SelectedText = ""
+        Exit Sub
+CutFailed:
+        MsgBox("Unable to copy to the clipboard")
     End Sub
 
     ''' <summary>
@@ -491,11 +500,11 @@ Partial Public Class DiseaseEntry
 
         Dim OpenFileDialog As New System.Windows.Forms.OpenFileDialog()
         OpenFileDialog.InitialDirectory = "c:\"
-        OpenFileDialog.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.png"
+        OpenFileDialog.Filter = "All Files (*.*)|*.*|Data Files (*.jpg)|*.jpg"
         OpenFileDialog.FilterIndex = 1
         OpenFileDialog.RestoreDirectory = True
 
-        OpenFileDialog.ShowDialog()
+        If OpenFileDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Me.Cursor = Cursors.Default : Exit Sub
         ' Chosen file names are kept comma-separated in images.
         If images.Text = "" Then
             images.Text = OpenFileDialog.FileName
