@@ -848,6 +848,7 @@ popo1:
 
             Exit Sub
 popo1:
+            FileClose(77)
             MsgBox("Failed to open/read Brain/Mind database.")
         End If
     End Sub
