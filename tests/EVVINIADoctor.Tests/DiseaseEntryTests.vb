@@ -309,4 +309,21 @@ Public Class DiseaseEntryTests
             LoadMainDBA()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub UpdateRefusesAnAgePastTheSixteenBitRange()
+        Dim de As DiseaseEntry = OpenForAdding()
+        Try
+            de.Button6.PerformClick()
+            de.List1.SelectedItem = "Measles"
+            de.agefrom1.Text = "0"
+            de.ageto1.Text = "40000"
+            Ui.Run(Sub() de.mnupdate.PerformClick())
+            Assert.Equal({"Invalid age range - upper range must be 120"}, Ui.Said.Select(Function(s) s.Split("|"c)(2)))
+        Finally
+            gdatabaseupdated = False
+            de.Close()
+            LoadMainDBA()
+        End Try
+    End Sub
 End Class
