@@ -43,6 +43,18 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub TheCausesAndIncidenceSearchesListEachMatchWithItsOwnField()
+        Dim s As SearchForm = OpenSearch()
+        s.Combo1.Text = "Causes and Associations"
+        Assert.Equal({"Influenza", "Streptococcal Sore Throat", "Chickenpox", "Fifth Disease"}, Found(s, "droplets", ""))
+        Assert.Equal("Chickenpox   [Varicella zoster virus spread by droplets and contact with blisters.]", CStr(s.List1.Items(2)))
+        s.Combo1.Text = "Incidence"
+        Found(s, "V", "")
+        Assert.Equal({"Hepatitis A   [V]", "Measles   [V]"}, Items(s.List1))
+        Ui.Run(Sub() s.mnBack.PerformClick())
+    End Sub
+
+    <Fact>
     Public Sub TheAdjustOptionAndEachSampleRunTheirSearches()
         Dim s As SearchForm = OpenSearch()
         ' No condition in the shipped data carries an Adjust value.
