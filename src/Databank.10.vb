@@ -171,7 +171,8 @@ Partial Friend Class Databank
         Text3.Text = "Renal Manifestations"
 
         Text1.Text = "Bladder Dysfunction/Incontinence/Calculi"
-        Text1.Text = Text1.Text & nl & "Hemorrhage Cystitis/Interstitial Nephritis"
+        If gusaversion = 0 Then Text1.Text = Text1.Text & nl & "Haemorrhage Cystitis/Interstitial Nephritis"
+        If gusaversion = 1 Then Text1.Text = Text1.Text & nl & "Hemorrhage Cystitis/Interstitial Nephritis"
         Text1.Text = Text1.Text & nl & "Nephropathies or Nephrotic Syndrome"
         Text1.Text = Text1.Text & nl & "Obstructive Uropathy (extrarenal/intrarenal)"
         Text1.Text = Text1.Text & nl & "Renal Dysfunction"
