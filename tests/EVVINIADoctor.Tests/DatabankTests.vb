@@ -218,6 +218,27 @@ Public Class DatabankTests
     End Sub
 
     <Fact>
+    Public Sub AnEntryWithoutATitleHidesNoLaterEntryAndIsKeptOnSave()
+        Dim file As String = Path.Combine(TestHost.DataFolder, "Databank")
+        Try
+            Dim lines As String() = IO.File.ReadAllLines(file)
+            lines(2) = Text.RegularExpressions.Regex.Replace(lines(2), Chr(1) & "15[^" & Chr(1) & "]*", "")
+            IO.File.WriteAllLines(file, lines)
+            Dim db As Databank = Open(Main.mndatabank)
+            Assert.Contains("Inhaler Technique", Listed(db))
+            Pick(db, "Hand Washing")
+            db.Text1.Text = "Wash the hands with soap."
+            Ui.Run(Sub() db.mnAddUpdate.PerformClick())
+            Ui.Run(Sub() db.mnback.PerformClick())
+            lines = IO.File.ReadAllLines(file)
+            Assert.Equal(12, lines.Length)
+            Assert.Contains("lobar pneumonia", TranslateDescription(lines(2)))
+        Finally
+            TestHost.RestoreDataFile("Databank")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CrossReferencesTopTenHelpTopicsExplainAndPictures()
         Dim db As Databank = Open(Main.mnDBlabs)
         Pick(db, "serum ferritin")
