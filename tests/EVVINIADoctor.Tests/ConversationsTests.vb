@@ -172,6 +172,25 @@ Public Class ConversationsTests
     End Sub
 
     <Fact>
+    Public Sub AConversationCannotBeUpdatedUnderAnotherConversationsName()
+        Dim conv As Conversations = OpenConversations()
+        Try
+            conv.MaintenanceModeToolStripMenuItem.PerformClick()
+            conv.List5.SelectedItem = "Sore Throat"
+            Ui.Run(Sub()
+                       conv.Text2.Text = "fever in a child"
+                       conv.UpdateConversationToolStripMenuItem.PerformClick()
+                   End Sub, Sub(f) Click(f, "OK"))
+            Assert.Contains("Conversation by the same name already exists", Ui.Said.Single())
+            Assert.Equal({"Sore Throat"}, conv.List5.Items.Cast(Of String)())
+        Finally
+            conv.Close()
+            TestHost.RestoreDataFile("Conversations")
+            LoadConversations()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnAnalysisRuleWithThenConversationStartsThatConversation()
         Dim a As Analysis1 = TestHost.Forms.Analysis1
         Dim seen As New List(Of String)
