@@ -1264,6 +1264,7 @@ Partial Friend Class LabAnalysis
 		Exit Sub
 
 FileError:
+		FileClose(31)
 		MsgBox("File not written. May already exist or file path error.")
 		Cursor = System.Windows.Forms.Cursors.Default
 
