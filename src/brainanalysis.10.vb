@@ -202,7 +202,8 @@ On Error GoTo oops
         FileClose(31)
         MsgBox("Written to file")
         Exit Sub
-oops:  MsgBox("File not written. May already exist or file path error.")
+oops:  FileClose(31)
+        MsgBox("File not written. May already exist or file path error.")
     End Sub
 
     ''' <summary>
