@@ -581,14 +581,18 @@ Partial Friend Class PatientData
     End Sub
 
     ''' <summary>
-    ''' On Error Resume Next covers an empty selection, for which Clipboard.SetText raises an error.
-    ''' The next line still runs.
+    ''' An empty selection leaves the clipboard as it was. A clipboard error is reported and the
+    ''' selection is kept.
     ''' </summary>
     Public Sub mnCut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnCut.Click
-        On Error Resume Next
+        On Error GoTo CutFailed
+        If Text2.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text2.SelectedText)
         Text2.SelectedText = ""
+        Exit Sub
+CutFailed:
+        MsgBox("Unable to copy to the clipboard")
     End Sub
 
     Public Sub mnExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnExit.Click
@@ -673,6 +677,7 @@ Partial Friend Class PatientData
 
 cancelled:
 
+        FileClose(31)
         MsgBox("File not written. May already exist")
 
     End Sub
@@ -870,11 +875,15 @@ cancelled:
     End Sub
 
     Private Sub mnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnCopy.Click
-        ' An empty selection makes Clipboard.SetText raise an error, which is ignored, and the
-        ' clipboard is then left empty.
-        On Error Resume Next
+        ' With nothing selected, the clipboard is left as it was. A clipboard error is reported
+        ' to the user.
+        On Error GoTo CopyFailed
+        If Text2.SelectedText = "" Then Exit Sub
         My.Computer.Clipboard.Clear()
         Clipboard.SetText(Text2.SelectedText)
+        Exit Sub
+CopyFailed:
+        MsgBox("Unable to copy to the clipboard")
     End Sub
 
     Private Sub mnnew_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnnew.Click
