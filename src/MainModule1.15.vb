@@ -381,23 +381,23 @@ Partial Module MainModule1
         ' empty string means none loaded.
         ' Forward slashes, which Windows accepts too, let Mono's image loader find the file.
         mynetloc = Replace("c:\" + gusenetdirectory + "\" + picpath, "\", "/")
-        Image.FromFile(mynetloc)
+        Image.FromFile(mynetloc).Dispose()
         If lSuccess = 0 Then LoadAPicture = mynetloc : Exit Function
 
         ' Reset before each attempt so an earlier failure does not mark this folder as failed.
         lSuccess = 0
         mynetloc = "c:\Program Files (x86)\EVVINIADirNet\" + picpath
-        Image.FromFile(mynetloc)
+        Image.FromFile(mynetloc).Dispose()
         If lSuccess = 0 Then LoadAPicture = mynetloc : Exit Function
 
         lSuccess = 0
         mynetloc = "c:\Program Files\EVVINIADirNet\" + picpath
-        Image.FromFile(mynetloc)
+        Image.FromFile(mynetloc).Dispose()
         If lSuccess = 0 Then LoadAPicture = mynetloc : Exit Function
 
         lSuccess = 0
         mynetloc = picpath
-        Image.FromFile(mynetloc)
+        Image.FromFile(mynetloc).Dispose()
         If lSuccess = 0 Then LoadAPicture = mynetloc : Exit Function
         LoadAPicture = ""
         Exit Function
