@@ -452,7 +452,7 @@ SaveToFileError:
 		gmaintmainfieldname = "field2"
 		Text1.Text = gfield2
 		SetLabelBackground()
-		labfield2.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield2.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 
 	End Sub
@@ -461,7 +461,7 @@ SaveToFileError:
 		gmaintmainfieldname = "field3"
 		Text1.Text = gfield3
 		SetLabelBackground()
-		labfield3.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield3.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub labfield1_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles labfield1.Click
@@ -471,7 +471,7 @@ SaveToFileError:
 		gmaintmainfieldname = "field1"
 		Text1.Text = gfield1
 		SetLabelBackground()
-		labfield1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield1.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		If Text1.Visible Then Text1.Focus()
         Text1.SelectionLength = 0
     End Sub
@@ -479,35 +479,35 @@ SaveToFileError:
 		gmaintmainfieldname = "field4"
 		Text1.Text = gfield4
 		SetLabelBackground()
-		labfield4.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield4.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub labfield5_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles labfield5.Click
 		gmaintmainfieldname = "field5"
 		Text1.Text = gfield5
 		SetLabelBackground()
-		labfield5.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield5.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub labfield6_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles labfield6.Click
 		gmaintmainfieldname = "field6"
 		Text1.Text = gfield6
 		SetLabelBackground()
-		labfield6.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield6.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub labfield7_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles labfield7.Click
 		gmaintmainfieldname = "field7"
 		Text1.Text = gfield7
 		SetLabelBackground()
-		labfield7.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield7.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub labfield8_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles labfield8.Click
 		gmaintmainfieldname = "field8"
 		Text1.Text = gfield8
 		SetLabelBackground()
-		labfield8.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield8.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		Text1.Focus()
 	End Sub
 	Private Sub leftarrowmain_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles leftarrowmain.Click
@@ -916,7 +916,7 @@ CutFailed:
 	Public Sub mnnewentry_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles mnNewEntry.Click
 		ClearFields()
 		SetLabelBackground()
-		labfield1.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+		labfield1.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 		' Zero means no current entry, so Update and Remove refuse until an entry is selected or
 		' added.
 		gmaintmaincurptr = 0

@@ -649,7 +649,7 @@ L1:
         SetLabelBackground()
 
         ' Set after SetLabelBackground so this header's colour is the last one applied.
-        header1.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header1.BackColor = ColorTranslator.FromOle(WHITE)
 
         If Text1.Text = "" Then
             Text1.Focus()
@@ -680,7 +680,7 @@ L1:
 
         SetLabelBackground()
 
-        header2.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header2.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -706,7 +706,7 @@ L0:
 
         SetLabelBackground()
 
-        header3.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header3.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -733,7 +733,7 @@ L0:
 
         SetLabelBackground()
 
-        header4.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header4.BackColor = ColorTranslator.FromOle(WHITE)
 
         If Text1.Text = "" Then
             Text1.Focus()
@@ -758,7 +758,7 @@ L0:
 
         SetLabelBackground()
 
-        header5.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header5.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -784,7 +784,7 @@ L0:
 
         SetLabelBackground()
 
-        header6.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header6.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -810,7 +810,7 @@ L0:
 
         SetLabelBackground()
 
-        header7.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header7.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -836,7 +836,7 @@ L0:
 
         SetLabelBackground()
 
-        header8.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header8.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then
@@ -863,7 +863,7 @@ L0:
 
         SetLabelBackground()
 
-        header9.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        header9.BackColor = ColorTranslator.FromOle(WHITE)
         Text4.Visible = False
 
         If Text1.Text = "" Then

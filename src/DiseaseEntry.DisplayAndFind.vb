@@ -294,7 +294,7 @@ Partial Public Class DiseaseEntry
         Array.Clear(gundo, 0, gundo.Length)        'clear undo array
         Call ClearFields()
         SetLabelBackground()
-        labdescription.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labdescription.BackColor = ColorTranslator.FromOle(WHITE)
         ' Edits typed into Text1 now go to the description field (see Text1_TextChanged).
         gmaintmainfieldname = "description"
 

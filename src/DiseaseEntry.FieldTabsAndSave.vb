@@ -110,7 +110,7 @@ Partial Public Class DiseaseEntry
         Text1.Text = gmaintillarticles
 
         SetLabelBackground()
-        labarticles.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labarticles.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -133,7 +133,7 @@ Partial Public Class DiseaseEntry
         ' than that.
         If gtrialversiononly Then Text1.Text = Mid(Text1.Text, 1, 1000) & "...trial edition only displays a small view"
         SetLabelBackground()
-        labcauses.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labcauses.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -159,7 +159,7 @@ Partial Public Class DiseaseEntry
         checkbox = 0
         If gtrialversiononly Then Text1.Text = Mid(Text1.Text, 1, 1000) & "...trial edition only displays a small view"
         SetLabelBackground()
-        labdescription.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labdescription.BackColor = ColorTranslator.FromOle(WHITE)
         ganalysis12flag = True
         If gmaintenancemode = False And Command7.Visible = True Then
             Command7.Focus()
@@ -177,7 +177,7 @@ Partial Public Class DiseaseEntry
         gmaintmainfieldname = "diagnosis"
         Text1.Text = gmaintilldiag
         SetLabelBackground()
-        labdiagnosis.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labdiagnosis.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -198,7 +198,7 @@ Partial Public Class DiseaseEntry
         Text1.Text = gmaintdifferential
         If gtrialversiononly Then Text1.Text = Mid(Text1.Text, 1, 1000) & "...trial edition only displays a small view"
         SetLabelBackground()
-        labdifferential.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labdifferential.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -218,7 +218,7 @@ Partial Public Class DiseaseEntry
         gmaintmainfieldname = "medication"
         Text1.Text = gmaintilldrugs
         SetLabelBackground()
-        labdrugs.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labdrugs.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -238,7 +238,7 @@ Partial Public Class DiseaseEntry
         gmaintmainfieldname = "incidence details"
         Text1.Text = gmaintincdetails
         SetLabelBackground()
-        labincidence.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labincidence.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -258,7 +258,7 @@ Partial Public Class DiseaseEntry
         gmaintmainfieldname = "legal"
         Text1.Text = gmaintlegals
         SetLabelBackground()
-        lablegal.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        lablegal.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -280,7 +280,7 @@ Partial Public Class DiseaseEntry
         Text1.Text = gmaintillpat
         If gtrialversiononly Then Text1.Text = Mid(Text1.Text, 1, 1000) & "...trial edition only displays a small view"
         SetLabelBackground()
-        labpattern.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labpattern.BackColor = ColorTranslator.FromOle(WHITE)
         ' Command7 takes focus first; in maintenance mode Text1 then takes it, and its selection
         ' is cleared so typing does not replace the whole text.
         Command7.Focus()
@@ -303,7 +303,7 @@ Partial Public Class DiseaseEntry
 
         Text1.Text = gmaintsynonyms
         SetLabelBackground()
-        labsynonyms.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labsynonyms.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -324,7 +324,7 @@ Partial Public Class DiseaseEntry
         Text1.Text = gmaintilltreat
         If gtrialversiononly Then Text1.Text = Mid(Text1.Text, 1, 1000) & "...trial edition only displays a small view"
         SetLabelBackground()
-        labtreatment.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labtreatment.BackColor = ColorTranslator.FromOle(WHITE)
         If patternpointer <> 0 Then
             Command7.Focus()
         Else
@@ -345,7 +345,7 @@ Partial Public Class DiseaseEntry
 
         Text1.Text = gmainttypical
         SetLabelBackground()
-        labtypical.BackColor = ColorTranslator.FromOle(&HFFFFFF)
+        labtypical.BackColor = ColorTranslator.FromOle(WHITE)
         Command7.Focus()
         If gmaintenancemode = True Then
             Text1.Focus()

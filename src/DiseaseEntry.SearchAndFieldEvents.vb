@@ -385,7 +385,7 @@ CutFailed:
         gclickedinfield = ""
         Call ClearFields()
         Call SetLabelBackground()
-        labdescription.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        labdescription.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
         gmaintmainfieldname = "description"
         Call EraseGlobalTemps()
         Text2.Text = ""

@@ -341,7 +341,7 @@ ending:
         SetLabelColours()
         SetActiveLabelColours()
 
-        labcauses.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        labcauses.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 
         returnedstring = TranslateDescription(commoncauses(patternpointer))
         tempcauses = GetFieldFromMain(elements(patternpointer), "28")
@@ -454,7 +454,7 @@ ending:
         SetLabelColours()
         SetActiveLabelColours()
 
-        labdiagnosis.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        labdiagnosis.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 
         gmaintdifferential = TranslateDescription(GetFieldFromMain(elements(patternpointer), "27"))
         gmaintdifferential = FormatViewSingleSpace(gmaintdifferential, Chr(9))
@@ -479,7 +479,7 @@ ending:
         SetLabelColours()
         SetActiveLabelColours()
 
-        labincidence.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        labincidence.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 
         gmaintincdetails = GetFieldFromMain(elements(patternpointer), "34")
         gmaintincdetails = TranslateDescription(gmaintincdetails)
@@ -508,7 +508,7 @@ ending:
         SetLabelColours()
         SetActiveLabelColours()
 
-        labpattern.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        labpattern.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 
         'get the age data
         labages.Text = ""

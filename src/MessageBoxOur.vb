@@ -96,7 +96,7 @@ Friend Class MessageBoxOur
     Private Sub MessageBox_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
         If showingFollowUp Then Exit Sub
 
-        Text1msgbox.BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        Text1msgbox.BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
 
         Command4.Visible = False
         Command2.Visible = True
@@ -104,7 +104,7 @@ Friend Class MessageBoxOur
         glisamsgreplyis = ""
         Command1.Text = "OK"
         Command3.Visible = False
-        BackColor = System.Drawing.ColorTranslator.FromOle(&HFFFFFF)
+        BackColor = System.Drawing.ColorTranslator.FromOle(WHITE)
         Text1msgbox.Text = globalsavetemp1
 
         If Strings.Left(UCase(Text1msgbox.Text), 7) = "CAUTION" Then
