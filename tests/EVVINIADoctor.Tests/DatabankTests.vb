@@ -282,10 +282,10 @@ Public Class DatabankTests
         Assert.False(db.PictureArrowLeft.Visible)
         Assert.True(db.PictureArrowRight.Visible)
         Dim picture As String = Path.Combine(TestHost.DataFolder, "measles1.png")
-        Ui.Run(Sub() db.Command1.PerformClick(), Sub(f)
-                                                     f.Controls.OfType(Of ComboBox)().Last(Function(c) c.Text = "").Text = picture
-                                                     f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
-                                                 End Sub)
+        Ui.Run(Sub() db.Command1.PerformClick(), Ui.OnceListed(Sub(f)
+                                                                 f.Controls.OfType(Of ComboBox)().Last(Function(c) c.Text = "").Text = picture
+                                                                 f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                                                             End Sub))
         Assert.Equal("chickenpox1.png,chickenpox2.png," & picture, db.imagepaths.Text)
         Ui.Run(Sub() Ui.Raise(db.PictureBox1, "OnClick"))
         Assert.False(db.List1.Visible)

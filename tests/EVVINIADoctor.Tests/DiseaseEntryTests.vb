@@ -177,7 +177,7 @@ Public Class DiseaseEntryTests
             Assert.Equal({"Infection", "cough", "child,elderly"}, {de.category.Text, de.strong.Text, de.especiallyrelevant.Text})
 
             Dim picture As String = Path.Combine(TestHost.DataFolder, "measles1.png")
-            Ui.Run(Sub() de.Command5.PerformClick(), Answer(picture, "Open"))
+            Ui.Run(Sub() de.Command5.PerformClick(), Ui.OnceListed(Answer(picture, "Open")))
             Assert.Equal(picture, de.images.Text)
 
             Ui.Run(Sub() de.mnAddentry.PerformClick())

@@ -32,6 +32,18 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>
+    ''' Answers a file dialog once it has been open for a second: Mono's dialog lists its folder
+    ''' after it shows, and pressing Open while it still lists can hang it.
+    ''' </summary>
+    Friend Function OnceListed(answer As Action(Of Form)) As Action(Of Form)
+        Dim seen As Date = Date.MaxValue
+        Return Sub(f)
+                   If seen = Date.MaxValue Then seen = Date.Now
+                   If Date.Now - seen >= TimeSpan.FromSeconds(1) Then answer(f)
+               End Sub
+    End Function
+
     ''' <summary>All the texts a control and its children show (a MsgBox keeps its own in fields).</summary>
     Friend Function TextOf(c As Control) As String
         Dim s As String = c.Text
