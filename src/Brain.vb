@@ -46,7 +46,7 @@ Partial Class Brain
 		' message. An empty path from LoadAPicture shows nothing.
 		On Error GoTo DisplayImageError
 		If b = "" Then Return
-		ShowPictureFile(b)
+		ShowImage(Picture1, System.Drawing.Image.FromFile(b))
 		Picture1.Visible = True
 		' Display starts at picture 1, so only the right arrow can apply.
 		If gimagetable(gcurrentpictureptr + 1) <> "" Then rightarrowmain.Visible = True
@@ -54,11 +54,6 @@ Partial Class Brain
 		Return
 DisplayImageError: 
 		MsgBox("Missing picture " & gimagetable(gcurrentpictureptr))
-	End Sub
-	Private Sub ShowPictureFile(ByVal path As String)
-		Dim previous As System.Drawing.Image = Picture1.Image
-		Picture1.Image = System.Drawing.Image.FromFile(path)
-		If previous IsNot Nothing Then previous.Dispose()
 	End Sub
 	Private Sub FormatFields()
 		Dim iptr As Short
@@ -517,7 +512,7 @@ SaveToFileError:
 		gcurrentpictureptr = gcurrentpictureptr - 1
 		b = LoadAPicture(gimagetable(gcurrentpictureptr))
 		On Error GoTo DisplayImageError
-		ShowPictureFile(b)
+		ShowImage(Picture1, System.Drawing.Image.FromFile(b))
 		Picture1.Visible = True
 		rightarrowmain.Visible = True
 
@@ -1016,7 +1011,7 @@ CutFailed:
 		gcurrentpictureptr = gcurrentpictureptr + 1
 		b = LoadAPicture(gimagetable(gcurrentpictureptr))
 		On Error GoTo DisplayImageError
-		ShowPictureFile(b)
+		ShowImage(Picture1, System.Drawing.Image.FromFile(b))
 		Picture1.Visible = True
         leftarrowmain.Visible = True
 

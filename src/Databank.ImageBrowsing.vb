@@ -273,9 +273,7 @@ Partial Class Databank
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         ' Any failure from here on, such as a missing file, jumps to the fallback.
         On Error GoTo Label989
-        Dim oldimage As Image = Picture2.Image
-        Picture2.Image = Image.FromFile(apicturefile)
-        If oldimage IsNot Nothing Then oldimage.Dispose()
+        ShowImage(Picture2, Image.FromFile(apicturefile))
 
         ' Each arrow is shown only when the neighbouring slot is non-empty.
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
@@ -477,9 +475,7 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
-        Dim oldimage As Image = Picture2.Image
-        Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
-        If oldimage IsNot Nothing Then oldimage.Dispose()
+        ShowImage(Picture2, Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile))))
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
@@ -501,9 +497,7 @@ Label989:
         End If
 
         If picturequalified <> "" Then
-            oldimage = Picture2.Image
-            Picture2.Image = Image.FromFile(picturequalified)
-            If oldimage IsNot Nothing Then oldimage.Dispose()
+            ShowImage(Picture2, Image.FromFile(picturequalified))
 
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True
@@ -537,9 +531,7 @@ i20:
         If x = 0 Then x = InStr(apicturefile, "\")
         If x = 0 Then apicturefile = gdrivetouse + gusenetdirectory + "\" + apicturefile
         On Error GoTo Label989
-        Dim oldimage As Image = Picture2.Image
-        Picture2.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile)))
-        If oldimage IsNot Nothing Then oldimage.Dispose()
+        ShowImage(Picture2, Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(apicturefile))))
 
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
@@ -561,9 +553,7 @@ Label989:
         End If
 
         If picturequalified <> "" Then
-            oldimage = Picture2.Image
-            Picture2.Image = Image.FromFile(picturequalified)
-            If oldimage IsNot Nothing Then oldimage.Dispose()
+            ShowImage(Picture2, Image.FromFile(picturequalified))
 
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True

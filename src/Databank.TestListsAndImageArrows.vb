@@ -26,9 +26,7 @@ Partial Friend Class Databank
         ' fallback at L36, which retries through LoadAPicture with the raw table entry.
         On Error GoTo L36
 
-        Dim oldimage As System.Drawing.Image = Picture2.Image
-        Picture2.Image = System.Drawing.Image.FromFile(originalpicturefield)
-        If oldimage IsNot Nothing Then oldimage.Dispose()
+        ShowImage(Picture2, System.Drawing.Image.FromFile(originalpicturefield))
         PictureArrowLeft.Visible = False
         ' Arrow visibility depends on empty neighbour slots, so the table needs an empty entry
         ' after the last picture as well as before the first.
@@ -50,9 +48,7 @@ L36:
         fname = LoadAPicture(gimagetable(gcurrentpictureptr))
         If fname = "" Then MsgBox("Picture " & gimagetable(gcurrentpictureptr) & " not found (or missing quote).")
         If fname <> "" Then
-            oldimage = Picture2.Image
-            Picture2.Image = System.Drawing.Image.FromFile(fname)
-            If oldimage IsNot Nothing Then oldimage.Dispose()
+            ShowImage(Picture2, System.Drawing.Image.FromFile(fname))
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True
             Else
@@ -82,9 +78,7 @@ L36:
             originalpicturefield = gdrivetouse & gusenetdirectory & "\" & originalpicturefield
         End If
         On Error GoTo L20
-        Dim oldimage As System.Drawing.Image = Picture2.Image
-        Picture2.Image = System.Drawing.Image.FromFile(originalpicturefield)
-        If oldimage IsNot Nothing Then oldimage.Dispose()
+        ShowImage(Picture2, System.Drawing.Image.FromFile(originalpicturefield))
         If gimagetable(gcurrentpictureptr - 1) <> "" Then
             PictureArrowLeft.Visible = True
         Else
@@ -101,9 +95,7 @@ L20:
         fname = LoadAPicture(gimagetable(gcurrentpictureptr))
         If fname = "" Then MsgBox("Picture " & gimagetable(gcurrentpictureptr) & " not found (or missing quote).")
         If fname <> "" Then
-            oldimage = Picture2.Image
-            Picture2.Image = System.Drawing.Image.FromFile(fname)
-            If oldimage IsNot Nothing Then oldimage.Dispose()
+            ShowImage(Picture2, System.Drawing.Image.FromFile(fname))
             If gimagetable(gcurrentpictureptr - 1) <> "" Then
                 PictureArrowLeft.Visible = True
             Else

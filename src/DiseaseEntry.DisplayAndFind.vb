@@ -473,12 +473,7 @@ Partial Public Class DiseaseEntry
         On Error GoTo L0
         Cursor = Cursors.WaitCursor
         templine2 = LoadAPicture(gshowpicture)
-        Dim newimage As System.Drawing.Image = Nothing
-        If templine2 <> "" Then newimage = System.Drawing.Image.FromFile(templine2)
-        If newimage IsNot Nothing Then
-            If Picture1.Image IsNot Nothing Then Picture1.Image.Dispose()
-            Picture1.Image = newimage
-        End If
+        If templine2 <> "" Then ShowImage(Picture1, System.Drawing.Image.FromFile(templine2))
         ' An empty path from LoadAPicture is reported the same way as a load error.
         If error1 = 1 Or templine2 = "" Then
             msg = "Picture path " & gshowpicture & " not found"

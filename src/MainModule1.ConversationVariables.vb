@@ -365,6 +365,14 @@ Partial Module MainModule1
     End Function
 
 
+    ' Shows a newly loaded picture in the box and disposes the one it replaces, so that
+    ' picture's file is not kept locked.
+    Friend Sub ShowImage(ByVal box As PictureBox, ByVal picture As Image)
+        Dim previous As Image = box.Image
+        box.Image = picture
+        If previous IsNot Nothing Then previous.Dispose()
+    End Sub
+
     Public Function LoadAPicture(ByVal picpath As String) As String
         Dim lSuccess As Int16
         Dim mynetloc As String

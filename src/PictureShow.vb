@@ -97,7 +97,7 @@ Partial Friend Class PictureShow
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
             Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
-            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 		End If
 
 
@@ -158,7 +158,7 @@ PictureErrorHandler:
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
             Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
-            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 		End If
 
 		If loopflag = 1 Or auxpicture = "" Then
@@ -207,7 +207,7 @@ PictureErrorHandler:
             Me.Picture1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
             Dim oldImage As System.Drawing.Image = Me.Picture1.BackgroundImage
             Me.Picture1.BackgroundImage = System.Drawing.Image.FromFile(auxpicture)
-            If oldImage IsNot Nothing AndAlso oldImage IsNot Me.Picture1.BackgroundImage Then oldImage.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
 		End If
 
 		If errorflag = 1 Or auxpicture = "" Then
