@@ -33,7 +33,8 @@ Partial Public Class Analysis1
             checkbox = 1
             gpatientisawoman = True
             Check2.Checked = True
-            gpatientisaman = True
+            gpatientisaman = False
+            Check1.Checked = False
         End If
 
         ' Runs after the first keyword set, so when words from both sets appear, the settings made
@@ -44,6 +45,7 @@ Partial Public Class Analysis1
             gpatientisawoman = False
             Check1.Checked = True
             gpatientisaman = True
+            Check2.Checked = False
         End If
 
         checkbox = 0

@@ -55,7 +55,7 @@ Partial Module MainModule1
 
                 Case "AUTOIMMUNE", "IMMUNE"
 
-                    void1 = InStr(UCase(greferenceterm), "IMMUNE")
+                    void1 = InStr(gtexttoscanforreference, "IMMUNE")
 
                     If void1 > 0 Then
 
@@ -65,7 +65,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "AIDS")
+                    void1 = InStr(gtexttoscanforreference, "AIDS")
 
                     If void1 > 0 Then
 
@@ -75,7 +75,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "HIV")
+                    void1 = InStr(gtexttoscanforreference, "HIV")
 
                     If void1 > 0 Then
 
@@ -85,7 +85,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TUMOUR")
+                    void1 = InStr(gtexttoscanforreference, "TUMOUR")
 
                     If void1 > 0 Then
 
@@ -95,7 +95,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TUMOR")
+                    void1 = InStr(gtexttoscanforreference, "TUMOR")
 
                     If void1 > 0 Then
 
@@ -105,7 +105,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "LYMPH")
+                    void1 = InStr(gtexttoscanforreference, "LYMPH")
 
                     If void1 > 0 Then
 
@@ -115,7 +115,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "SPLEEN")
+                    void1 = InStr(gtexttoscanforreference, "SPLEEN")
 
                     If void1 > 0 Then
 
@@ -125,7 +125,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TONSIL")
+                    void1 = InStr(gtexttoscanforreference, "TONSIL")
 
                     If void1 > 0 Then
 
@@ -135,7 +135,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "ADENOID")
+                    void1 = InStr(gtexttoscanforreference, "ADENOID")
 
                     If void1 > 0 Then
 
@@ -145,7 +145,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "THYMUS")
+                    void1 = InStr(gtexttoscanforreference, "THYMUS")
 
                     If void1 > 0 Then
 
@@ -155,7 +155,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "MARROW")
+                    void1 = InStr(gtexttoscanforreference, "MARROW")
 
                     If void1 > 0 Then
 
@@ -167,7 +167,7 @@ Partial Module MainModule1
 
                 Case "BLOOD"
 
-                    void1 = InStr(UCase(greferenceterm), "BLOOD")
+                    void1 = InStr(gtexttoscanforreference, "BLOOD")
 
                     If void1 > 0 Then
 
@@ -177,7 +177,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PLATELET")
+                    void1 = InStr(gtexttoscanforreference, "PLATELET")
 
                     If void1 > 0 Then
 
@@ -188,7 +188,7 @@ Partial Module MainModule1
                     End If
 
 
-                    void1 = InStr(UCase(greferenceterm), "ANEMI")
+                    void1 = InStr(gtexttoscanforreference, "ANEMI")
 
                     If void1 > 0 Then
 
@@ -198,7 +198,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "ANAEMI")
+                    void1 = InStr(gtexttoscanforreference, "ANAEMI")
 
                     If void1 > 0 Then
 
@@ -208,7 +208,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "WHITE CELL")
+                    void1 = InStr(gtexttoscanforreference, "WHITE CELL")
 
                     If void1 > 0 Then
 
@@ -218,7 +218,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "HAEMO")
+                    void1 = InStr(gtexttoscanforreference, "HAEMO")
 
                     If void1 > 0 Then
 
@@ -228,7 +228,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "HEMO")
+                    void1 = InStr(gtexttoscanforreference, "HEMO")
 
                     If void1 > 0 Then
 
@@ -240,7 +240,7 @@ Partial Module MainModule1
 
                 Case "CANCER", "TUMOR", "TUMOUR"
 
-                    void1 = InStr(UCase(greferenceterm), "CANCER")
+                    void1 = InStr(gtexttoscanforreference, "CANCER")
 
                     If void1 > 0 Then
 
@@ -250,7 +250,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "MASS")
+                    void1 = InStr(gtexttoscanforreference, "MASS")
 
                     If void1 > 0 Then
 
@@ -260,7 +260,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "LUMP")
+                    void1 = InStr(gtexttoscanforreference, "LUMP")
 
                     If void1 > 0 Then
 
@@ -270,7 +270,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TUMOUR")
+                    void1 = InStr(gtexttoscanforreference, "TUMOUR")
 
                     If void1 > 0 Then
 
@@ -280,7 +280,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TUMOR")
+                    void1 = InStr(gtexttoscanforreference, "TUMOR")
 
                     If void1 > 0 Then
 
@@ -290,7 +290,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "GROWTH")
+                    void1 = InStr(gtexttoscanforreference, "GROWTH")
 
                     If void1 > 0 Then
 
@@ -302,7 +302,7 @@ Partial Module MainModule1
 
                 Case "ENDOCRINE"
 
-                    void1 = InStr(UCase(greferenceterm), "GLAND")
+                    void1 = InStr(gtexttoscanforreference, "GLAND")
 
                     If void1 > 0 Then
 
@@ -312,68 +312,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "ADRENAL")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-
-                    void1 = InStr(UCase(greferenceterm), "HYPOTHALAMUS")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-                    void1 = InStr(UCase(greferenceterm), "PANCREAS")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-                    void1 = InStr(UCase(greferenceterm), "PARATHYROID")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-                    void1 = InStr(UCase(greferenceterm), "PINEAL")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-                    void1 = InStr(UCase(greferenceterm), "PITUITARY")
-
-                    If void1 > 0 Then
-
-                        greferenceexists = True
-
-                        Exit Function
-
-                    End If
-
-                    void1 = InStr(UCase(greferenceterm), "THYROID")
+                    void1 = InStr(gtexttoscanforreference, "ADRENAL")
 
                     If void1 > 0 Then
 
@@ -384,7 +323,68 @@ Partial Module MainModule1
                     End If
 
 
-                    void1 = InStr(UCase(greferenceterm), "DIABET")
+                    void1 = InStr(gtexttoscanforreference, "HYPOTHALAMUS")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+                    void1 = InStr(gtexttoscanforreference, "PANCREAS")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+                    void1 = InStr(gtexttoscanforreference, "PARATHYROID")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+                    void1 = InStr(gtexttoscanforreference, "PINEAL")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+                    void1 = InStr(gtexttoscanforreference, "PITUITARY")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+                    void1 = InStr(gtexttoscanforreference, "THYROID")
+
+                    If void1 > 0 Then
+
+                        greferenceexists = True
+
+                        Exit Function
+
+                    End If
+
+
+                    void1 = InStr(gtexttoscanforreference, "DIABET")
 
                     If void1 > 0 Then
 
@@ -396,7 +396,7 @@ Partial Module MainModule1
 
                 Case "EYE AND VISION"
 
-                    void1 = InStr(UCase(greferenceterm), "CORNEA")
+                    void1 = InStr(gtexttoscanforreference, "CORNEA")
 
                     If void1 > 0 Then
 
@@ -406,7 +406,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "EYE")
+                    void1 = InStr(gtexttoscanforreference, "EYE")
 
                     If void1 > 0 Then
 
@@ -416,7 +416,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PUPIL")
+                    void1 = InStr(gtexttoscanforreference, "PUPIL")
 
                     If void1 > 0 Then
 
@@ -426,7 +426,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "RETINA")
+                    void1 = InStr(gtexttoscanforreference, "RETINA")
 
                     If void1 > 0 Then
 
@@ -436,7 +436,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "VISION")
+                    void1 = InStr(gtexttoscanforreference, "VISION")
 
                     If void1 > 0 Then
 
@@ -446,7 +446,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "VISUAL")
+                    void1 = InStr(gtexttoscanforreference, "VISUAL")
 
                     If void1 > 0 Then
 
@@ -460,7 +460,7 @@ Partial Module MainModule1
                 Case "CHEST", "PULMONARY", "LUNG"
 
 
-                    void1 = InStr(UCase(greferenceterm), "LUNG")
+                    void1 = InStr(gtexttoscanforreference, "LUNG")
 
                     If void1 > 0 Then
 
@@ -470,7 +470,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PULMON")
+                    void1 = InStr(gtexttoscanforreference, "PULMON")
 
                     If void1 > 0 Then
 
@@ -480,7 +480,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "BREATH")
+                    void1 = InStr(gtexttoscanforreference, "BREATH")
 
                     If void1 > 0 Then
 
@@ -492,7 +492,7 @@ Partial Module MainModule1
 
                 Case "HEART", "CARDIOVACULAR"
 
-                    void1 = InStr(UCase(greferenceterm), "HEART")
+                    void1 = InStr(gtexttoscanforreference, "HEART")
 
                     If void1 > 0 Then
 
@@ -502,7 +502,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "CARDIO")
+                    void1 = InStr(gtexttoscanforreference, "CARDIO")
 
                     If void1 > 0 Then
 
@@ -512,7 +512,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "CARDIA")
+                    void1 = InStr(gtexttoscanforreference, "CARDIA")
 
                     If void1 > 0 Then
 
@@ -522,7 +522,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "AORTA")
+                    void1 = InStr(gtexttoscanforreference, "AORTA")
 
                     If void1 > 0 Then
 
@@ -532,7 +532,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PULSE")
+                    void1 = InStr(gtexttoscanforreference, "PULSE")
 
                     If void1 > 0 Then
 
@@ -542,7 +542,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "BLOOD")
+                    void1 = InStr(gtexttoscanforreference, "BLOOD")
 
                     If void1 > 0 Then
 
@@ -552,7 +552,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "ECG")
+                    void1 = InStr(gtexttoscanforreference, "ECG")
 
                     If void1 > 0 Then
 
@@ -562,7 +562,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "EKG")
+                    void1 = InStr(gtexttoscanforreference, "EKG")
 
                     If void1 > 0 Then
 
@@ -575,7 +575,7 @@ Partial Module MainModule1
 
                 Case "FEMALE REPRODUCTIVE"
 
-                    void1 = InStr(UCase(greferenceterm), "OVARY")
+                    void1 = InStr(gtexttoscanforreference, "OVARY")
 
                     If void1 > 0 Then
 
@@ -585,7 +585,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "OVARIES")
+                    void1 = InStr(gtexttoscanforreference, "OVARIES")
 
                     If void1 > 0 Then
 
@@ -595,7 +595,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "UTERUS")
+                    void1 = InStr(gtexttoscanforreference, "UTERUS")
 
                     If void1 > 0 Then
 
@@ -605,7 +605,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "VULVA")
+                    void1 = InStr(gtexttoscanforreference, "VULVA")
 
                     If void1 > 0 Then
 
@@ -615,7 +615,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "VAGINA")
+                    void1 = InStr(gtexttoscanforreference, "VAGINA")
 
                     If void1 > 0 Then
 
@@ -627,7 +627,7 @@ Partial Module MainModule1
 
                 Case "INFECTION"
 
-                    void1 = InStr(UCase(greferenceterm), "FEVER")
+                    void1 = InStr(gtexttoscanforreference, "FEVER")
 
                     If void1 > 0 Then
 
@@ -637,7 +637,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TEMPERAT")
+                    void1 = InStr(gtexttoscanforreference, "TEMPERAT")
 
                     If void1 > 0 Then
 
@@ -647,7 +647,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "COUGH")
+                    void1 = InStr(gtexttoscanforreference, "COUGH")
 
                     If void1 > 0 Then
 
@@ -657,7 +657,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PHLEGM")
+                    void1 = InStr(gtexttoscanforreference, "PHLEGM")
 
                     If void1 > 0 Then
 
@@ -667,7 +667,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "SPUTUM")
+                    void1 = InStr(gtexttoscanforreference, "SPUTUM")
 
                     If void1 > 0 Then
 
@@ -677,7 +677,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "CHILL")
+                    void1 = InStr(gtexttoscanforreference, "CHILL")
 
                     If void1 > 0 Then
 
@@ -689,7 +689,7 @@ Partial Module MainModule1
 
                 Case "KIDNEY"
 
-                    void1 = InStr(UCase(greferenceterm), "KIDNEY")
+                    void1 = InStr(gtexttoscanforreference, "KIDNEY")
 
                     If void1 > 0 Then
 
@@ -699,7 +699,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "RENAL")
+                    void1 = InStr(gtexttoscanforreference, "RENAL")
 
                     If void1 > 0 Then
 
@@ -710,7 +710,7 @@ Partial Module MainModule1
                     End If
 
 
-                    void1 = InStr(UCase(greferenceterm), "URIN")
+                    void1 = InStr(gtexttoscanforreference, "URIN")
 
                     If void1 > 0 Then
 
@@ -722,7 +722,7 @@ Partial Module MainModule1
 
                 Case "LYMPHATIC"
 
-                    void1 = InStr(UCase(greferenceterm), "SPLEEN")
+                    void1 = InStr(gtexttoscanforreference, "SPLEEN")
 
                     If void1 > 0 Then
 
@@ -732,7 +732,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "LYMPH")
+                    void1 = InStr(gtexttoscanforreference, "LYMPH")
 
                     If void1 > 0 Then
 
@@ -742,7 +742,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TONSIL")
+                    void1 = InStr(gtexttoscanforreference, "TONSIL")
 
                     If void1 > 0 Then
 
@@ -752,7 +752,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PHLEGM")
+                    void1 = InStr(gtexttoscanforreference, "PHLEGM")
 
                     If void1 > 0 Then
 
@@ -762,7 +762,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "THYMUS")
+                    void1 = InStr(gtexttoscanforreference, "THYMUS")
 
                     If void1 > 0 Then
 
@@ -775,7 +775,7 @@ Partial Module MainModule1
 
                 Case "MALABSORPTION", "PULMONARY"
 
-                    void1 = InStr(UCase(greferenceterm), "INTESTIN")
+                    void1 = InStr(gtexttoscanforreference, "INTESTIN")
 
                     If void1 > 0 Then
 
@@ -785,7 +785,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "MALABSORP")
+                    void1 = InStr(gtexttoscanforreference, "MALABSORP")
 
                     If void1 > 0 Then
 
@@ -795,7 +795,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "WEIGHT LOSS")
+                    void1 = InStr(gtexttoscanforreference, "WEIGHT LOSS")
 
                     If void1 > 0 Then
 
@@ -807,7 +807,7 @@ Partial Module MainModule1
 
                 Case "METABOLISM", "METABOLIC"
 
-                    void1 = InStr(UCase(greferenceterm), "METALBOLI")
+                    void1 = InStr(gtexttoscanforreference, "METALBOLI")
 
                     If void1 > 0 Then
 
@@ -817,7 +817,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "LIVER")
+                    void1 = InStr(gtexttoscanforreference, "LIVER")
 
                     If void1 > 0 Then
 
@@ -827,7 +827,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "HEPAT")
+                    void1 = InStr(gtexttoscanforreference, "HEPAT")
 
                     If void1 > 0 Then
 
@@ -837,7 +837,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PARALYS")
+                    void1 = InStr(gtexttoscanforreference, "PARALYS")
 
                     If void1 > 0 Then
 
@@ -847,7 +847,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PANCREAS")
+                    void1 = InStr(gtexttoscanforreference, "PANCREAS")
 
                     If void1 > 0 Then
 
@@ -857,7 +857,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "THYROID")
+                    void1 = InStr(gtexttoscanforreference, "THYROID")
 
                     If void1 > 0 Then
 
@@ -867,7 +867,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "HYPOTHALAM")
+                    void1 = InStr(gtexttoscanforreference, "HYPOTHALAM")
 
                     If void1 > 0 Then
 
@@ -880,7 +880,7 @@ Partial Module MainModule1
 
                 Case "NEUROLOGICAL"
 
-                    void1 = InStr(UCase(greferenceterm), "NERV")
+                    void1 = InStr(gtexttoscanforreference, "NERV")
 
                     If void1 > 0 Then
 
@@ -890,7 +890,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TINGL")
+                    void1 = InStr(gtexttoscanforreference, "TINGL")
 
                     If void1 > 0 Then
 
@@ -901,7 +901,7 @@ Partial Module MainModule1
                     End If
 
 
-                    void1 = InStr(UCase(greferenceterm), "PERIPHER")
+                    void1 = InStr(gtexttoscanforreference, "PERIPHER")
 
                     If void1 > 0 Then
 
@@ -911,7 +911,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "PARALYS")
+                    void1 = InStr(gtexttoscanforreference, "PARALYS")
 
                     If void1 > 0 Then
 
@@ -921,7 +921,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "SENSAT")
+                    void1 = InStr(gtexttoscanforreference, "SENSAT")
 
                     If void1 > 0 Then
 
@@ -931,7 +931,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "NUMBNE")
+                    void1 = InStr(gtexttoscanforreference, "NUMBNE")
 
                     If void1 > 0 Then
 
@@ -943,7 +943,7 @@ Partial Module MainModule1
 
                 Case "SKELETAL"
 
-                    void1 = InStr(UCase(greferenceterm), "BONE")
+                    void1 = InStr(gtexttoscanforreference, "BONE")
 
                     If void1 > 0 Then
 
@@ -953,7 +953,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "FRACTURE")
+                    void1 = InStr(gtexttoscanforreference, "FRACTURE")
 
                     If void1 > 0 Then
 
@@ -963,7 +963,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "SKELET")
+                    void1 = InStr(gtexttoscanforreference, "SKELET")
 
                     If void1 > 0 Then
 
@@ -973,7 +973,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "TENDON")
+                    void1 = InStr(gtexttoscanforreference, "TENDON")
 
                     If void1 > 0 Then
 
@@ -983,7 +983,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "CARTILAGE")
+                    void1 = InStr(gtexttoscanforreference, "CARTILAGE")
 
                     If void1 > 0 Then
 
@@ -993,7 +993,7 @@ Partial Module MainModule1
 
                     End If
 
-                    void1 = InStr(UCase(greferenceterm), "LIGAMENT")
+                    void1 = InStr(gtexttoscanforreference, "LIGAMENT")
 
                     If void1 > 0 Then
 
@@ -1005,7 +1005,7 @@ Partial Module MainModule1
 
                 Case "VITAMIN DEFICIENCY"
 
-                    void1 = InStr(UCase(greferenceterm), "VITAMIN")
+                    void1 = InStr(gtexttoscanforreference, "VITAMIN")
 
                     If void1 > 0 Then
 

@@ -460,7 +460,10 @@ Partial Module MainModule1
                     End If
                     If actryit = True Then
                         ' 8 and 7 skip "IMPROVE[" and "REDUCE[". If both appear, the REDUCE target
-                        ' is used and both adjustments are applied to it, improve first.
+                        ' is used and both adjustments are applied to it, improve first. Each rule
+                        ' starts with neither adjustment.
+                        temp5 = False
+                        temp4 = False
                         b1 = InStr(temp1, "IMPROVE")
                         If b1 > 0 Then
                             temp5 = True
@@ -550,6 +553,8 @@ Partial Module MainModule1
                     End If
                     temp1 = amendment
                     If actryit = True Then
+                        temp5 = False
+                        temp4 = False
                         b1 = InStr(temp1, "IMPROVE")
                         If b1 > 0 Then
                             temp5 = True

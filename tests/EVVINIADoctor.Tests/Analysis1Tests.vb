@@ -195,9 +195,13 @@ Public Class Analysis1Tests
             a.patrealage.Text = "30"
             Analyse(a, urinary)
             Assert.DoesNotContain("Urinary Tract Infection", Ranked(a))
+            ' A female term in the inquiry makes the patient a woman, and no longer a man.
+            Analyse(a, "breast lump")
+            Assert.True(a.Check2.Checked And Not a.Check1.Checked And Not gpatientisaman)
         Finally
             elements(uti) = kept
             a.Check1.Checked = False
+            a.Check2.Checked = False
         End Try
         a.patrealage.Text = ""
         Analyse(a, Inquiry)
@@ -412,6 +416,25 @@ Public Class Analysis1Tests
         Finally
             DecisionLaws(slot) = ""
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachMatchingRuleAppliesOnlyItsOwnAdjustmentToItsOwnTarget()
+        saveitpat(1) = CShort(Index("Streptococcal Sore Throat")) : saveitpat(2) = CShort(Index("Measles")) : saveitpat(3) = 0
+        saveitsingle(1) = 0.4F : saveitsingle(2) = 0.4F
+        goriginalinquiry = "sore throat,temperature or fever,itchy skin or irritated skin,blister/s or sore/s"
+        RuleProcessorDecisionMaking()
+        Assert.Equal({0.7F, 0.2F}, {saveitsingle(1), saveitsingle(2)})
+    End Sub
+
+    <Fact>
+    Public Sub ABodySystemReferenceIsFoundOnlyInATextThatNamesOneOfItsKeywords()
+        gentryfrom = "Analysis 1" : greferenceterm = "immune" : gtexttoscanforreference = "sore throat"
+        CheckfIfReferenceExists()
+        Assert.False(greferenceexists)
+        gentryfrom = "Analysis 1" : greferenceterm = "immune" : gtexttoscanforreference = "hiv positive"
+        CheckfIfReferenceExists()
+        Assert.True(greferenceexists)
     End Sub
 
     <Fact>
