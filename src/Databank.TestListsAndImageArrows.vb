@@ -191,7 +191,7 @@ L20:
 
     ''' <summary>
     ''' Writes the edited fields back into the current record. A name that belongs to a different
-    ''' record is refused, and the user is sent to 'Save entry with a new name'.
+    ''' record, or to none, is refused, and the user is sent to 'Save entry with a new name'.
     ''' </summary>
     Public Sub mnAddUpdate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnAddUpdate.Click
         If Text3.Text = "" Then MsgBox("Missing entry name") : Exit Sub
@@ -208,7 +208,11 @@ L20:
             If UCase(gbigonetitle(j)) = wanted Then namefound = j
             j = j + 1
         Loop
-        If namefound = 0 Then MsgBox("Not found. Try 'Save entry with a new name' or 'New entry' or go into Documentation first then update or rename an entry.")
+        If namefound = 0 Then
+            MsgBox("Not found. Try 'Save entry with a new name' or 'New entry' or go into Documentation first then update or rename an entry.")
+            Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
+        End If
         If namefound > 0 And namefound = gcurrentrecord Then MsgBox("Updated")
         If namefound > 0 And namefound <> gcurrentrecord Then
             MsgBox("Need to choose 'Save entry with a new name'")

@@ -304,7 +304,7 @@ Public Class DatabankTests
     End Sub
 
     <Fact>
-    Public Sub AnEntryCannotBeAddedOrUpdatedUnderAnotherEntrysName()
+    Public Sub AnEntryCannotBeAddedOrUpdatedUnderAnotherEntrysNameOrANameNoEntryHas()
         Dim db As Databank = Open(Main.mnDBdrugs)
         Pick(db, "Aspirin")
         db.Text3.Text = "ibuprofen"
@@ -314,6 +314,9 @@ Public Class DatabankTests
         Assert.Contains("Need to choose 'Save entry with a new name'", Ui.Said.Single())
         Ui.Run(Sub() db.mnRenameSave.PerformClick())
         Assert.Contains("Entry by the same name already exists", Ui.Said.Single())
+        db.Text3.Text = "Aspirin Tablets"
+        Ui.Run(Sub() db.mnAddUpdate.PerformClick())
+        Assert.Contains("Not found.", Ui.Said.Single())
         Assert.Equal(0, CInt(gpatrecsupdated))
         Ui.Run(Sub() db.mnback.PerformClick())
     End Sub
