@@ -70,7 +70,7 @@ Partial Module MainModule1
             '**********************************************************************************************
             ' the next lines will try to trap infinite loops, it is not perfect and you may want to expand the code on this
 
-            infiniteloop = (infiniteloop = 1)
+            infiniteloop = infiniteloop + 1
             displaytext = 1
             If infiniteloop = 500 Then
                 ' gmessageboxshown is True only while the box is open. Exit Sub leaves

@@ -218,6 +218,25 @@ Public Class ConversationsTests
         Assert.Equal(8, seen.Count)
     End Sub
 
+    <Fact>
+    Public Sub AScriptThatLoadsItselfOverAndOverIsStoppedAsAnIndefiniteLoop()
+        Dim conv As Conversations = OpenConversations()
+        Try
+            conv.MaintenanceModeToolStripMenuItem.PerformClick()
+            conv.List2.SelectedItem = "Chest Pain - Evaluation Algorithm"
+            conv.Text1.Text = "&SETMULTICHOICESINGLE;;&LOAD[Chest Pain - Evaluation Algorithm];;"
+            Ui.Run(Sub()
+                       conv.UpdateConversationToolStripMenuItem.PerformClick()
+                       conv.Command1.PerformClick()
+                   End Sub, Sub(f) Click(f, "OK"))
+            Assert.Contains("Indefinite loop encountered, terminating conversation", Ui.Said.Last())
+        Finally
+            conv.Close()
+            TestHost.RestoreDataFile("Conversations")
+            LoadConversations()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' An edited script run from maintenance mode under a name the trial allows: the number reply
     ''' steers &amp;IFREPLYMORETHAN / LESSTHAN / CONTAINS and an &amp;IFVARIABLE &amp;GOTO, a plain
