@@ -1588,7 +1588,7 @@ Partial Module MainModule1
 
         gcodecntx = gcodecntx + 1
         codearray(gcodecntx) = "erratic pulse"
-        codearray2(gcodecntx) = "0Y3"
+        codearray2(gcodecntx) = "0Y4"
 
         gcodecntx = gcodecntx + 1
         codearray(gcodecntx) = "excess amniotic fluid"

@@ -35,5 +35,6 @@ Public Class SharedRoutinesTests
         Assert.Equal("temperature or fever, headache", TranslateDiagCode("0C6,headache"))
         Assert.Equal("temperature or fever", TranslateDiagCode("C6"))
         Assert.Equal("ZZ", TranslateDiagCode("zz"))
+        Assert.Equal("erratic pulse, dry vagina", TranslateDiagCode(GetCode("erratic pulse") & "," & GetCode("dry vagina")))
     End Sub
 End Class
