@@ -376,7 +376,11 @@ Partial Friend Class PatientData
 
     End Sub
 
-    Private Sub PatientData_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    ''' <summary>
+    ''' Runs once, when the form loads, so coming back from another window (Help, a message) keeps
+    ''' the sections being edited and adds no second copy of the ComboBox1 items.
+    ''' </summary>
+    Private Sub PatientData_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         ' The Process Information item is shown only in development mode.
         If gdevelopmentmode = True Then

@@ -145,6 +145,8 @@ Public Class PatientTests
             p.Text2.Select(0, 4)
             p.mnCopy.PerformClick()
             Assert.Equal("pain", Clipboard.GetText())
+            ' Back from another window (the main window, a message) before the Update.
+            Ui.Raise(p, "OnActivated")
             Ui.Run(Sub() p.ToolStripMenuItem1.PerformClick())
             Assert.Contains("Updated", Ui.Said.Single())
 
