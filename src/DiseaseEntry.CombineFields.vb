@@ -114,7 +114,7 @@ Partial Public Class DiseaseEntry
             If CShort(InStr(UCase(gsaverelevant), "HISTORY OF MISCARRIAGE")) > 0 Then sconclusivesymps = sconclusivesymps & ".V"
             If CShort(InStr(UCase(gsaverelevant), "ATHLETES")) > 0 Then sconclusivesymps = sconclusivesymps & ".Z"
             If CShort(InStr(UCase(gsaverelevant), "DRUG USER")) > 0 Then sconclusivesymps = sconclusivesymps & ".U"
-            If CShort(InStr(UCase(gsaverelevant), "MENOPAUSAL")) > 0 Then sconclusivesymps = sconclusivesymps & ".V"
+            If CShort(InStr(UCase(gsaverelevant), "MENOPAUSAL")) > 0 Then sconclusivesymps = sconclusivesymps & ".W"
             If CShort(InStr(UCase(gsaverelevant), "EPILEPSY")) > 0 Then sconclusivesymps = sconclusivesymps & ".J"
             If CShort(InStr(UCase(gsaverelevant), "CANCER")) > 0 Then sconclusivesymps = sconclusivesymps & ".G"
             If CShort(InStr(UCase(gsaverelevant), "OBESE PATIENT")) > 0 Then sconclusivesymps = sconclusivesymps & ".T"

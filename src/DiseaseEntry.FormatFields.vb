@@ -156,6 +156,8 @@ Partial Public Class DiseaseEntry
             xp = InStr(lineip, ".Y")
             If xp > 0 Then tbdt = tbdt & ",young adult"
             xp = InStr(lineip, ".V")
+            If xp > 0 Then tbdt = tbdt & ",history of miscarriage"
+            xp = InStr(lineip, ".W")
             If xp > 0 Then tbdt = tbdt & ",menopausal"
             xp = InStr(lineip, ".J")
             If xp > 0 Then tbdt = tbdt & ",epilepsy"

@@ -249,11 +249,11 @@ CutFailed:
                 finalfind = gbigone(listptr)
                 fielddesc = TranslateDescription(GetFieldValue(elements(listptr), "24"))
                 ' The first term may match the name or field "24". The second term is tested
-                ' against gbigone only.
+                ' against gbigone only. Removed entries ("0") are skipped.
                 tmpincr = InStr(LCase(finalfind), tempsearch)
                 If tmpincr = 0 Then tmpincr = InStr(LCase(fielddesc), tempsearch)
 
-                If tmpincr > 0 Then
+                If tmpincr > 0 And illness(listptr) <> "0" Then
                     If tempsearch2 = "" Then
                         List3.Items.Add(gbigone(listptr))
                     End If

@@ -174,7 +174,11 @@ Public Class DiseaseEntryTests
             de.ListBox2.SelectedItem = "child"
             Ui.Raise(de.PictureBox3, "OnClick")
             de.ListBox2.SelectedItem = "elderly"
-            Assert.Equal({"Infection", "cough", "child,elderly"}, {de.category.Text, de.strong.Text, de.especiallyrelevant.Text})
+            For Each group In {"history of miscarriage", "menopausal"}
+                Ui.Raise(de.PictureBox3, "OnClick")
+                de.ListBox2.SelectedItem = group
+            Next
+            Assert.Equal({"Infection", "cough", "child,elderly,history of miscarriage,menopausal"}, {de.category.Text, de.strong.Text, de.especiallyrelevant.Text})
 
             Dim picture As String = Path.Combine(TestHost.DataFolder, "measles1.png")
             Ui.Run(Sub() de.Command5.PerformClick(), Ui.OnceListed(Answer(picture, "Open")))
@@ -193,8 +197,10 @@ Public Class DiseaseEntryTests
             Assert.Equal({"Updated"}, Ui.Said.Select(Function(s) s.Split("|"c)(2)))
             Assert.Equal(added, CInt(gmaintmaincurptr))
 
-            ' remove a shipped condition picked from the list
+            ' remove a shipped condition picked from the list; the search no longer finds it
             de.Button6.PerformClick()
+            de.List1.SelectedItem = "Test Fever"
+            Assert.Equal("child,elderly,history of miscarriage,menopausal", de.especiallyrelevant.Text)
             de.List1.SelectedItem = "Infant Colic"
             Assert.Equal("Infant Colic", de.entryname.Text)
             ' the update rebuilds List1 under the selection: the chosen condition stays loaded
@@ -203,6 +209,9 @@ Public Class DiseaseEntryTests
             Assert.Equal("Infant Colic", TranslateDescription(illness(gmaintmaincurptr)))
             Ui.Run(Sub() de.mnRemove.PerformClick(), Answer())
             Assert.Equal("Removed", Ui.Said(1).Split("|"c)(2))
+            de.searchtext.Text = "colic"
+            de.Button5.PerformClick()
+            Assert.Empty(Items(de.List3))
 
             Ui.Run(Sub() Ui.PressKey(de, Keys.F3), Answer())
             Assert.Equal({"Confirm 'back with save'"}, Ui.Said.Select(Function(s) s.Split("|"c)(2)))
@@ -215,7 +224,7 @@ Public Class DiseaseEntryTests
             Assert.True(i > 0)
             Assert.Equal("An updated test condition.", TranslateDescription(illdesc(i)))
             Dim fields As String = TranslateDescription(elements(i))
-            For Each f In {"04Infection", "06cough", "13cough", "14night time cough", "20.C.E", "25" & picture, "260A8,night time cough"}
+            For Each f In {"04Infection", "06cough", "13cough", "14night time cough", "20.C.E.V.W", "25" & picture, "260A8,night time cough"}
                 Assert.Contains(ChrW(2) & f & ChrW(2), fields)
             Next
         Finally
