@@ -32,8 +32,10 @@ Public Class SymptomGroups
 
     ''' <summary>
     ''' Each selection is appended, so picking the same group twice lists it twice in the inquiry.
+    ''' Clearing the list to refill it selects nothing and appends nothing.
     ''' </summary>
     Private Sub List1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List1.SelectedIndexChanged
+        If List1.SelectedItem Is Nothing Then Exit Sub
         If inquiry.Text = "" Then
             inquiry.Text = CStr(List1.SelectedItem)
         Else
