@@ -600,7 +600,7 @@ popo1:
             universe(cnta) = "newline"
             cnta = cnta + 1
         End If
-        If e14 > 0 Or e21 > 0 Or e20 > 0 Or e15 > 0 Or e24 > 0 Or e18 > 0 Then
+        If e14 > 0 Or e21 > 0 Or e20 > 0 Or e15 > 0 Or e22 > 0 Or e23 > 0 Or e24 > 0 Or e18 > 0 Then
             tp = Str(e14)
             tp = Trim(tp)
             tl = Str(e21)
@@ -613,7 +613,7 @@ popo1:
             np2 = Trim(np2)
             npl6 = Str(e22)
             npl6 = Trim(npl6)
-            MS1 = Str(e14)
+            MS1 = Str(e23)
             MS1 = Trim(MS1)
             MS2 = Str(e18)
             MS2 = Trim(MS2)

@@ -443,6 +443,27 @@ Public Class BrainTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub BrainAnalysisIRCCountsTheMoyamoyaMentionsOfTheTopEntries()
+        TestHost.BuildCompilationMatrix()
+        Dim irc As BrainAnalysisIRC = TestHost.Forms.BrainAnalysisIRC
+        Dim i As Integer = Array.FindIndex(gbrainmindarray, Function(r) r IsNot Nothing AndAlso r.Contains("Transient ischaemic attack"))
+        Dim kept As String = gbrainmindarray(i)
+        gbrainmindarray(i) = kept.Replace("TIA, ischaemia", "moyamoya disease (MD), ischaemia")
+        Ui.Run(Sub()
+                   TestHost.Forms.StartupForm.BrainAnalysisUsingOnlyIRCsToolStripMenuItem.PerformClick()
+                   Ui.Raise(irc, "OnActivated")
+               End Sub)
+        Try
+            irc.inquiry.Text = "slurred speech"
+            Ui.Run(Sub() Ui.Raise(irc.analyze, "OnClick"))
+            Assert.Contains("Moyamoya Disease (1)", irc.results.Text)
+        Finally
+            gbrainmindarray(i) = kept
+            irc.Close()
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- Brain
 
     ''' <summary>Databases > Brain/Mental Concerns > Add/Update/Inquiry.</summary>
