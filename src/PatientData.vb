@@ -377,8 +377,9 @@ Partial Friend Class PatientData
     End Sub
 
     ''' <summary>
-    ''' Runs once, when the form loads, so coming back from another window (Help, a message) keeps
-    ''' the sections being edited and adds no second copy of the ComboBox1 items.
+    ''' Runs once, when the form loads, so coming back from another window (a message, the main
+    ''' window) keeps the sections being edited and adds no second copy of the ComboBox1 items.
+    ''' Help opens Databank, which keeps its own record in the same gpatsfield globals.
     ''' </summary>
     Private Sub PatientData_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
