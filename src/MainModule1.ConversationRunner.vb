@@ -493,7 +493,7 @@ Partial Module MainModule1
                     globalsavetemp23 = parseitem
                     secondaryleft = Trim(secondaryleft)
                     If Right(secondaryleft, 2) = ";;" Then
-                        secondaryleft = Mid(secondaryleft, 1, Len(secondaryleft) - 1)
+                        secondaryleft = Mid(secondaryleft, 1, Len(secondaryleft) - 2)
                     End If
 
                     lookfor = secondaryleft

@@ -94,7 +94,7 @@ Partial Module MainModule1
             Dim valuestring As String
             valuestring = Trim(Mid(gsavesearchtext, pointa + 1, 3200))
             pointa = InStr(valuestring, ",")
-            Dim low1 As Single
+            Dim low1 As String
             low1 = Mid(valuestring, 1, pointa - 1)
             Dim high1 As String
             Dim passnumber As Integer
@@ -133,9 +133,9 @@ Partial Module MainModule1
                     End If
                     passnumber = Val(ginputboxvalue)
                 Loop
-
-                globalsavetemp23 = UCase(ginputboxvalue)
             End If
+
+            globalsavetemp23 = UCase(ginputboxvalue)
             Exit Function
         End If
     End Function

@@ -268,6 +268,14 @@ Public Class ConversationsTests
             Dim written As String = File.ReadAllText(outfile & Date.Today.ToString("dd-MMM-yyyy") & ".txt")
             Assert.Contains("Conversation Chest Pain - Evaluation Algorithm", written)
             Assert.Contains("Value after clearing:", written)
+
+            ' A word for the lower bound takes the number unchecked; the &THEN parts of &IFREPLYNOT and
+            ' of &IFREPLYCONTAINS with &SETREPLYANDGOTO run their own statement.
+            conv.Text1.Text = "&VALIDREPLYRANGE[none,10];;&ASK[Pain score?];;&IFREPLYNOT[9] &THEN &INFORM[not 9];;" &
+                "&IFREPLYCONTAINS[8] &THEN &SETREPLYANDGOTO[yes] E2;;&INFORM[skipped];;E2;;&IFREPLY[YES] &THEN &INFORM[reply set];;&INFORMANDEND[end];;"
+            seen.Clear()
+            Ui.Run(Sub() conv.Command1.PerformClick(), Answer(New Queue(Of String)({"8"}), seen))
+            Assert.Equal({"SymptomFinder|Enter a value between none and 10", "Form18|not 9", "Form18|reply set", "Form18|end"}, seen)
         Finally
             conv.Close()
         End Try
