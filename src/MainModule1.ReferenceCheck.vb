@@ -490,7 +490,7 @@ Partial Module MainModule1
 
                     End If
 
-                Case "HEART", "CARDIOVACULAR"
+                Case "HEART", "CARDIOVASCULAR"
 
                     void1 = InStr(gtexttoscanforreference, "HEART")
 

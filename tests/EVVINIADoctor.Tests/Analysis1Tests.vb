@@ -435,6 +435,9 @@ Public Class Analysis1Tests
         gentryfrom = "Analysis 1" : greferenceterm = "immune" : gtexttoscanforreference = "hiv positive"
         CheckfIfReferenceExists()
         Assert.True(greferenceexists)
+        gentryfrom = "Analysis 1" : greferenceterm = "cardiovascular" : gtexttoscanforreference = "heart palpitations"
+        CheckfIfReferenceExists()
+        Assert.True(greferenceexists)
     End Sub
 
     <Fact>
