@@ -296,7 +296,7 @@ popo1:
                 If codepos = 1 Then e3 = e3 + 1
                 codepos = InStr(c1, "INFECTION", CompareMethod.Binary)
                 If codepos = 1 Then e16 = e16 + 1
-                codepos = InStr(c1, "PSYCHATRIC", CompareMethod.Binary)
+                codepos = InStr(c1, "PSYCHIATRIC", CompareMethod.Binary)
                 If codepos = 1 Then e17 = e17 + 1
                 codepos = InStr(c1, "DISEASE PROCESS", CompareMethod.Binary)
                 If codepos = 1 Then e7 = e7 + 1
@@ -494,7 +494,7 @@ popo1:
             universe(cnta) = "newline"
             cnta = cnta + 1
         End If
-        If e2 > 0 Or e1 > 0 Or e3 > 0 Or e7 > 0 Or e16 > 0 Then
+        If e2 > 0 Or e1 > 0 Or e3 > 0 Or e7 > 0 Or e16 > 0 Or e17 > 0 Then
             c5 = Str(e2)
             c5 = Trim(c5)
             c2 = Str(e7)
@@ -1037,7 +1037,7 @@ popo1:
     End Sub
 
     Private Sub HeadacheworseEverLikeAnExplosionwalkingweaknessstiffNeckOrNeckMovementRestrictedtemperatureOrFeverabdominalPainLightSensitivityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeadacheworseEverLikeAnExplosionwalkingweaknessstiffNeckOrNeckMovementRestrictedtemperatureOrFeverabdominalPainLightSensitivityToolStripMenuItem.Click
-        inquiry.Text = "headache (worse ever; like an explosion),walking,weakness,stiff neck or neck movement restricted,temperature or fever,abdominal pain, light"
+        inquiry.Text = "headache (worse ever; like an explosion),walking,weakness,neck stiff or movement restricted,temperature or fever,abdominal pain, light"
         Call analyze_Click(analyze, New System.EventArgs())
     End Sub
 

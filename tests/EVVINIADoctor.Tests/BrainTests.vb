@@ -426,6 +426,9 @@ Public Class BrainTests
                 found += irc.resultslist.Items.Count
             Next
             Assert.True(found > 0)
+            ' The stiff-neck item of the meningitis inquiry counts for the records that name a stiff neck.
+            Ui.Run(Sub() irc.HeadacheworseEverLikeAnExplosionwalkingweaknessstiffNeckOrNeckMovementRestrictedtemperatureOrFeverabdominalPainLightSensitivityToolStripMenuItem.PerformClick())
+            Assert.Contains(" 3   Bacterial meningitis - case 9", Items(irc.resultslist))
 
             Dim wanted As String = ""
             Ui.Run(Sub()
@@ -444,7 +447,7 @@ Public Class BrainTests
     End Sub
 
     <Fact>
-    Public Sub BrainAnalysisIRCCountsTheMoyamoyaMentionsOfTheTopEntries()
+    Public Sub BrainAnalysisIRCCountsTheMoyamoyaMentionsAndThePsychiatricEntriesOfTheTopEntries()
         TestHost.BuildCompilationMatrix()
         Dim irc As BrainAnalysisIRC = TestHost.Forms.BrainAnalysisIRC
         Dim i As Integer = Array.FindIndex(gbrainmindarray, Function(r) r IsNot Nothing AndAlso r.Contains("Transient ischaemic attack"))
@@ -458,6 +461,9 @@ Public Class BrainTests
             irc.inquiry.Text = "slurred speech"
             Ui.Run(Sub() Ui.Raise(irc.analyze, "OnClick"))
             Assert.Contains("Moyamoya Disease (1)", irc.results.Text)
+            irc.inquiry.Text = "poor sleep"
+            Ui.Run(Sub() Ui.Raise(irc.analyze, "OnClick"))
+            Assert.Contains("Psychiatric (2)", irc.results.Text)
         Finally
             gbrainmindarray(i) = kept
             irc.Close()
